@@ -1,0 +1,3 @@
+Public Class clsCalcCountbackEntryExit
+
+End Class

@@ -1,0 +1,148 @@
+Imports LibLorbetoWin.Globals
+
+Public Class clsDrawCandle : Inherits clsCommon
+    Private cVar As clsChartVariables
+
+    Public Sub New(ByVal VariablesClass As clsChartVariables)
+        cVar = VariablesClass
+    End Sub
+
+    ''' <summary>
+    ''' Draws into the bitmap already held by the PictureBox, so pbChart.Image must be set
+    ''' beforehand. Assigning it back makes the control show the new drawing.
+    ''' </summary>
+    Public Function DrawChart(ByRef pbChart As PictureBox, ByRef chBorders As clsChartBorders, ByRef chOpt As clsChartOptions, ByVal Opens() As Double, ByVal Highs() As Double, ByVal Lows() As Double, ByVal Closes() As Double) As Boolean
+
+        Dim B As Bitmap = pbChart.Image
+        Dim G As Graphics = Graphics.FromImage(B)
+        G.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
+        G.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+        DrawChart = Draw(G, chBorders, chOpt, Opens, Highs, Lows, Closes)
+        pbChart.Image = B
+        G.Dispose()
+    End Function
+
+    ''' <summary>
+    ''' Draws one candle per record from FirstRecord to LastRecord, so all four arrays must have
+    ''' entries up to LastRecord. Returns False after logging any failure.
+    ''' </summary>
+    Public Function Draw(ByRef G As Graphics, ByRef chBorders As clsChartBorders, ByRef chOpt As clsChartOptions, ByVal Opens() As Double, ByVal Highs() As Double, ByVal Lows() As Double, ByVal Closes() As Double) As Boolean
+        Dim b As Boolean = False
+        Try
+            Dim PenDown As New Pen(Drawing.Color.Red)
+            Dim PenUp As New Pen(Drawing.Color.Green)
+            Dim PenGrid As New Pen(ForegroundColour)
+            Dim BrushDown As New SolidBrush(Drawing.Color.Red)
+            Dim BrushUp As New SolidBrush(Drawing.Color.Green)
+            Dim BrushGrid As New SolidBrush(ForegroundColour)
+            Dim BrushBack As New SolidBrush(BackgroundColour)
+            Dim j As Integer
+            Dim CPen As Pen
+            Dim CBrush As SolidBrush
+
+            Dim cHighLow As New clsFindHighLow
+            ' With ProtectHiLo set, the caller's FixedHigh and FixedLow are kept. Otherwise the
+            ' scale is fitted to the visible lows and highs.
+            If chOpt.ProtectHiLo = False Then
+                If cHighLow.FindHighLowBetween(Lows, Highs, chOpt.FirstRecord, chOpt.LastRecord) Then
+                    chOpt.FixedLow = cHighLow.LowestLow
+                    chOpt.FixedHigh = cHighLow.HighestHigh
+                Else
+                    cLog.AddAction("Aborted FindHighLowBetween", System.Reflection.MethodInfo.GetCurrentMethod)
+                    GoTo ExitHere
+                End If
+            End If
+            cVar.Recalc(chBorders, chOpt, G)
+
+            ' CurrentRecord counts visible candles from 0 for the x position, while j indexes the
+            ' arrays.
+            CurrentRecord = 0
+            For j = chOpt.FirstRecord To chOpt.LastRecord
+                ClosePrice = Closes(j)
+                LowPrice = Lows(j)
+                HighPrice = Highs(j)
+                OpenPrice = Opens(j)
+                ClosePriceDiff = ClosePrice - cVar.ChartLow
+                HighPriceDiff = HighPrice - cVar.ChartLow
+                LowPriceDiff = LowPrice - cVar.ChartLow
+                OpenPriceDiff = OpenPrice - cVar.ChartLow
+
+                ' With PxPerDate 5, the third visible candle (CurrentRecord 2) lands at LeftSide +
+                ' 10.
+                X1 = chBorders.LeftSide + cVar.PxPerDate * CurrentRecord
+                X2 = X1
+
+                'Work out charting variables for Price
+                Y1 = chBorders.TopOfChart + (cVar.ChartRange - HighPriceDiff) * cVar.PxPerDollar
+                ' Y grows downward from TopOfChart. With ChartLow 10, ChartRange 5 and PxPerDollar
+                ' 20, a low of 12 maps to TopOfChart + (5 - 2) * 20 = TopOfChart + 60.
+                Y2 = chBorders.TopOfChart + (cVar.ChartRange - LowPriceDiff) * cVar.PxPerDollar
+
+                ' A candle with equal open and close is coloured as an up candle.
+                If ClosePrice >= OpenPrice Then
+                    If chOpt.BWCandles = True Then
+                        CPen = PenGrid
+                        CBrush = BrushBack
+                    Else
+                        CPen = PenUp
+                        CBrush = BrushUp
+                    End If
+                Else
+                    If chOpt.BWCandles = True Then
+                        CPen = PenGrid
+                        CBrush = BrushGrid
+                    Else
+                        CPen = PenDown
+                        CBrush = BrushDown
+                    End If
+                End If
+                ' The wick is drawn before the body, so the body painted over it hides the part of
+                ' the wick inside the body.
+                G.DrawLine(CPen, X1, Y1, X2, Y2)
+
+                ' The higher price always goes in Y1, so the body height Y2 - Y1 is never
+                ' negative.
+                If ClosePrice < OpenPrice Then
+                    Y1 = chBorders.TopOfChart + (cVar.ChartRange - OpenPriceDiff) * cVar.PxPerDollar
+                    Y2 = chBorders.TopOfChart + (cVar.ChartRange - ClosePriceDiff) * cVar.PxPerDollar
+                ElseIf ClosePrice > OpenPrice Then
+                    Y1 = chBorders.TopOfChart + (cVar.ChartRange - ClosePriceDiff) * cVar.PxPerDollar
+                    Y2 = chBorders.TopOfChart + (cVar.ChartRange - OpenPriceDiff) * cVar.PxPerDollar
+                Else
+                    Y1 = chBorders.TopOfChart + (cVar.ChartRange - ClosePriceDiff) * cVar.PxPerDollar
+                    ' When open equals close, the body is given a 2-pixel height so it stays
+                    ' visible.
+                    Y2 = Y1 + 2F
+                End If
+                ' A hollow body is filled with the background to hide the wick, then outlined in
+                ' the candle colour.
+                If chOpt.HollowCandles = True Then
+                    Dim Rf As New RectangleF(X1 - cVar.HalfBarWidth, Y1, cVar.BarWidth, Y2 - Y1)
+                    G.FillRectangle(BrushBack, Rf)
+                    ' DrawRectangle takes an integer Rectangle, so the outline can sit up to half
+                    ' a pixel away from the float fill.
+                    Dim R As New Rectangle(X1 - cVar.HalfBarWidth, Y1, cVar.BarWidth, Y2 - Y1)
+                    G.DrawRectangle(CPen, R)
+                Else
+                    Dim Rf As New RectangleF(X1 - cVar.HalfBarWidth, Y1, cVar.BarWidth, Y2 - Y1)
+                    G.FillRectangle(CBrush, Rf)
+                    Dim R As New Rectangle(X1 - cVar.HalfBarWidth, Y1, cVar.BarWidth, Y2 - Y1)
+                    G.DrawRectangle(CPen, R)
+                End If
+                If chOpt.CandleCentreLine = True Then
+                    ' The centre line runs across the middle of the body and extends 1 pixel past
+                    ' each side.
+                    Y1 = Y1 + (Y2 - Y1) / 2
+                    G.DrawLine(PenGrid, X1 - cVar.HalfBarWidth - 1, Y1, X1 + cVar.HalfBarWidth + 1, Y1)
+                End If
+                CurrentRecord += 1
+            Next
+            b = True
+
+        Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodInfo.GetCurrentMethod)
+        End Try
+ExitHere:
+        Draw = b
+    End Function
+End Class

@@ -1,0 +1,330 @@
+Imports LibLorbetoWin.Globals
+
+Public Class clsImporter
+    Public Event Progress(ByVal ProgressString As String)
+
+    Private CurrentPath As String = FCVar.DATAPATH
+
+    Public Function ImportMultiple(ByVal FilenamesWithPaths As Collection) As Boolean
+
+    End Function
+
+    Public Function ImportFromPath(ByVal ImportPath As String, ByVal ValidExt As String) As Boolean
+
+    End Function
+
+    Public Function ImportFile(ByVal Filename As String, ByRef AllData As Collection, ByVal oSet As clsImporterSettings) As Boolean
+        Dim u() As String
+        Dim dSomeData As String = ""
+        Dim ImportSuccess As Boolean
+        cFile.LoadTextFile(Filename, dSomeData, False)
+
+        ' Turning CR into LF and then collapsing doubled LF makes CRLF, CR-only and LF-only files
+        ' split the same way. Only one pass is made, so some blank lines can remain. The import
+        ' loops skip them.
+        dSomeData = Replace(dSomeData, Chr(13), Chr(10))
+        dSomeData = Replace(dSomeData, Chr(10) & Chr(10), Chr(10))
+        ' Tab-separated files are turned into comma-separated ones, so the rest of the code only
+        ' splits on commas.
+        If InStr(dSomeData, Chr(9)) > 0 Then dSomeData = Replace(dSomeData, Chr(9), ",")
+
+        u = Split(dSomeData, Chr(10))
+
+        ' At least two lines are needed. A single-line file imports nothing and returns False.
+        If UBound(u) > 0 Then
+            Dim Top_Row As String = u(0)
+            ' Any first row containing "close" in any case is treated as a header.
+            If LooksLikeHeader(Top_Row) Then
+                'We have been passed a header row.
+                ImportSuccess = ImportDataWithHeader(u, AllData, oSet)
+            Else
+                'No header row. Assume default.
+                ImportSuccess = ImportDataWithoutHeader(u, AllData, oSet)
+            End If
+        End If
+
+        Return ImportSuccess
+    End Function
+
+    Private Function LocateCols(ByVal FirstRow As String, ByRef HL As clsHeaderLoc) As Boolean
+        Dim u() As String
+        Dim HeadersMatched As Boolean = False
+
+        u = Split(TranslateColHeaders(FirstRow), ",")
+
+        For iCnt = 0 To u.Length - 1
+            ' Each header field must match a whole tag, angle brackets included. Unrecognised
+            ' headers are ignored.
+            Select Case u(iCnt)
+                Case "<open>" : HL.OpenCol = iCnt
+                Case "<high>" : HL.HighCol = iCnt
+                Case "<close>" : HL.CloseCol = iCnt
+                Case "<low>" : HL.LowCol = iCnt
+                Case "<vol>" : HL.VolumeCol = iCnt
+                Case "<date>" : HL.DateCol = iCnt
+                Case "<ticker>" : HL.TickerCol = iCnt
+            End Select
+        Next
+
+        ' Ticker, date and close columns are required. The other columns are optional.
+        If (HL.TickerCol >= 0) And (HL.DateCol >= 0) And (HL.CloseCol >= 0) Then HeadersMatched = True
+
+        Return HeadersMatched
+    End Function
+
+    Private Function LooksLikeHeader(ByVal StringToCheck As String) As Boolean
+        Dim blRet = False
+
+        If InStr(1, StringToCheck, "close", CompareMethod.Text) > 0 Then blRet = True
+
+        Return blRet
+    End Function
+
+    Private Function TranslateColHeaders(ByVal HeaderRow As String) As String
+        Dim RetVal As String
+
+        ' This lets a "<First>" header be treated as "<open>".
+        RetVal = Replace(HeaderRow, "First", "open")
+
+        Return RetVal
+    End Function
+
+
+    Private Function RFCToDate(ByVal RFCDate As String) As Date
+        Dim RetVal As Date
+        'given a date formatted YYYYMMDD, build a datetime with it
+        If Len(RFCDate) = 8 Then
+            RetVal = DateSerial(Year:=CInt(Left(RFCDate, 4)), Month:=CInt(Mid(RFCDate, 5, 2)), Day:=CInt(Right(RFCDate, 2)))
+        End If
+
+        Return RetVal
+    End Function
+
+    Private Function ImportDataWithHeader(ByRef aData() As String, ByRef colData As Collection, ByVal oSet As clsImporterSettings) As Boolean
+        Dim IDPrice As clsPrice
+
+
+        Dim StoredTickerIDB As New clsIntradayDB
+        Dim thisEODB As New clsEODDB
+
+        Dim sThisTicker As String = ""
+        Dim sOldTicker As String = ""
+        Dim HL As New clsHeaderLoc
+        Dim PriceData As String = ""
+        Dim rv As Boolean = False
+        Dim blWriteAsIntraday As Boolean
+        Dim iMax As Integer
+
+        iMax = UBound(aData)
+
+        If iMax > 0 Then
+            PriceData = aData(0)
+            If LocateCols(PriceData, HL) = False Then
+                'No ticker or date or close
+                cLog.AddAction("Found a header row in the data file, but couldn't identify ticker, date and close.", System.Reflection.MethodBase.GetCurrentMethod())
+                cLog.AddAction(PriceData)
+            Else
+                ' Conditions met, so let's go through the data and add it all to our rolling Collection
+                For iCnt = 1 To iMax
+                    PriceData = Trim(aData(iCnt))
+                    If PriceData <> "" Then
+                        ' A non-numeric price field makes CDbl throw, which ends the whole import.
+                        IDPrice = LineToPrice(PriceData, HL)
+                        'Find out if it's intraday or EOD
+                        blWriteAsIntraday = IDPrice.Intraday
+
+                        If OKToImport(oSet, IDPrice) Then
+
+
+                            sThisTicker = IDPrice.Ticker
+                            ' Rows with a zero or negative close, or with no ticker, are dropped.
+                            If (IDPrice.Close > 0) And (sThisTicker <> "") Then
+                                'We check for end-of-ticker here
+                                If sThisTicker <> sOldTicker Then
+                                    RaiseEvent Progress("Processing ticker " & sThisTicker & ", line " & CStr(iCnt) & " of " & CStr(iMax))
+
+                                    If blWriteAsIntraday Then
+                                        StoredTickerIDB = FetchOrCreatePriceData(colData, sThisTicker, True)
+                                    Else
+                                        thisEODB = FetchOrCreatePriceData(colData, sThisTicker, False)
+                                    End If
+
+                                    sOldTicker = sThisTicker
+                                End If
+
+                                'First we accumulate the price structure
+                                If blWriteAsIntraday Then
+                                    StoredTickerIDB.AddPriceToRam(IDPrice, oSet.ReplaceExisting)
+                                Else
+                                    thisEODB.AddPriceToRam(IDPrice, oSet.ReplaceExisting)
+                                End If
+
+
+                            End If
+                        End If
+                    End If
+                Next
+
+                rv = True
+            End If
+        End If
+
+
+        Return rv
+    End Function
+
+    Private Function ImportDataWithoutHeader(ByRef aData() As String, ByRef colData As Collection, ByVal oSet As clsImporterSettings) As Boolean
+        Dim IDPrice As clsPrice
+
+
+        Dim StoredTickerIDB As New clsIntradayDB
+        Dim thisEODB As New clsEODDB
+
+        Dim sThisTicker As String = ""
+        Dim sOldTicker As String = ""
+        Dim HL As New clsHeaderLoc
+        Dim PriceData As String = ""
+        Dim rv As Boolean = False
+        Dim blWriteAsIntraday As Boolean
+        Dim iMax As Integer
+
+        iMax = UBound(aData)
+
+        If iMax > 0 Then
+            ' Without a header, the column order is fixed as ticker, date, open, high, low, close,
+            ' volume.
+            HL.TickerCol = 0
+            HL.DateCol = 1
+            HL.OpenCol = 2
+            HL.HighCol = 3
+            HL.LowCol = 4
+            HL.CloseCol = 5
+            HL.VolumeCol = 6
+
+            ' Go through the data and add it all to our rolling Collection
+            For iCnt = 0 To iMax
+                PriceData = Trim(aData(iCnt))
+                If PriceData <> "" Then
+                    IDPrice = LineToPrice(PriceData, HL)
+                    'Find out if it's intraday or EOD
+                    blWriteAsIntraday = IDPrice.Intraday
+
+                    If OKToImport(oSet, IDPrice) Then
+                        sThisTicker = IDPrice.Ticker
+                        If (IDPrice.Close > 0) And (sThisTicker <> "") Then
+
+                            'We check for end-of-ticker here
+                            If sThisTicker <> sOldTicker Then
+                                RaiseEvent Progress("Processing ticker " & sThisTicker & ", line " & CStr(iCnt) & " of " & CStr(iMax))
+
+                                If blWriteAsIntraday Then
+                                    StoredTickerIDB = FetchOrCreatePriceData(colData, sThisTicker, True)
+                                Else
+                                    thisEODB = FetchOrCreatePriceData(colData, sThisTicker, False)
+                                End If
+
+                                sOldTicker = sThisTicker
+                            End If
+
+                            'First we accumulate the price structure
+                            If blWriteAsIntraday Then
+                                StoredTickerIDB.AddPriceToRam(IDPrice, oSet.ReplaceExisting)
+                            Else
+                                thisEODB.AddPriceToRam(IDPrice, oSet.ReplaceExisting)
+                            End If
+
+
+                        End If
+                    End If
+                End If
+            Next
+
+            rv = True
+        End If
+
+        Return rv
+    End Function
+
+    Private Function LineToPrice(ByVal ThisLine As String, ByVal HL As clsHeaderLoc) As clsPrice
+        'Var HL is populated with whichever columns apply to the current feed.
+        Dim IDPrice As New clsPrice
+        Dim aParts() As String
+        Dim sDate As String
+
+        aParts = Split(ThisLine, ",")
+
+        ' Fields past the mapped columns are ignored. Missing trailing fields keep the clsPrice
+        ' defaults. Because this is an ElseIf chain, only the first matching column role is
+        ' applied to each field.
+        For i = 0 To UBound(aParts)
+            If i = HL.OpenCol Then
+                IDPrice.Open = CDbl(aParts(i))
+            ElseIf i = HL.TickerCol Then
+                ' The ticker is upper-cased so that differently-cased tickers land in the same
+                ' collection entry.
+                IDPrice.Ticker = UCase(Trim(aParts(i)))
+            ElseIf i = HL.CloseCol Then
+                IDPrice.Close = CDbl(aParts(i))
+            ElseIf i = HL.LowCol Then
+                IDPrice.Low = CDbl(aParts(i))
+            ElseIf i = HL.HighCol Then
+                IDPrice.High = CDbl(aParts(i))
+            ElseIf i = HL.OICol Then
+                IDPrice.OpenInt = CDbl(aParts(i))
+            ElseIf i = HL.DateCol Then
+                sDate = ConvertDate(aParts(i))
+                ' RFCToDate only builds a date from an 8-character result.
+                IDPrice.DateOfTrade = RFCToDate(sDate)
+            ElseIf i = HL.VolumeCol Then
+                IDPrice.Volume = CDbl(aParts(i))
+            End If
+        Next
+
+        aParts = Nothing
+
+        Return IDPrice
+    End Function
+
+    Private Function OKToImport(ByVal oSet As clsImporterSettings, ByVal cPrice As clsPrice) As Boolean
+        Dim RetVal As Boolean
+        RetVal = True
+
+        ' Make sure the ticker is in the acceptable length range.
+        If cPrice.Ticker.Length < oSet.MinTickerLen Then RetVal = False
+        If cPrice.Ticker.Length > oSet.MaxTickerLen Then RetVal = False
+
+        Return RetVal
+    End Function
+
+    Private Function FetchOrCreatePriceData(ByRef colData As Collection, ByVal Ticker As String, ByVal Intraday As Boolean) As clsPriceDB
+        Dim RetVal As clsPriceDB
+        Dim Key As String = ""
+
+        If Intraday Then
+            ' The prefix lets intraday and end-of-day data for the same ticker sit side by side in
+            ' one collection.
+            Key = "*I*" & Ticker
+        Else
+            Key = "*E*" & Ticker
+        End If
+
+        If colData.Contains(Key) Then
+            RetVal = colData.Item(Key)
+        Else
+            If Intraday Then
+                RetVal = New clsIntradayDB
+            Else
+                RetVal = New clsEODDB
+            End If
+
+            colData.Add(RetVal, Key)
+        End If
+
+        ' The ticker is set on both found and newly created entries.
+        RetVal.Ticker = Ticker
+
+
+        Return RetVal
+    End Function
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmChart
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents chkZoomed As System.Windows.Forms.CheckBox
+    Private WithEvents PanelCharts As System.Windows.Forms.Panel
+    Private WithEvents lblFormula1 As System.Windows.Forms.Label
+    Private WithEvents lblFormula2 As System.Windows.Forms.Label
+    Private WithEvents txtFormula1 As System.Windows.Forms.TextBox
+    Private WithEvents txtFormula2 As System.Windows.Forms.TextBox
+    Private WithEvents TableLayoutStatusbar As System.Windows.Forms.TableLayoutPanel
+    Private WithEvents cmdToggleFormulae As System.Windows.Forms.Button
+    Private WithEvents picTickDetails As System.Windows.Forms.Panel
+    Private WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Private WithEvents ctxMain As System.Windows.Forms.ContextMenuStrip
+    Private WithEvents mnuIndicatorCharts As ToolStripMenuItem
+    Private WithEvents mnuAccDist As ToolStripMenuItem
+    Private WithEvents mnuATR As ToolStripMenuItem
+    Private WithEvents mnuCandleStickMA As ToolStripMenuItem
+    Private WithEvents mnuCHO As ToolStripMenuItem
+    Private WithEvents mnuMoneyFlow As ToolStripMenuItem
+    Private WithEvents mnuCCI As ToolStripMenuItem
+    Private WithEvents mnuCoppock As ToolStripMenuItem
+    Private WithEvents mnuDTChart As ToolStripMenuItem
+    Private WithEvents mnuBullBear As ToolStripMenuItem
+    Private WithEvents mnuFI As ToolStripMenuItem
+    Private WithEvents mnuGuppyMMA As ToolStripMenuItem
+    Private WithEvents mnuMACD As ToolStripMenuItem
+    Private WithEvents mnuZMACD As ToolStripMenuItem
+    Private WithEvents mnuMACDColour As ToolStripMenuItem
+    Private WithEvents mnuMomentum As ToolStripMenuItem
+    Private WithEvents mnu3WayMom As ToolStripMenuItem
+    Private WithEvents mnuMoneyFlowIndex As ToolStripMenuItem
+    Private WithEvents mnuOBV As ToolStripMenuItem
+    Private WithEvents mnuRSI As ToolStripMenuItem
+    Private WithEvents mnuRSIVOL As ToolStripMenuItem
+    Private WithEvents mnuStochastics As ToolStripMenuItem
+    Private WithEvents mnuSlowSto As ToolStripMenuItem
+    Private WithEvents mnuVolume As ToolStripMenuItem
+    Private WithEvents mnuDMI As ToolStripMenuItem
+    Private WithEvents mnuPercentR As ToolStripMenuItem
+    Private WithEvents mnuPercentRReversed As ToolStripMenuItem
+    Private WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Private WithEvents mnuLineOverlays As ToolStripMenuItem
+    Private WithEvents mnuSupResLines As ToolStripMenuItem
+    Private WithEvents mnuShowCountbackLines As ToolStripMenuItem
+    Private WithEvents mnuCBL As ToolStripMenuItem
+    Private WithEvents mnuTrendLines As ToolStripMenuItem
+    Private WithEvents mnuTargetBuyLine As ToolStripMenuItem
+    Private WithEvents mnuTargetSellLine As ToolStripMenuItem
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmChart
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents tsbDrawFib As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawLSQR As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawBox As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawText As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawHFib As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawParallel As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawPitchfork As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawCircle As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawOval As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawFan As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawArc As System.Windows.Forms.ToolStripButton
+    Private WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Private WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents tsbFibSetup As System.Windows.Forms.ToolStripButton
+    Private WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents EditWatchlistsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents TableLayoutHolding As System.Windows.Forms.TableLayoutPanel
+    Private WithEvents cmdToggleHolding As System.Windows.Forms.Button
+    Private WithEvents cmdShowTrans As System.Windows.Forms.Button
+    Private WithEvents cmdCompany As System.Windows.Forms.Button
+    Private WithEvents ShowHoldingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents picStatus As System.Windows.Forms.PictureBox
+    Private WithEvents HScroll1 As System.Windows.Forms.HScrollBar
+    Private WithEvents lblHolding As System.Windows.Forms.Label
+    Private WithEvents mnuUDIs As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents TransactionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents tsbDrawLine As System.Windows.Forms.ToolStripButton
+    Private WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents PrintAllChartsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents EditPriceDataInSpreadsheetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents AllDataToEODIntradayFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents CopyToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents CopyChartToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents CopyAllChartsToClipboadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents CopyPriceDataToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents PriceAndIndicatorDataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents tsbDrawParallelFixed As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawPeak As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawTrough As System.Windows.Forms.ToolStripButton
+    Private WithEvents tsbDrawInfinite As System.Windows.Forms.ToolStripButton
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TileVerticalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArrangeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FormulaLibraryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FCharts2MailingListToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents FCharts1xImporterToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImportCompanyDataToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImportPriceDataToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ImportAllToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ListTrendlinesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents tsbHoldings As ToolStripButton
+    Friend WithEvents CalculateAdvanceDeclineRatioToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImportCompanyDataToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents AboutFChartsProToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImportBodhiToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImportMSToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents tsmNewWindow As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents DownloadTodaysPricesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DebugToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CheckForBetaUpdateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ViewLogFileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenDatabaseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RecentToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CompaniesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PricesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents RenameTickerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents DataSuppliersToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SampleDatabaseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImportToolStripButton As ToolStripButton
+    Friend WithEvents ToolStripSeparator16 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents ScannerToolStripButton As ToolStripButton
+    Friend WithEvents IntradayToolStripButton As ToolStripButton
+    Friend WithEvents ListViewToolStripButton As ToolStripButton
+    Friend WithEvents TradeTesterToolStripButton As ToolStripButton
+    Friend WithEvents DrawingToolStripButton As ToolStripButton
+End Class

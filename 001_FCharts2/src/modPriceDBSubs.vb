@@ -1,0 +1,4 @@
+Public Module modPriceDBSubs
+    Public Sub ClearCaches()
+    End Sub
+End Module
