@@ -19,7 +19,7 @@ Partial Friend Class frmCompanyDetails
             Dim i As Integer
             i = 0
             Do Until i > 9
-                chkIndex.Item(i).Checked = True
+                chkIndex(i).Checked = True
                 i = i + 1
             Loop
         Catch ex As Exception
@@ -212,11 +212,11 @@ Partial Friend Class frmCompanyDetails
                 txtNTA.Text = Math.Round(.NTA, 2)
                 FillWL()
                 For i = 0 To 9
-                    chkIndex.Item(i).Text = IndexTitle(i + 1)
+                    chkIndex(i).Text = IndexTitle(i + 1)
                     If .InIndex(i + 1) Then
-                        chkIndex.Item(i).Checked = True
+                        chkIndex(i).Checked = True
                     Else
-                        chkIndex.Item(i).Checked = False
+                        chkIndex(i).Checked = False
                     End If
                 Next
                 If .OptionsExpiry = Date.FromOADate(0) Then
@@ -457,7 +457,7 @@ Partial Friend Class frmCompanyDetails
             Next i
             ' Ten index checkboxes, 0 to 9, map to index slots 1 to 10.
             For i = 0 To 9
-                If chkIndex.Item(i).Checked = True Then
+                If chkIndex(i).Checked = True Then
                     .InIndex(i + 1) = True
                 Else
                     .InIndex(i + 1) = False

@@ -1,0 +1,46 @@
+Imports Microsoft.VisualBasic.Compatibility.VB6
+
+Public Class VB6CompatTests
+
+    ' Built the way the upgraded designers build their control arrays.
+    Private Class ArrayForm
+        Inherits Form
+        Private components As New System.ComponentModel.Container
+        Public WithEvents chkDay As New CheckBoxArray(components)
+        Public LastIndex As Integer = -1
+
+        Public Sub New()
+            CType(chkDay, System.ComponentModel.ISupportInitialize).BeginInit()
+            For i As Short = 0 To 2
+                Dim c As New CheckBox
+                chkDay.SetIndex(c, i)
+                c.Checked = True ' the designer's settings raise nothing
+                Controls.Add(c)
+            Next
+            CType(chkDay, System.ComponentModel.ISupportInitialize).EndInit()
+        End Sub
+
+        Private Sub chkDay_CheckedChanged(sender As Object, e As EventArgs) Handles chkDay.CheckedChanged
+            LastIndex = chkDay.GetIndex(sender)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub CheckBoxArrayRaisesCheckedChangedWithTheMembersIndex()
+        Using f As New ArrayForm
+            Assert.Equal(-1, f.LastIndex)
+            f.chkDay(2).Checked = False
+            Assert.Equal(2, f.LastIndex)
+            f.chkDay(1).Checked = False
+            Assert.Equal(1, f.LastIndex)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TwipsToPixelsYGivesTheScreensPixelsForAnInch()
+        Using g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
+            Assert.Equal(CDbl(g.DpiY), TwipsToPixelsY(1440), 3)
+        End Using
+    End Sub
+
+End Class
