@@ -4,10 +4,15 @@
 Public Module cSubs
 
     Public Sub NormalMouse()
+        Application.UseWaitCursor = False
         Cursor.Current = Cursors.Default
     End Sub
 
+    ''' <summary>
+    ''' The wait pointer over every form until NormalMouse.
+    ''' </summary>
     Public Sub BusyMouse()
+        Application.UseWaitCursor = True
         Cursor.Current = Cursors.WaitCursor
     End Sub
 
