@@ -1,3 +1,7 @@
+' Windows Forms and GDI+ under Mono are not safe to use from several threads at once, so the
+' test classes of this assembly run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class SettingsWinTests
 
     <Fact>
