@@ -1,0 +1,39 @@
+Namespace CustomControls
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class SJScrollbarV
+        Inherits System.Windows.Forms.UserControl
+
+        'UserControl overrides dispose to clean up the component list.
+        <System.Diagnostics.DebuggerNonUserCode()> _
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            Try
+                If disposing AndAlso components IsNot Nothing Then
+                    components.Dispose()
+                End If
+            Finally
+                MyBase.Dispose(disposing)
+            End Try
+        End Sub
+
+        'Required by the Windows Form Designer
+        Private components As System.ComponentModel.IContainer
+
+        'NOTE: The following procedure is required by the Windows Form Designer
+        'It can be modified using the Windows Form Designer.  
+        'Do not modify it using the code editor.
+        <System.Diagnostics.DebuggerStepThrough()> _
+        Private Sub InitializeComponent()
+            ' SJScrollbarV
+            ' 
+            Me.SuspendLayout()
+            Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0F, 13.0F)
+            Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+            Me.Margin = New System.Windows.Forms.Padding(0)
+            Me.Name = "SJScrollbarV"
+            Me.Size = New System.Drawing.Size(15, 162)
+            Me.ResumeLayout(False)
+
+        End Sub
+
+    End Class
+End Namespace
