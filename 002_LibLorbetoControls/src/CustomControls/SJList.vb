@@ -1974,7 +1974,8 @@ Public Class SJList
     End Function
 
     Public Sub MakeTop(ByVal RowIndex As Integer)
-        CalcTopRowIndex(RowIndex)
+        ' The body takes its top row from the scrollbar, so the bar is moved there.
+        ScrollV.Value = RowIndex
         RedrawBody()
 
     End Sub
