@@ -676,15 +676,71 @@ Partial Public Class frmChart
     Private Sub SaveLayout(ByVal strLayoutName As String)
         Dim strAllData As String
         Try
-            strAllData = mvarLayout.DataAsXML()
             mvarLayout.Span = PriceData.Span
             mvarLayout.Freq = PriceData.Frequency
+            strAllData = mvarLayout.DataAsXML()
             cFile.SaveTextFile(System.IO.Path.Combine(LAYOUT_PATH, strLayoutName & ".xml"), strAllData, False)
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
     End Sub
     Private Sub ReadControlVisibility()
+    End Sub
+    ''' <summary>
+    ''' Reads LAYOUT_PATH\&lt;name&gt;.xml, as SaveLayout writes it, into this window's layout and
+    ''' hands each chart pane its settings from it, so a later save holds the panes' current
+    ''' settings. With no such file the window gets one price chart with its axes at the current
+    ''' frequency and span. The layout is kept in cLayouts under its ID. The caller applies the
+    ''' layout's frequency and span (RedrawExistingChartsUsingLayout).
+    ''' </summary>
+    Public Sub LoadLayout(ByVal strLayoutName As String)
+        Dim strAllData As String = ""
+        Dim strFile As String = System.IO.Path.Combine(LAYOUT_PATH, strLayoutName & ".xml")
+        Try
+            If cFile.FileExists(strFile) AndAlso cFile.LoadTextFile(strFile, strAllData, False) Then
+                mvarLayout.CreateFromXML(strAllData)
+            Else
+                mvarLayout = New clsLayout
+                mvarLayout.Name = strLayoutName
+                mvarLayout.ChartCount = 1
+                mvarLayout.Span = PriceData.Span
+                mvarLayout.Freq = PriceData.Frequency
+                mvarLayout(0).ChartType = eChartTypes.OHLCType
+                mvarLayout(0).Overlays.ActivateOverlay(eOverlays.PRICEAXIS)
+                mvarLayout(0).Overlays.ActivateOverlay(eOverlays.DATEAXIS)
+            End If
+
+            For ChartIndex As Integer = 0 To MaxCharts() - 1
+                cCharts(ChartIndex).ApplySettings(mvarLayout(ChartIndex))
+            Next
+            PriceData.SecondCode = mvarLayout.SecondStockCode
+            cLayouts.AddLayout(mvarLayout)
+            LayoutID = mvarLayout.ID
+            LayoutLoaded = True
+            DisplayActiveChartWindows()
+            UpdateToolbarVisibility()
+        Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Shows each toolbar panel, the watchlist box and the info panels of the charts in use as
+    ''' their menu items are ticked.
+    ''' </summary>
+    Public Sub UpdateToolbarVisibility()
+        TableLayout1And2.Visible = Show12FormulaBoxesToolStripMenuItem.Checked
+        TableLayout3And4.Visible = Show34FormulaBoxesToolStripMenuItem.Checked
+        TableLayoutStatusbar.Visible = ShowStatusBarToolStripMenuItem.Checked
+        PanelPickDates.Visible = ShowDatePickerToolStripMenuItem.Checked
+        TableLayouts.Visible = ShowLayoutsToolStripMenuItem.Checked
+        PanelDrawing.Visible = ShowDrawingToolsToolStripMenuItem.Checked
+        TableLayoutHolding.Visible = ShowHoldingsToolStripMenuItem.Checked
+        TableLayoutFixedScale.Visible = ShowFixedScaleToolStripMenuItem.Checked
+        chkboxWL.Visible = ShowWatchlistsToolStripMenuItem.Checked
+        SplitterWL.Visible = ShowWatchlistsToolStripMenuItem.Checked
+        For ChartIndex As Integer = 0 To ChartCount - 1
+            cCharts(ChartIndex).picFloat.Visible = ShowInfoBarsToolStripMenuItem.Checked
+        Next
     End Sub
     Private Sub SaveWindowSettings()
         Dim ChartIndex As Integer
@@ -703,7 +759,7 @@ Partial Public Class frmChart
             cSettings.sSet("Panel34Visible", Show34FormulaBoxesToolStripMenuItem.Checked)
             cSettings.sSet("PanelDateVisible", ShowDatePickerToolStripMenuItem.Checked)
             cSettings.sSet("PanelLayoutsVisible", ShowLayoutsToolStripMenuItem.Checked)
-            cSettings.sSet("PanelWatchlistsVisible", ShowHoldingsToolStripMenuItem.Checked)
+            cSettings.sSet("PanelWatchlistsVisible", ShowWatchlistsToolStripMenuItem.Checked)
             cSettings.sSet("PanelHoldingsVisible", ShowHoldingsToolStripMenuItem.Checked)
             cSettings.sSet("PanelFixedScaleVisible", ShowFixedScaleToolStripMenuItem.Checked)
             cSettings.sSet("RatingLast", WLP.Rating)

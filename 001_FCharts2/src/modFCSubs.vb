@@ -1,7 +1,7 @@
 Imports LibLorbetoWin
 Imports LibLorbetoWin.Globals
 
-Module modFCSubs
+Partial Module FCSubs
   Public OldTime As Single
   Public PreviousOp As String
 
@@ -55,7 +55,7 @@ errorhandler:
 
     'Exit program
     cLog.AddAction(oErr.Description, Method)
-    modFCSubs.EndProgram()
+    EndProgram()
   End Sub
 
   ''' <summary>
