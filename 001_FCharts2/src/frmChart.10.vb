@@ -651,10 +651,15 @@ Partial Public Class frmChart
         DeleteLayout(cmbLayouts.Text, False)
     End Sub
     ''' <summary>
-    ''' Each window gets its own default file, named by suffixing its ID.
+    ''' Each registered window gets its own default file, named by suffixing its ID. Unregistered
+    ''' windows share the default layout, which is the one they load.
     ''' </summary>
     Private Sub SaveDefaultLayout()
-        SaveLayout(FCSubs.DefaultLayoutName() & "_" & ID)
+        If FCVar.Registered Then
+            SaveLayout(FCSubs.DefaultLayoutName() & "_" & ID)
+        Else
+            SaveLayout(FCSubs.DefaultLayoutName())
+        End If
     End Sub
     ''' <summary>
     ''' Unregistered copies always save to the default layout name.
