@@ -65,6 +65,7 @@ Public Class ModulesTests
 
     <Fact>
     Public Sub ALayoutSavedByOneWindowIsLoadedByAnother()
+        Dim OldLayoutPath As String = LAYOUT_PATH
         LAYOUT_PATH = Path.Combine(Path.GetTempPath(), "FC2Layouts" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(LAYOUT_PATH)
         Try
@@ -81,6 +82,7 @@ Public Class ModulesTests
             Assert.Equal(eChartTypes.CandleType, Second.cCharts(0).ChartSettings.ChartType)
         Finally
             Directory.Delete(LAYOUT_PATH, True)
+            LAYOUT_PATH = OldLayoutPath
         End Try
     End Sub
 
