@@ -12,8 +12,6 @@ Partial Public Class frmIntraday
 
     Private WithEvents QTImport As clsImportQT
 
-    Private WithEvents cQT As LibLorbeto.clsInternet
-
     Private n As Single
 
     Private Sub chkPad1MinCharts_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)

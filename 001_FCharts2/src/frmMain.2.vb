@@ -4,7 +4,7 @@ Imports VB = Microsoft.VisualBasic
 Imports Microsoft.VisualBasic.FileIO
 Imports LibLorbetoWin
 
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

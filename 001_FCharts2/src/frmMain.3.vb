@@ -19,7 +19,7 @@ Imports FCharts2.FCVar
 
 #End Region
 
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 #Region "Private variables"
@@ -627,14 +627,7 @@ ErrE:
 
 #Region "Progress Bar Functions"
 
-	Private Sub frmMain_GiveFeedback(eventSender As System.Object, eventArgs As System.Windows.Forms.GiveFeedbackEventArgs) Handles Me.GiveFeedback
-	End Sub
 
 #End Region
-
-
-	Private Sub frmMain_ClientSizeChanged(eventSender As System.Object, eventArgs As System.EventArgs) Handles Me.ClientSizeChanged
-
-	End Sub
 
 End Class

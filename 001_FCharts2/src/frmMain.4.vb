@@ -11,7 +11,7 @@ Imports LibLorbeto.SJFile
 Imports LibLorbetoWin.Globals.modGlobals
 Imports LibLorbetoWin
 Imports LibLorbetoWin.App
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 

@@ -12,7 +12,7 @@ Imports LibLorbeto.modSharedStr
 Imports LibLorbetoWin.App.App
 Imports LibLorbetoWin.Globals.modGlobals
 
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private RefreshTimerInterval As Integer

@@ -4,7 +4,7 @@ Imports LibLorbeto.SJFile
 Imports LibLorbetoWin
 Imports LibLorbetoWin.Globals
 
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Dim RunOnExit As String

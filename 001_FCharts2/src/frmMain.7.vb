@@ -10,7 +10,7 @@ Imports LibLorbetoWin.shapeDates
 Imports LibLorbeto.zip.modZip
 Imports LibLorbeto.cColours.modColours
 
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private Const ProgName As String = "FCharts2"

@@ -5,7 +5,7 @@ Imports LibLorbeto.SJFile
 Imports LibLorbetoWin.Globals
 Imports LibLorbetoWin
 
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private Sub DeleteAllTransactionsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteAllTransactionsToolStripMenuItem.Click
