@@ -1337,7 +1337,7 @@ L0:
             chOpt.isLogscale = ChartSettings.LogScale
             chOpt.isOverlay = False
             Dim DA As New clsDrawPriceAxis(cVar)
-            Dim DXA As New Draw.clsDrawDateAxis(cVar)
+            Dim DXA As New clsDrawDateAxis(cVar)
             Dim PriceDetails As Boolean
 
             ' Borders depend on the bitmap size and on which axes are shown, and cVar.Recalc below
@@ -1354,7 +1354,7 @@ L0:
             G.Clear(BackgroundColour)
             cVar.Recalc(chBorders, chOpt, G)
             If CurrentOverlays.IsActive(eOverlays.Volumeunderlay) Or CurrentOverlays.IsActive(eOverlays.VUAndYearLo) Then
-                Dim cDrawUnderlay As New Draw.clsDrawVolumeUnderlay(cVar)
+                Dim cDrawUnderlay As New clsDrawVolumeUnderlay(cVar)
                 cDrawUnderlay.DrawVolumeUnderlay(G, chBorders, CurrentOverlays, PriceData)
             End If
 
@@ -1371,14 +1371,14 @@ L0:
 
             Select Case ChartType
                 Case eChartTypes.CandleType
-                    With New Draw.clsDrawCandle(cVar)
+                    With New clsDrawCandle(cVar)
                         chOpt.BWCandles = ChartSettings.BWCandles
                         chOpt.CandleCentreLine = ChartSettings.CandleCenterLine
                         .Draw(G, chBorders, chOpt, PriceData.Open, PriceData.High, PriceData.Low, PriceData.Close)
 
                     End With
                 Case eChartTypes.HollowCandleType
-                    With New Draw.clsDrawCandle(cVar)
+                    With New clsDrawCandle(cVar)
                         chOpt.CandleCentreLine = ChartSettings.CandleCenterLine
                         If Not Registered Then
                             .Draw(G, chBorders, chOpt, PriceData.Open, PriceData.High, PriceData.Low, PriceData.Close)
@@ -1389,7 +1389,7 @@ L0:
 
                     End With
                 Case eChartTypes.HLCType
-                    With New Draw.clsDrawOHLCChart(cVar)
+                    With New clsDrawOHLCChart(cVar)
                         If ChartSettings.ThickPriceBars Then
                             chOpt.LineThickness = 2
                         Else
@@ -1403,30 +1403,30 @@ L0:
 
                     End With
                 Case eChartTypes.LineType
-                    With New Draw.clsDrawLineChart(cVar)
+                    With New clsDrawLineChart(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
 
                     End With
                 Case eChartTypes.MOMType
-                    With New Draw.clsDrawMomentum(cVar)
+                    With New clsDrawMomentum(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Momentum")
 
                     End With
                 Case eChartTypes.MACDType
-                    With New Draw.clsDrawMACD(cVar)
+                    With New clsDrawMACD(cVar)
                         .DrawNormal(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "MACD")
 
                     End With
                 Case eChartTypes.ZCMACDType
-                    With New Draw.clsDrawMACD(cVar)
+                    With New clsDrawMACD(cVar)
                         .DrawZeroCentred(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Zero-Centre MACD")
 
                     End With
                 Case eChartTypes.OHLCType
-                    With New Draw.clsDrawOHLCChart(cVar)
+                    With New clsDrawOHLCChart(cVar)
                         If ChartSettings.ThickPriceBars Then
                             chOpt.LineThickness = 2
                         Else
@@ -1438,7 +1438,7 @@ L0:
 
                     End With
                 Case eChartTypes.OHLCTypeOld ' ' DEBUGGING
-                    With New Draw.clsDrawOHLCChart(cVar)
+                    With New clsDrawOHLCChart(cVar)
                         If ChartSettings.ThickPriceBars Then
                             chOpt.LineThickness = 2
                         Else
@@ -1452,7 +1452,7 @@ L0:
                     End With
                 Case eChartTypes.RSIType
                     Dim UseCalculatedRSI As Boolean = cSettings.sGet("UseCalculatedRSI", True)
-                    With New Draw.clsDrawRSI(cVar)
+                    With New clsDrawRSI(cVar)
                         .Draw(G, chBorders, chOpt, PriceData, PriceData.RSI, PriceData.MARSI, RSIPeriod, MARSIPeriod)
                         If UseCalculatedRSI Then
                             cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Calculated RSI")
@@ -1465,7 +1465,7 @@ L0:
                     Dim UDI0 As clsUDI
                     Try
                         UDI0 = UDIDB.Item(ChartSettings.UDIID)
-                        With New Draw.clsDrawUDI(cVar)
+                        With New clsDrawUDI(cVar)
                             .DrawUdiChart(G, chBorders, chOpt, UDI0, PriceData)
                             cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, UDI0.ID & " " & UDI0.Name)
 
@@ -1475,91 +1475,91 @@ L0:
                     End Try
 
                 Case eChartTypes.VolType
-                    With New Draw.clsDrawVolume(cVar)
+                    With New clsDrawVolume(cVar)
                         .Draw(G, chBorders, chOpt, PriceData, True)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Volume")
 
                     End With
                 Case eChartTypes.ADType
-                    With New Draw.clsDrawAD(cVar)
+                    With New clsDrawAD(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Accumulation/Distribution Index")
 
                     End With
                 Case eChartTypes.AroonType
-                    With New Draw.clsDrawAroon(cVar)
+                    With New clsDrawAroon(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Aroon")
 
                     End With
                 Case eChartTypes.AroonOscType
-                    With New Draw.clsDrawAroonOsc(cVar)
+                    With New clsDrawAroonOsc(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Aroon Oscillator")
 
                     End With
                 Case eChartTypes.ATRType
-                    With New Draw.clsDrawATR(cVar)
+                    With New clsDrawATR(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Average True Range")
 
                     End With
                 Case eChartTypes.BullBearType
-                    With New Draw.clsDrawBullBear(cVar)
+                    With New clsDrawBullBear(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Elder's Bull/Bear")
 
                     End With
                 Case eChartTypes.CandleShadowType
-                    With New Draw.clsDrawCandleShadow(cVar)
+                    With New clsDrawCandleShadow(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Candlestick Shadows")
 
                     End With
                 Case eChartTypes.CMFOType
-                    With New Draw.clsDrawCMFO(cVar)
+                    With New clsDrawCMFO(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Chaikin Money Flow")
 
                     End With
                 Case eChartTypes.CHOType
-                    With New Draw.clsDrawCHO(cVar)
+                    With New clsDrawCHO(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Chaikin Oscillator")
 
                     End With
                 Case eChartTypes.CCIType
-                    With New Draw.clsDrawCCI(cVar)
+                    With New clsDrawCCI(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Commodity Channel Index")
 
                     End With
                 Case eChartTypes.COPPOCKTYPE
-                    With New Draw.clsDrawCoppock(cVar)
+                    With New clsDrawCoppock(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Coppock Guide")
 
                     End With
                 Case eChartTypes.DMIType
-                    With New Draw.clsDrawDMI(cVar)
+                    With New clsDrawDMI(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Wilder's DMI (ADX)")
 
                     End With
                 Case eChartTypes.DTType
-                    With New Draw.clsDrawDT(cVar)
+                    With New clsDrawDT(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "DT Oscillator")
 
                     End With
                 Case eChartTypes.FIType
-                    With New Draw.clsDrawForceIndex(cVar)
+                    With New clsDrawForceIndex(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Elder's Force Index")
 
                     End With
                 Case eChartTypes.GANNType
-                    With New Draw.clsDrawGannChart(cVar)
+                    With New clsDrawGannChart(cVar)
                         chOpt.NoTextLabels = False
                         chOpt.DateAxis = False
                         .Draw(G, chBorders, chOpt, PriceData)
@@ -1567,7 +1567,7 @@ L0:
 
                     End With
                 Case eChartTypes.GANNNoTextType
-                    With New Draw.clsDrawGannChart(cVar)
+                    With New clsDrawGannChart(cVar)
                         chOpt.NoTextLabels = True
                         chOpt.DateAxis = False
                         .Draw(G, chBorders, chOpt, PriceData)
@@ -1576,7 +1576,7 @@ L0:
 
                     End With
                 Case eChartTypes.HeikinAshiType
-                    With New Draw.clsDrawCandle(cVar)
+                    With New clsDrawCandle(cVar)
                         chOpt.BWCandles = ChartSettings.BWCandles
                         chOpt.CandleCentreLine = ChartSettings.CandleCenterLine
                         .Draw(G, chBorders, chOpt, PriceData.HA_Open, PriceData.HA_High, PriceData.HA_Low, _
@@ -1584,55 +1584,55 @@ L0:
 
                     End With
                 Case eChartTypes.LogLineType
-                    With New Draw.clsDrawLinePlot(cVar)
+                    With New clsDrawLinePlot(cVar)
                         .Draw(G, chBorders, chOpt, PriceData.Close())
 
                     End With
                 Case eChartTypes.MFIType
-                    With New Draw.clsDrawMFI(cVar)
+                    With New clsDrawMFI(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Money Flow Index")
 
                     End With
                 Case eChartTypes.MMATYPE
-                    With New Draw.clsDrawMMA(cVar)
+                    With New clsDrawMMA(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Guppy MMA")
 
                     End With
                 Case eChartTypes.MOM3WayType
-                    With New Draw.clsDrawMomentum(cVar)
+                    With New clsDrawMomentum(cVar)
                         .Draw3WayChart(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "3-way Momentum")
 
                     End With
                 Case eChartTypes.OBVType
-                    With New Draw.clsDrawOBV(cVar)
+                    With New clsDrawOBV(cVar)
                         .Draw(G, chBorders, chOpt, PriceData, False)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "On-Balance Volume")
 
                     End With
                 Case eChartTypes.PercentRType
-                    With New Draw.clsDrawPercentR(cVar)
+                    With New clsDrawPercentR(cVar)
                         .DrawNormal(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Williams Percent-R")
 
                     End With
                 Case eChartTypes.PercentRRevType
-                    With New Draw.clsDrawPercentR(cVar)
+                    With New clsDrawPercentR(cVar)
                         .DrawReversed(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Reverse Percent-R")
 
                     End With
                 Case eChartTypes.PFType
-                    With New Draw.clsDrawPF(cVar)
+                    With New clsDrawPF(cVar)
                         PriceData.SetReversalBoxes(ChartSettings.PFReversalBoxes)
                         .DrawChart(G, chBorders, chOpt, PriceData.PointAndFigure)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "P&F")
 
                     End With
                 Case eChartTypes.RedVsGreenType
-                    With New Draw.clsDrawLinePlot(cVar)
+                    With New clsDrawLinePlot(cVar)
                         chOpt.DistinguishPosNeg = True
                         chOpt.UpColour = GreenInk
                         chOpt.DownColour = RedInk
@@ -1642,32 +1642,32 @@ L0:
 
                     End With
                 Case eChartTypes.RSIVOLTYPE
-                    With New Draw.clsDrawRSI(cVar)
+                    With New clsDrawRSI(cVar)
                         .Draw(G, chBorders, chOpt, PriceData, PriceData.Rvol, PriceData.RvolMA, RSIVolPeriod, _
                             MARSIVolPeriod)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "RSI of Volume")
 
                     End With
                 Case eChartTypes.STOType
-                    With New Draw.clsDrawSTOFast(cVar)
+                    With New clsDrawSTOFast(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Stochastics")
 
                     End With
                 Case eChartTypes.SlowSTOType
-                    With New Draw.clsDrawSTOSlow(cVar)
+                    With New clsDrawSTOSlow(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Slow Stochastics")
 
                     End With
                 Case eChartTypes.VolatilityType
-                    With New Draw.clsDrawVolatility(cVar)
+                    With New clsDrawVolatility(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
                         cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, "Volatility")
 
                     End With
                 Case eChartTypes.SimpleLineType
-                    With New Draw.clsDrawLineChart(cVar)
+                    With New clsDrawLineChart(cVar)
                         .Draw(G, chBorders, chOpt, PriceData)
 
 
@@ -1675,7 +1675,7 @@ L0:
             End Select
             G.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
             If ChartSettings.ShowTrendlines Then
-                With New Draw.clsDrawTrendlines(cVar)
+                With New clsDrawTrendlines(cVar)
                     ' Trendlines come from the company of PriceData.Ticker, not from the chart's
                     ' CurrentTicker.
                     .DrawAll(G, chBorders, chOpt, ChartType, cCo.CompanyByCode(PriceData.Ticker), PriceData)
@@ -1685,14 +1685,14 @@ L0:
 
             ' ' Don't draw overlays for volume etc charts
             If PriceDetails Then
-                With New Draw.clsDrawOverlays(cVar)
+                With New clsDrawOverlays(cVar)
                     .DrawOverlays(G, chBorders, CurrentOverlays, chOpt, PriceData)
 
                 End With
             End If
             If PriceDetails Then
                 If Registered Then
-                    With New Draw.clsDrawTargetLines(cVar)
+                    With New clsDrawTargetLines(cVar)
                         .Draw(G, ChartSettings, chBorders, chOpt, CurrentOverlays, PriceData)
 
                     End With

@@ -373,8 +373,8 @@ ErrorHandler:
                 For intcount = 1 To cCo.TranCount
                     cTran = cCo(intcount)
                     If cTran.TranDate <= OnOrBefore Then
-                        If cTran.TranType = LibLorbeto.clsTran.eTranTypes.eBuy _
-                        Or cTran.TranType = LibLorbeto.clsTran.eTranTypes.eSell Then
+                        If cTran.TranType = eTranTypes.eBuy _
+                        Or cTran.TranType = eTranTypes.eSell Then
                             cTran.Qty = cTran.Qty / PreQty * AfterQty
                             cTran.Ea = cTran.Ea * PreQty / AfterQty
                         End If

@@ -158,7 +158,7 @@ Public Class clsDrawPF
             If Month <> PrevMonth Then
                 Call DrawMonthLetterInstead(X, Y, cCol.DateOfTrade)
             Else
-                LocalG.DrawEllipse(New Pen(PFDownColour), X + ColWidth * 0.05, Y + RowHeight * 0.05, ColWidth * 0.9, RowHeight * 0.9)
+                LocalG.DrawEllipse(New Pen(PFDownColour), CInt(X + ColWidth * 0.05), CInt(Y + RowHeight * 0.05), CInt(ColWidth * 0.9), CInt(RowHeight * 0.9))
 
             End If
             Y += RowHeight

@@ -40,7 +40,7 @@ Public Class clsDrawPriceDetails
             End If
 
             Dim curCompany As clsCompany
-            curCompany = cCo.get_CompanyByCode(PriceData.Ticker)
+            curCompany = cCo.CompanyByCode(PriceData.Ticker)
 
             Dim sDetail As String
 

@@ -2540,7 +2540,7 @@ ErrorRead:
                 End If
 
             Case "NOW"
-                Return DateSerial(Year(Now), Month(Now), Day(Now))
+                Return DateSerial(Year(Now), Month(Now), DateAndTime.Day(Now))
 
             Case "LATESTDATE"
                 Return PriceData.DateOfTrade(PriceData.CurrentRecord)

@@ -489,7 +489,7 @@ Public MustInherit Class clsPriceDB
             retval.Append(cXml.EncloseInt(cPrice.VolDiv, "<DV>", "</DV>"))
         End If
         ' Intraday prices keep their time and an <I> tag. Daily prices are stored by date only.
-        If cPrice.Intraday() Then
+        If cPrice.Intraday Then
             retval.Append(cXml.EncloseDate(cPrice.DateOfTrade, "<D>", "</D>"))
             retval.Append(cXml.EncloseBool(cPrice.Intraday, "<I>", "</I>"))
         Else
@@ -641,7 +641,7 @@ Public MustInherit Class clsPriceDB
         If LoadPriceFile(Ticker, True) Then
             For Each cP As clsPrice In listP.Values
                 Try
-                    If cP.Close = 0 Or cP.Open = 0 Or cP.High() = 0 Or cP.Low() = 0 Then
+                    If cP.Close = 0 Or cP.Open = 0 Or cP.High = 0 Or cP.Low = 0 Then
                         MarkDeleted(cP.Key)
                         ZeroFound = True
                     End If

@@ -429,7 +429,7 @@ Partial Public Class frmChart
 
             ' A separate chart is built for printing so the on-screen chart keeps its size. It
             ' takes the current chart's settings and the same price data.
-            Dim ch As New clsChart(-1, PriceData)
+            Dim ch As New clsChart(-1, picStatus, PriceData)
             Dim ChSettings As clsChartSettings = cCh.ChartSettings
             Dim Borders As New clsChartBorders
 

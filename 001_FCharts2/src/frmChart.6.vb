@@ -534,7 +534,7 @@ L0:     cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod)
             ' whatever space the bottom-docked controls leave.
             For counter = 0 To MaxCharts() - 1
 
-                cCh = cCharts.Item(counter)
+                cCh = cCharts(counter)
 
                 ' Charts beyond ChartCount are only hidden, not removed, so they can be shown
                 ' again when the count rises.

@@ -153,7 +153,7 @@ Partial Public Class frmChart
 
     Private Sub mnuFlipChart_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFlipChart.Click
         If FCVar.Registered Then
-            DoFlipChart()
+            DoFlipChart(ActiveChart)
         End If
     End Sub
     ''' <summary>
@@ -336,7 +336,7 @@ L0:
 
     Private Sub mnuMainPlain_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuMainPlain.Click
         Try
-            cCh.ChartSettings.Overlays.ClearAllOverlays()
+            cCh.ChartSettings.Overlays.ClearAllOverlays(False)
             cCh.Redraw()
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)

@@ -49,7 +49,7 @@ Public Class frmDiagnose
 			cLog.AddAction("Starting scan of " & DirectoryString)
 		Else
 			DirectoryString = cmbDrive.Text
-			DirectoryString = Left(DirectoryString, InStr(DirectoryString, " ") - 1)
+			DirectoryString = Strings.Left(DirectoryString, InStr(DirectoryString, " ") - 1)
 			DirectoryString = DirectoryString & cSubs.SepChar()
 			cLog.AddAction("Starting scan of entire drive " & DirectoryString)
 		End If

@@ -155,9 +155,9 @@ ErrorHandler:
             ' at 06:30 tomorrow.
             Me.AutoDownloadStartTime = TimeSerial(Val(CStr(Val(txtHourOffset(Index).Text))), Val(txtMinOffset(Index).Text), 0)
             If AutoDownloadStartTime < TimeSerial(Hour(Now), Minute(Now), Second(Now)) Then
-                Me.AutoDownloadStartTime = DateTime.FromOADate(AutoDownloadStartTime.ToOADate + DateSerial(Year(Now), Month(Now), Day(Now) + 1).ToOADate)
+                Me.AutoDownloadStartTime = DateTime.FromOADate(AutoDownloadStartTime.ToOADate + DateSerial(Year(Now), Month(Now), DateAndTime.Day(Now) + 1).ToOADate)
             Else
-                Me.AutoDownloadStartTime = DateTime.FromOADate(AutoDownloadStartTime.ToOADate + DateSerial(Year(Now), Month(Now), Day(Now)).ToOADate)
+                Me.AutoDownloadStartTime = DateTime.FromOADate(AutoDownloadStartTime.ToOADate + DateSerial(Year(Now), Month(Now), DateAndTime.Day(Now)).ToOADate)
             End If
             Me.AutoDownloadIndex = Index
             DownloadTimer.Interval = 500

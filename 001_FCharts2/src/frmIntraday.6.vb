@@ -323,8 +323,8 @@ L1:
         ' The stored value is already half a second ahead, so updates come about once a second.
         ' Setting it at Timer 10.0 stores 10.5, and the next update waits until Timer reaches
         ' 11.0.
-        If Timer < m_LastFiftyth + 0.5 Then Exit Sub
-        m_LastFiftyth = Timer + 0.5
+        If DateAndTime.Timer < m_LastFiftyth + 0.5 Then Exit Sub
+        m_LastFiftyth = DateAndTime.Timer + 0.5
         tssStatus.Text = ProgressString
         cDelay.DoEvents()
         Exit Sub
@@ -335,8 +335,8 @@ L0:
     Private Sub DisplayStatus(ByVal StringToShow As String)
         ' This uses the same throttle with half the interval, so the status changes at most about
         ' every half second.
-        If Timer < m_lastDisplay + 0.25 Then Exit Sub
-        m_lastDisplay = Timer + 0.25
+        If DateAndTime.Timer < m_lastDisplay + 0.25 Then Exit Sub
+        m_lastDisplay = DateAndTime.Timer + 0.25
         tssStatus.Text = StringToShow
         cDelay.DoEvents()
     End Sub

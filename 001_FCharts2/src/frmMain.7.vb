@@ -332,11 +332,9 @@ Bye:
         If ImportFC1Prices(False) Then
         End If
 
-        If ImportFC1UDIs(False) Then
-        End If
+        ImportFC1UDIs(False)
 
-        If ImportFC1Formulae(False) Then
-        End If
+        ImportFC1Formulae(False)
 
         UpdateDropdowns()
 

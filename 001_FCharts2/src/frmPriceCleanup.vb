@@ -785,7 +785,7 @@ L0:
                         TL.DeleteFromList(CStr(o))
                     ElseIf Val(o) <> 0 Then
                         If Len(o) > 4 Then
-                            If Val(Left(CStr(o), 4)) > 1000 Then
+                            If Val(Strings.Left(CStr(o), 4)) > 1000 Then
                                 TL.DeleteFromList(CStr(o))
                             End If
                         Else

@@ -379,7 +379,7 @@ ErrHandler:
         ' The elapsed time is shown only for a scan that ran to the end. CancelScan is then reset
         ' so the next scan starts uncancelled.
         If CancelScan = False Then
-            Me.Text = "Scan completed in " & Math.Round(Timer - TimerStart, 2) & " seconds"
+            Me.Text = "Scan completed in " & Math.Round(DateAndTime.Timer - TimerStart, 2) & " seconds"
         End If
 
         CancelScan = False
