@@ -1329,7 +1329,7 @@ L0:
             chOpt.ResetHiLo()
             chOpt.SetFirstLast(PriceData.FirstRecordInSpan, PriceData.LastRecordInSpan)
 
-            chOpt.GridLines = CurrentOverlays.IsActive(eOverlays.Gridlines)
+            chOpt.GridLines = CurrentOverlays.IsActive(eOverlays.GRIDLINESOVERLAY)
             ' DateAxis, PriceAxis and GridLines are re-read from the overlays on every call, so a
             ' chart type that switches DateAxis off affects only this drawing.
             chOpt.DateAxis = CurrentOverlays.IsActive(eOverlays.Dateaxis)
@@ -1353,7 +1353,7 @@ L0:
             G.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
             G.Clear(BackgroundColour)
             cVar.Recalc(chBorders, chOpt, G)
-            If CurrentOverlays.IsActive(eOverlays.Volumeunderlay) Or CurrentOverlays.IsActive(eOverlays.VUAndYearLo) Then
+            If CurrentOverlays.IsActive(eOverlays.VOLUMEOVERLAY) Then
                 Dim cDrawUnderlay As New clsDrawVolumeUnderlay(cVar)
                 cDrawUnderlay.DrawVolumeUnderlay(G, chBorders, CurrentOverlays, PriceData)
             End If

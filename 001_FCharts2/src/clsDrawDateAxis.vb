@@ -36,7 +36,7 @@ Public Class clsDrawDateAxis
 
         Select Case PriceData.Frequency
             Case eFrequency.pDAY
-                If PriceData.Span <= eSpan.p6MONTH Then
+                If PriceData.Span <= eSpan.SixMonths Then
                     DateFormat = "dd-MMM-yy"
                 Else
                     DateFormat = "MMM-yy"
@@ -75,7 +75,7 @@ Public Class clsDrawDateAxis
                 ' Intraday or spans of six months or less pass every record to DrawDate, which
                 ' filters further. Longer spans pass only the first record of each month.
                 ' PrevMonth/PrevYear start at 0, so the first record always qualifies.
-                If PriceData.Intraday Or PriceData.Span <= eSpan.p6MONTH Then
+                If PriceData.Intraday Or PriceData.Span <= eSpan.SixMonths Then
                     DrawDate(G, chBorders, PriceData.Frequency, PriceData.Span, DateOfTrade, ShowGrid)
                     PrevMonth = DateOfTrade.Month
                     PrevYear = DateOfTrade.Year
@@ -123,7 +123,7 @@ Public Class clsDrawDateAxis
                 Select Case Frequency
                     Case eFrequency.pDAY
                         'Daily charts 6 months and below show days of the week
-                        If Span <= eSpan.p6MONTH Then
+                        If Span <= eSpan.SixMonths Then
                             ' Short daily spans label only Fridays. Longer spans label Sunday
                             ' to Thursday only, so a month whose first trade is on Friday or
                             ' Saturday gets no label.

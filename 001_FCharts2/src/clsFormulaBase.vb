@@ -57,7 +57,7 @@ Public Class clsFormulaBase
 		' The field is a String, so assigning 0 stores "0". A cleared ID reads "0", not empty.
 		mvarID = 0
 		mvarText = ""
-		eType = eFormulaTypes.TypeUnknown
+		eType = 0
 	End Sub
 
 	''' <summary>

@@ -435,7 +435,7 @@ Partial Public Class frmChart
 
             ' When the borders can't be fitted to the page, nothing is printed and HasMorePages
             ' keeps its default of False.
-            If Not Borders.Recalc(ChSettings.Overlays.IsActive(eOverlays.TRANSOVERLAY), ChSettings.Overlays.IsActive(eOverlays.WATERMARK), CType(PageHeight, Integer), CType(PageWidth, Integer)) Then
+            If Not Borders.Recalc(ChSettings.Overlays.IsActive(eOverlays.TRANSOVERLAY), ChSettings.Overlays.IsActive(eOverlays.PRICEAXIS), CType(PageHeight, Integer), CType(PageWidth, Integer)) Then
                 MsgBox("Unable to draw chart for printing")
                 Exit Sub
             End If

@@ -18,7 +18,7 @@ Partial Public Class frmChart
 
         cCharts(0).Toggle(eOverlays.INDICATOR12OVERLAY)
         '  We need to recalc the formulae
-        If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.FORMULAOVERLAY) Then
+        If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.INDICATOR12OVERLAY) Then
             PriceData.ForceRefresh()
         End If
 
@@ -35,8 +35,8 @@ Partial Public Class frmChart
         ' When not registered, the click silently does nothing.
         If FCVar.Registered Then
             cCharts(0).Toggle(eOverlays.INDICATOR34OVERLAY)
-            ' A forced refresh happens only when the UDI3 overlay is active.
-            If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.UDI3OVERLAY) Then
+            ' A forced refresh happens only when the (3) and (4) indicators overlay is now active.
+            If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.INDICATOR34OVERLAY) Then
                 PriceData.ForceRefresh()
             End If
             cCharts(0).Redraw()

@@ -131,10 +131,10 @@ Partial Public Class frmChart
     Private Sub mnuRSIOverlay_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuRSIOverlay.Click
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlayTypes.RSIOverlay) Then
-                    .DeactivateOverlay(eOverlayTypes.RSIOverlay)
+                If .IsActive(eOverlays.RSIOVERLAY) Then
+                    .DeactivateOverlay(eOverlays.RSIOVERLAY)
                 Else
-                    .ActivateOverlay(eOverlayTypes.RSIOverlay, False)
+                    .ActivateOverlay(eOverlays.RSIOVERLAY, False)
                 End If
                 cCh.Redraw("")
             End With
@@ -235,10 +235,10 @@ Partial Public Class frmChart
 
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlayTypes.OBVOverlay) Then
-                    .DeactivateOverlay(eOverlayTypes.OBVOverlay)
+                If .IsActive(eOverlays.OBVOVERLAY) Then
+                    .DeactivateOverlay(eOverlays.OBVOVERLAY)
                 Else
-                    .ActivateOverlay(eOverlayTypes.OBVOverlay, False)
+                    .ActivateOverlay(eOverlays.OBVOVERLAY, False)
                 End If
                 cCh.Redraw("")
             End With
@@ -252,10 +252,10 @@ Partial Public Class frmChart
 
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlayTypes.LSQROverlay) Then
-                    .DeactivateOverlay(eOverlayTypes.LSQROverlay)
+                If .IsActive(eOverlays.LSQROVERLAY) Then
+                    .DeactivateOverlay(eOverlays.LSQROVERLAY)
                 Else
-                    .ActivateOverlay(eOverlayTypes.LSQROverlay, False)
+                    .ActivateOverlay(eOverlays.LSQROVERLAY, False)
                 End If
                 cCh.Redraw("")
             End With
@@ -268,10 +268,10 @@ Partial Public Class frmChart
     Private Sub mnuSwingChart_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSwingChart.Click
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlayTypes.SwingChartOverlay) Then
-                    .DeactivateOverlay(eOverlayTypes.SwingChartOverlay)
+                If .IsActive(eOverlays.SWINGOVERLAY) Then
+                    .DeactivateOverlay(eOverlays.SWINGOVERLAY)
                 Else
-                    .ActivateOverlay(eOverlayTypes.SwingChartOverlay, False)
+                    .ActivateOverlay(eOverlays.SWINGOVERLAY, False)
                 End If
                 cCh.Redraw("")
             End With
@@ -284,13 +284,13 @@ Partial Public Class frmChart
 
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlayTypes.OBVWithMAOverlay) Then
-                    .DeactivateOverlay(eOverlayTypes.OBVWithMAOverlay)
+                If .IsActive(eOverlays.OBVWITHMA) Then
+                    .DeactivateOverlay(eOverlays.OBVWITHMA)
                 Else
                     ' Turning on OBV with MA also turns on plain OBV. Turning it off removes only
                     ' the MA overlay and leaves plain OBV showing.
-                    .ActivateOverlay(eOverlayTypes.OBVOverlay, False)
-                    .ActivateOverlay(eOverlayTypes.OBVWithMAOverlay, True)
+                    .ActivateOverlay(eOverlays.OBVOVERLAY, False)
+                    .ActivateOverlay(eOverlays.OBVWITHMA, True)
                 End If
                 cCh.Redraw("")
             End With
@@ -304,10 +304,10 @@ Partial Public Class frmChart
 
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlayTypes.ParabolicSAROverlay) Then
-                    .DeactivateOverlay(eOverlayTypes.ParabolicSAROverlay)
+                If .IsActive(eOverlays.SAROVERLAY) Then
+                    .DeactivateOverlay(eOverlays.SAROVERLAY)
                 Else
-                    .ActivateOverlay(eOverlayTypes.ParabolicSAROverlay, False)
+                    .ActivateOverlay(eOverlays.SAROVERLAY, False)
                 End If
                 cCh.Redraw("")
             End With
@@ -328,11 +328,11 @@ Partial Public Class frmChart
                 ' length.
                 Select Case MenuIndex
                     Case 1
-                        Ov = eOverlayTypes.TradingBandsOverlay50
+                        Ov = eOverlays.BAND1OVERLAY
                     Case 2
-                        Ov = eOverlayTypes.TradingBandsOverlay21
+                        Ov = eOverlays.BAND2OVERLAY
                     Case 3
-                        Ov = eOverlayTypes.TradingBandsOverlay200
+                        Ov = eOverlays.BAND3OVERLAY
                 End Select
 
                 If .IsActive(Ov) Then
@@ -404,10 +404,10 @@ Partial Public Class frmChart
 
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlayTypes.BollingerOverlay) Then
-                    .DeactivateOverlay(eOverlayTypes.BollingerOverlay)
+                If .IsActive(eOverlays.BOLLOVERLAY) Then
+                    .DeactivateOverlay(eOverlays.BOLLOVERLAY)
                 Else
-                    .ActivateOverlay(eOverlayTypes.BollingerOverlay, False)
+                    .ActivateOverlay(eOverlays.BOLLOVERLAY, False)
                 End If
             End With
             cCh.Redraw("")
@@ -432,10 +432,10 @@ Partial Public Class frmChart
     Private Sub mnuMainHilo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuMainHilo.Click
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlayTypes.HiLoOverlay) Then
-                    .DeactivateOverlay(eOverlayTypes.HiLoOverlay)
+                If .IsActive(eOverlays.HILOOVERLAY) Then
+                    .DeactivateOverlay(eOverlays.HILOOVERLAY)
                 Else
-                    .ActivateOverlay(eOverlayTypes.HiLoOverlay, False)
+                    .ActivateOverlay(eOverlays.HILOOVERLAY, False)
                 End If
             End With
             cCh.Redraw("")
@@ -462,13 +462,13 @@ Partial Public Class frmChart
                     End If
                 End If
                 If Sector <> "" Then
-                    If .IsActive(eOverlayTypes.SecondStockOverlay) Then
-                        .DeactivateOverlay(eOverlayTypes.SecondStockOverlay)
+                    If .IsActive(eOverlays.SECTOROVERLAY) Then
+                        .DeactivateOverlay(eOverlays.SECTOROVERLAY)
                     Else
                         ' The sector comparison and the second-stock comparison share the chart,
                         ' so switching one on first switches the other off.
-                        .DeactivateOverlay(eOverlayTypes.SecondStockOverlay2)
-                        .ActivateOverlay(eOverlayTypes.SecondStockOverlay, False)
+                        .DeactivateOverlay(eOverlays.SECONDSTOCKOVERLAY)
+                        .ActivateOverlay(eOverlays.SECTOROVERLAY, False)
                     End If
                     cCh.Redraw("")
                 End If
@@ -485,15 +485,15 @@ Partial Public Class frmChart
         If Registered Then
             Try
                 With cCh.ChartSettings.Overlays
-                    If .IsActive(eOverlayTypes.SecondStockOverlay2) Then
-                        .DeactivateOverlay(eOverlayTypes.SecondStockOverlay2)
+                    If .IsActive(eOverlays.SECONDSTOCKOVERLAY) Then
+                        .DeactivateOverlay(eOverlays.SECONDSTOCKOVERLAY)
                     Else
                         InputValue = GetInput("Enter the second stock code", SecondStockCode, 40, True)
                         If InputValue <> "" Then
                             ' Both overlays change only when a code was entered. An empty answer
                             ' leaves them as they were, though the chart is still redrawn below.
-                            .DeactivateOverlay(eOverlayTypes.SecondStockOverlay)
-                            .ActivateOverlay(eOverlayTypes.SecondStockOverlay2, False)
+                            .DeactivateOverlay(eOverlays.SECTOROVERLAY)
+                            .ActivateOverlay(eOverlays.SECONDSTOCKOVERLAY, False)
                             ' The code is stored upper-cased whatever case was typed.
                             mvarLayout.SecondStockCode = InputValue.ToUpper
                         End If
@@ -549,10 +549,10 @@ Partial Public Class frmChart
 
         Try
             With cCh.ChartSettings.Overlays
-                If .IsActive(eOverlayTypes.MultipleMAOverlay) Then
-                    .DeactivateOverlay(eOverlayTypes.MultipleMAOverlay)
+                If .IsActive(eOverlays.MMAOVERLAY) Then
+                    .DeactivateOverlay(eOverlays.MMAOVERLAY)
                 Else
-                    .ActivateOverlay(eOverlayTypes.MultipleMAOverlay, False)
+                    .ActivateOverlay(eOverlays.MMAOVERLAY, False)
                 End If
             End With
             cCh.Redraw("")

@@ -525,15 +525,15 @@ oops:
                         SuppressComboEvents = False
                         If p.AbsoluteLastRecord > 0 Then
                             ' Sounds are checked per chart, so several charts with the
-                            ' TradeTrigger overlay can each play the same sound.
+                            ' (1) and (2) indicators overlay can each play the same sound.
                             For Each ch As clsChart In fc.cCharts
-                                If ch.ChartSettings.Overlays.IsActive(oeOverlayIDs.TradeTrigger) Then
+                                If ch.ChartSettings.Overlays.IsActive(eOverlays.INDICATOR12OVERLAY) Then
                                     ' Sound numbers: 1 long entry, 2 long exit, 3 short entry, 4
-                                    ' short exit. Short sounds need the ShowShortTrades overlay
+                                    ' short exit. Short sounds need the (3) and (4) overlay
                                     ' too.
                                     If p.LongEntry(p.AbsoluteLastRecord) Then MakeNoise(1)
                                     If p.LongExit(p.AbsoluteLastRecord) Then MakeNoise(2)
-                                    If ch.ChartSettings.Overlays.IsActive(oeOverlayIDs.ShowShortTrades) Then
+                                    If ch.ChartSettings.Overlays.IsActive(eOverlays.INDICATOR34OVERLAY) Then
                                         If p.ShortEntry(p.AbsoluteLastRecord) Then MakeNoise(3)
                                         If p.ShortExit(p.AbsoluteLastRecord) Then MakeNoise(4)
                                     End If

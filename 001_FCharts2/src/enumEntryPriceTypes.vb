@@ -1,0 +1,5 @@
+Public Enum enumEntryPriceTypes
+  Typical
+  Close
+  Other
+End Enum
