@@ -1029,6 +1029,52 @@ L0:
         End If
 
     End Sub
+    ''' <summary>
+    ''' Follows a left-button drag started in StartLineDraw: the zoom band, the loose end of a new
+    ''' line, a dragged end point or a whole dragged line. mPos2 keeps the last mouse position.
+    ''' </summary>
+    Private Sub LineDrawMoving(Button As MouseButtons, X As Integer, Y As Integer)
+        If Button <> MouseButtons.Left Then Exit Sub
+        Try
+            If ZoomDrawMode Then
+                PlotZoomRect(mPos1.X, mPos1.Y, X - mPos1.X)
+                Exit Sub
+            End If
+            If Not mvarLineDrawingEnabled Or mvarSelectedLine Is Nothing Then Exit Sub
+            With mvarSelectedLine
+                Select Case mMode
+                    Case eModes.MODE_NEWSEGMENT, eModes.MODE_DRAGENDPOINT
+                        Dim i As Integer = If(mMode = eModes.MODE_NEWSEGMENT, 1, m_MovingEndPoint - 1)
+                        .cX(i) = cConv.DateAtX(cVar, chBorders, PriceData, chOpt, X)
+                        .cY(i) = cConv.PriceAtY(cVar, chOpt, chBorders, Y)
+                    Case eModes.MODE_DRAGSEGMENT
+                        ' Each point moves on screen by the mouse's step since the last move.
+                        For i As Integer = 0 To .HighestPair
+                            Dim P As Point = .dP(i)
+                            .cX(i) = cConv.DateAtX(cVar, chBorders, PriceData, chOpt, P.X + X - mPos2.X)
+                            .cY(i) = cConv.PriceAtY(cVar, chOpt, chBorders, P.Y + Y - mPos2.Y)
+                        Next
+                    Case Else
+                        Exit Sub
+                End Select
+            End With
+            mPos2.X = X
+            mPos2.Y = Y
+            ' A new line is drawn over the snapshot taken at mouse-down; a saved line is redrawn
+            ' with the chart so its old position goes.
+            If mMode = eModes.MODE_NEWSEGMENT Then
+                Dim g As Graphics = Graphics.FromImage(PB.Image)
+                RestoreChart(g)
+                CTR.DrawTrendLine(g, chBorders, chOpt, mvarSelectedLine, PriceData)
+                g.Dispose()
+                PB.Refresh()
+            Else
+                Redraw()
+            End If
+        Catch ex As Exception
+            cLog.AddAction(ex, Reflection.MethodBase.GetCurrentMethod())
+        End Try
+    End Sub
     Private Sub EndLineDraw()
 
         ' Checked before the line-drawing flag, so a zoom drag started with drawing off still
@@ -1464,7 +1510,7 @@ L0:
                 Case eChartTypes.UDI
                     Dim UDI0 As clsUDI
                     Try
-                        UDI0 = UDIDB.Item(ChartSettings.UDIID)
+                        UDI0 = UDIDB(ChartSettings.UDIID)
                         With New clsDrawUDI(cVar)
                             .DrawUdiChart(G, chBorders, chOpt, UDI0, PriceData)
                             cDrawIndicatorDetails.DrawIndicatorDetails(picFloat, PriceData, chBorders, CurrentOverlays, chOpt, UDI0.ID & " " & UDI0.Name)

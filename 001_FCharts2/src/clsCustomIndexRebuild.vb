@@ -67,7 +67,7 @@ Public Class clsCustomIndexRebuild
                                 Else
                                     ' The member price is added onto the running total for that
                                     ' date and stored back.
-                                    pExisting = dbIndex.Price(cP.DateOfTrade)
+                                    pExisting = dbIndex(cP.DateOfTrade)
                                     cP.Open = cP.Open + pExisting.Open
                                     cP.High = cP.High + pExisting.High
                                     cP.Low = cP.Low + pExisting.Low

@@ -277,7 +277,7 @@ Public Class clsDrawStatus
                         ' followed by ": ", without the leading space the fixed labels carry, and
                         ' each value takes that indicator's line colour.
                         For Each UV As String In EDS.UDIKeys
-                            Dim UDIData As clsUDI = UDIDB.Data(UV)
+                            Dim UDIData As clsUDI = UDIDB(UV)
                             StatusText = UDIData.ID & ": "
                             PicPrintBold(picTickDetails, StatusText)
                             ' This is set after the bold label for the same reason as the SMA
@@ -447,7 +447,8 @@ Public Class clsDrawStatus
                             ' Nothing, reading C.Sector throws; the catch below logs it and
                             ' everything after this point is left undrawn.
                             Dim C As clsCompany = cCo.CompanyByCode(PriceData.Ticker)
-                            StatusText = "  [" & C.Sector & " Close:" & MyRound(PriceData.SectorHist(C.Sector).Close(RecNum)) & "]"
+                            PriceData.LoadSecondDB(C.Sector)
+                            StatusText = "  [" & C.Sector & " Close:" & MyRound(PriceData(C.Sector).Close(RecNum)) & "]"
                             PicPrint(picTickDetails, StatusText, modLinesColours.CompareToColour)
                             picTickDetails.ForeColor = BlackInk
                         End If

@@ -198,6 +198,22 @@ Partial Public Class clsDrawTrendlines
 
 
     ''' <summary>
+    ''' Fills the drawing points 0 through HighestPair from their chart date and value, the reverse
+    ''' of ConvertLineCoords, and clears NeedConv.
+    ''' </summary>
+    Private Sub ConvertCtoD(ByRef G As Graphics,
+                            ByVal chBorders As clsChartBorders,
+                            ByVal chOpt As clsChartOptions,
+                            ByRef CL As clsLine,
+                            ByVal Pricedata As clsPriceData)
+        For i As Integer = 0 To CL.HighestPair
+            CL(i) = cConv.ConvertDateToXCoord(Pricedata, CL.cX(i), cVar, chOpt, chBorders)
+            CL.DY(i) = cConv.ConvertPriceToYCoord(Pricedata, CL.cY(i), cVar, chOpt, chBorders)
+        Next i
+        CL.NeedConv = False
+    End Sub
+
+    ''' <summary>
     ''' Fills cX and cY for points 0 through HighestPair inclusive, using DateAtX and PriceAtY, so a
     ''' derived line has chart values before it is drawn.
     ''' </summary>

@@ -155,7 +155,7 @@ Friend Class clsImportQT
                     strLastPriceStock = strTicker
                 End If
                 strThisTask = "Loading existing price (if)"
-                ExistingPrice = DB.Price(Price.DateOfTrade)
+                ExistingPrice = DB(Price.DateOfTrade)
                 ' An existing bar keeps its Open, widens Low and High by the last price, and takes
                 ' the latest Close and Volume.
                 If ExistingPrice IsNot Nothing Then
@@ -216,7 +216,7 @@ Friend Class clsImportQT
                     ' under the next day.
                     datDate = Date.FromOADate(Fix(datDate.ToOADate))
 
-                    ExistingPrice = EODDB.Price(datDate)
+                    ExistingPrice = EODDB(datDate)
 
 
                     ' Unlike the intraday update, the end-of-day Open is overwritten with the

@@ -370,6 +370,7 @@ PROC_EXIT:
     Private Sub CalcMAVolMacros()
         Dim temp As Double
         Dim i As Integer
+        Dim mvarVolume() As Double = Volume
 
         On Error GoTo PROC_ERR
 

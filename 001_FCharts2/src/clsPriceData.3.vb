@@ -670,13 +670,13 @@ Partial Public Class clsPriceData
             ' dblMin starts at 0, so in this branch the result stays 0 unless some value in the
             ' window is negative.
             If WithZero Then
-                If dataitems.Item(lng).dValue < dblMin Then
-                    dblMin = dataitems.Item(lng).dValue
+                If dataitems(lng).dValue < dblMin Then
+                    dblMin = dataitems(lng).dValue
                 End If
             Else
-                dblMin = cMath.SetToMinExclZero(dblMin, dataitems.Item(lng).dValue)
+                dblMin = cMath.SetToMinExclZero(dblMin, dataitems(lng).dValue)
             End If
-            dblMax = cMath.SetToMax(dblMax, dataitems.Item(lng).dValue)
+            dblMax = cMath.SetToMax(dblMax, dataitems(lng).dValue)
         Next lng
 
         If Highest Then
@@ -789,7 +789,7 @@ SeekDateInHL_Error:
 
         For lng = 0 To mvarLastRec - 1
 
-            dataitems.Item(lng).dDate = cPrices.DateOfTrade(lng)
+            dataitems(lng).dDate = cPrices.DateOfTrade(lng)
 
             If blnExplicit Then
                 varValue = dblValues(lng)
@@ -802,7 +802,7 @@ SeekDateInHL_Error:
                 End If
             End If
 
-            dataitems.Item(lng).dValue = varValue
+            dataitems(lng).dValue = varValue
             varValue = CDbl(varValue)
 
         Next lng

@@ -293,7 +293,7 @@ Partial Public Class clsPriceData
         Else
             Dim temp As New clsPriceData, ret As Integer
 
-            ret = LoadNPrices(StockCode, PricesRequired(Span), Frequency, Span)
+            ret = temp.LoadNPrices(StockCode, PricesRequired(Span), Frequency, Span)
 
             colExtraDB.Add(temp, StockCode)
 

@@ -16,7 +16,7 @@ Public Class clsReindex
 
         If Ticker <> "" Then
             'Update a single stock
-            C = cCO.Item(Ticker)
+            C = cCO(Ticker)
 
             If C Is Nothing = False Then
                 RaiseEvent Progress("Reindexing " & C.Title, 0, 1)

@@ -668,7 +668,7 @@ Partial Public Class frmChart
     Public Sub SetToLastTickerUsed()
 
         ' Only the stored ticker and filter are restored. Nothing is drawn here.
-        mvarCurrentCodeHidden = cLayouts.Item(LayoutID).LastTickerViewed
+        mvarCurrentCodeHidden = cLayouts(LayoutID).LastTickerViewed
         WL.CreateFilter(WLP)
 
     End Sub

@@ -13,6 +13,7 @@ Partial Public Class frmIntraday
     Private WithEvents QTImport As clsImportQT
 
     Private n As Single
+    Private m_LastFiftyth, m_lastDisplay As Single
 
     Private Sub chkPad1MinCharts_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         On Error GoTo L0

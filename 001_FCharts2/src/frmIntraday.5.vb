@@ -53,7 +53,7 @@ Partial Public Class frmIntraday
                 'If this date is already in the database then update it
                 If objIntraDB.ContainsDate(objEodPrice.DateOfTrade) Then
                     Try
-                        objEodPriceExisting = objIntraDB.Item(objEodPrice.DateOfTrade)
+                        objEodPriceExisting = objIntraDB(objEodPrice.DateOfTrade)
                         'If this is a rubbish tick ignore it
                         If CloseP <> 0 Then
                             'If Low is 0 then Low will be ignored

@@ -20,6 +20,8 @@ Partial Public Class frmMain
     Private Splash As Form
 
     Private DelaySeconds As Integer
+    Private TimerCount As Integer
+    Private AutoPreviousOn, AutoNextOn, w, SuppressRedraw, PrinterSelected As Boolean
 
     Public ShutDown As Boolean
 

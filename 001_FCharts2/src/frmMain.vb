@@ -54,6 +54,7 @@ Partial Public Class frmMain
     Friend WithEvents lblStatus As System.Windows.Forms.Label
     Friend WithEvents cmdImportExport As System.Windows.Forms.Button
     Friend WithEvents cmdPortfolio As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents cmdEditCompany As System.Windows.Forms.Button
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents cmdShow As System.Windows.Forms.Button

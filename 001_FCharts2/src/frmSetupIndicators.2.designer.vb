@@ -10,6 +10,7 @@ Partial Class frmSetupIndicators
 	Friend WithEvents TabPageColours As System.Windows.Forms.TabPage
 	Friend WithEvents TabPageSE As System.Windows.Forms.TabPage
 	Friend WithEvents TabPageEMA As System.Windows.Forms.TabPage
+	Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents txtSMA2 As System.Windows.Forms.TextBox
     Public WithEvents txtSMA3 As System.Windows.Forms.TextBox
     Public WithEvents txtSMA1 As System.Windows.Forms.TextBox

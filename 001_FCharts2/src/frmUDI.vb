@@ -109,7 +109,7 @@ Public Class frmUDI
         pID = txtID.Text
         ' Save the UDI displayed to the database and refresh the display
         If UDIDB.Contains(pID) Then
-            cUDI = UDIDB.Item(pID)
+            cUDI = UDIDB(pID)
         Else
             cUDI = New clsUDI
             cUDI.ID = pID
@@ -164,7 +164,7 @@ Public Class frmUDI
                 Exit Sub
             End If
             fraUDI.Visible = True
-            cUDI = UDIDB.Item(ID)
+            cUDI = UDIDB(ID)
             CurrentUDIID = ID
             ' Display current UDI
             GroupBox1.Tag = ID
@@ -305,7 +305,7 @@ Public Class frmUDI
         ' Style, thickness and line colour are written straight to the stored record here rather
         ' than waiting for Save. They reach the file on the next UDIDB.Save, which includes
         ' closing the form.
-        Dim cUDI As clsUDI = UDIDB.Item(CurrentUDIID)
+        Dim cUDI As clsUDI = UDIDB(CurrentUDIID)
         LC.DefaultColour = DarkGreenInk
         LC.Colour = picLineColour.BackColor
         LC.LineStyle = cUDI.LineStyle

@@ -156,7 +156,7 @@ EraseCompanyAndPrices_Error:
         cEodDb = New clsEODDB
 
         If Ticker <> "" Then
-            cCo = FCVar.cCo.Item(Ticker)
+            cCo = FCVar.cCo(Ticker)
             If Not cCo Is Nothing Then
                 cPrice = cEodDb.LatestPrice(Ticker)
                 cCo.LastClose = cPrice.Close
