@@ -5,7 +5,7 @@ Imports LibLorbetoWin
 Imports LibLorbetoWin.Globals
 
 Public Class clsDetails
-    Private cFile As LibLorbetoWin.clsFile
+    Private cFile As LibLorbeto.SJFile.clsFile
 
     Private mvarUsername As String 'local copy
     Public ReadOnly Property Username() As String
@@ -79,7 +79,7 @@ Public Class clsDetails
 
     Public Sub New()
         Try
-            cFile = New LibLorbetoWin.clsFile
+            cFile = New LibLorbeto.SJFile.clsFile
             Dim cFindSettings As New clsFindSettingsFolder
             Dim REGOFolder As String
 
