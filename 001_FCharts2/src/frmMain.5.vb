@@ -12,7 +12,7 @@ Imports LibLorbeto.modSharedStr
 Imports LibLorbetoWin.App.App
 Imports LibLorbetoWin.Globals.modGlobals
 
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private RefreshTimerInterval As Integer
@@ -20,6 +20,8 @@ Partial Friend Class frmMain
     Private Splash As Form
 
     Private DelaySeconds As Integer
+    Private TimerCount As Integer
+    Private AutoPreviousOn, AutoNextOn, w, SuppressRedraw, PrinterSelected As Boolean
 
     Public ShutDown As Boolean
 
