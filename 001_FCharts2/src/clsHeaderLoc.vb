@@ -10,4 +10,9 @@ Friend Class clsHeaderLoc
   Public OICol As Integer = -1
   Public VolumeCol As Integer = -1
   Public DateCol As Integer = -1
+  Public TimeCol As Integer = -1
+  ''' <summary>
+  ''' The ticker given to every row of a file that has no ticker column (its file name).
+  ''' </summary>
+  Public Ticker As String = ""
 End Class

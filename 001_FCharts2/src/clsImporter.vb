@@ -1,17 +1,84 @@
 Imports LibLorbetoWin.Globals
 
 Public Class clsImporter
-    Public Event Progress(ByVal ProgressString As String)
+    Public Event Progress(ByVal ProgressString As String, ByVal CurrentCount As Integer, ByVal TotalCount As Integer)
 
     Private CurrentPath As String = FCVar.DATAPATH
+    ''' <summary>
+    ''' The field separator of the file being read: ";" when its header row has no comma.
+    ''' </summary>
+    Private Separator As String = ","
 
+    ''' <summary>
+    ''' Returns False if any file could not be imported. Each file's prices are stored before the
+    ''' next file is read.
+    ''' </summary>
     Public Function ImportMultiple(ByVal FilenamesWithPaths As Collection) As Boolean
+        Dim oSet As New clsImporterSettings
+        Dim AllData As New Collection
+        Dim iCnt As Integer
+        Dim RetVal As Boolean = True
 
+        ' The code lengths are the ones the downloaders and company imports use.
+        oSet.MinTickerLen = cSettings.sGet("MinCodeLen", 1)
+        oSet.MaxTickerLen = cSettings.sGet("MaxCodeLen", 40)
+        oSet.ReplaceExisting = cSettings.sGet("ReplaceExisting", True)
+        oSet.ForceReplaceEarlier = oSet.ReplaceExisting
+        oSet.ExistingTickersOnly = cSettings.sGet("DoNotAddNewCompanies", False)
+
+        For Each Filename As String In FilenamesWithPaths
+            iCnt = iCnt + 1
+            RaiseEvent Progress("Importing " & cFile.FileOnly(Filename), iCnt, FilenamesWithPaths.Count)
+            If ImportFile(Filename, AllData, oSet) Then
+                StorePrices(AllData, oSet)
+            Else
+                RetVal = False
+            End If
+            AllData.Clear()
+        Next
+
+        Return RetVal
     End Function
 
     Public Function ImportFromPath(ByVal ImportPath As String, ByVal ValidExt As String) As Boolean
+        Dim Files As New LibLorbeto.clsCollection(Of String)
+        Dim FilenamesWithPaths As New Collection
 
+        cFile.FillFiles(ImportPath, ValidExt, Files)
+        For Each Filename As String In Files
+            FilenamesWithPaths.Add(IO.Path.Combine(ImportPath, Filename))
+        Next
+
+        Return ImportMultiple(FilenamesWithPaths)
     End Function
+
+    ''' <summary>
+    ''' Appends each ticker's prices to its price file, adds companies for new tickers, and
+    ''' refreshes their last close.
+    ''' </summary>
+    Private Sub StorePrices(ByVal colData As Collection, ByVal oSet As clsImporterSettings)
+        Dim NewTickers As New clsTickers
+        Dim colPrices As Collection
+
+        For Each PriceDB As clsPriceDB In colData
+            colPrices = New Collection
+            For Each IDPrice As clsPrice In PriceDB
+                ' A price replaced by a later row of the same file is only marked deleted.
+                If Not IDPrice.Deleted Then colPrices.Add(IDPrice)
+            Next
+            PriceDB.AddPricesToDisk(colPrices, oSet.ForceReplaceEarlier)
+
+            If Not cCo.TickerExists(PriceDB.Ticker) And Not NewTickers.InList(PriceDB.Ticker) Then
+                NewTickers.AddToList(PriceDB.Ticker)
+            End If
+        Next
+
+        cCo.AddNewCompaniesFromcTickers(NewTickers)
+
+        For Each PriceDB As clsPriceDB In colData
+            If TypeOf PriceDB Is clsEODDB Then ReadLastPriceIntoCompany(PriceDB.Ticker)
+        Next
+    End Sub
 
     Public Function ImportFile(ByVal Filename As String, ByRef AllData As Collection, ByVal oSet As clsImporterSettings) As Boolean
         Dim u() As String
@@ -30,13 +97,20 @@ Public Class clsImporter
 
         u = Split(dSomeData, Chr(10))
 
+        ' The MetaStock converter writes ";" between fields where the comma is taken by numbers.
+        If InStr(u(0), ",") = 0 And InStr(u(0), ";") > 0 Then
+            Separator = ";"
+        Else
+            Separator = ","
+        End If
+
         ' At least two lines are needed. A single-line file imports nothing and returns False.
         If UBound(u) > 0 Then
             Dim Top_Row As String = u(0)
             ' Any first row containing "close" in any case is treated as a header.
             If LooksLikeHeader(Top_Row) Then
                 'We have been passed a header row.
-                ImportSuccess = ImportDataWithHeader(u, AllData, oSet)
+                ImportSuccess = ImportDataWithHeader(u, AllData, oSet, UCase(cFile.FileWithoutExt(cFile.FileOnly(Filename))))
             Else
                 'No header row. Assume default.
                 ImportSuccess = ImportDataWithoutHeader(u, AllData, oSet)
@@ -50,24 +124,27 @@ Public Class clsImporter
         Dim u() As String
         Dim HeadersMatched As Boolean = False
 
-        u = Split(TranslateColHeaders(FirstRow), ",")
+        u = Split(FirstRow, Separator)
 
         For iCnt = 0 To u.Length - 1
-            ' Each header field must match a whole tag, angle brackets included. Unrecognised
-            ' headers are ignored.
-            Select Case u(iCnt)
+            ' Each header field must match a whole tag once translated. Unrecognised headers are
+            ' ignored.
+            Select Case TranslateColHeaders(u(iCnt))
                 Case "<open>" : HL.OpenCol = iCnt
                 Case "<high>" : HL.HighCol = iCnt
                 Case "<close>" : HL.CloseCol = iCnt
                 Case "<low>" : HL.LowCol = iCnt
-                Case "<vol>" : HL.VolumeCol = iCnt
-                Case "<date>" : HL.DateCol = iCnt
+                Case "<vol>", "<volume>" : HL.VolumeCol = iCnt
+                Case "<date>", "<dtyyyymmdd>" : HL.DateCol = iCnt
+                Case "<time>" : HL.TimeCol = iCnt
+                Case "<oi>", "<open_int>" : HL.OICol = iCnt
                 Case "<ticker>" : HL.TickerCol = iCnt
             End Select
         Next
 
-        ' Ticker, date and close columns are required. The other columns are optional.
-        If (HL.TickerCol >= 0) And (HL.DateCol >= 0) And (HL.CloseCol >= 0) Then HeadersMatched = True
+        ' Date and close columns are required, and a ticker column unless the file name gives the
+        ' ticker. The other columns are optional.
+        If (HL.TickerCol >= 0 Or HL.Ticker <> "") And (HL.DateCol >= 0) And (HL.CloseCol >= 0) Then HeadersMatched = True
 
         Return HeadersMatched
     End Function
@@ -83,8 +160,12 @@ Public Class clsImporter
     Private Function TranslateColHeaders(ByVal HeaderRow As String) As String
         Dim RetVal As String
 
+        ' Headers are matched in lower case, with or without angle brackets, so "<CLOSE>" and
+        ' "Close" both become "<close>".
+        RetVal = LCase(Trim(HeaderRow))
+        If Left(RetVal, 1) <> "<" Then RetVal = "<" & RetVal & ">"
         ' This lets a "<First>" header be treated as "<open>".
-        RetVal = Replace(HeaderRow, "First", "open")
+        RetVal = Replace(RetVal, "first", "open")
 
         Return RetVal
     End Function
@@ -100,7 +181,7 @@ Public Class clsImporter
         Return RetVal
     End Function
 
-    Private Function ImportDataWithHeader(ByRef aData() As String, ByRef colData As Collection, ByVal oSet As clsImporterSettings) As Boolean
+    Private Function ImportDataWithHeader(ByRef aData() As String, ByRef colData As Collection, ByVal oSet As clsImporterSettings, ByVal FileTicker As String) As Boolean
         Dim IDPrice As clsPrice
 
 
@@ -119,6 +200,7 @@ Public Class clsImporter
 
         If iMax > 0 Then
             PriceData = aData(0)
+            HL.Ticker = FileTicker
             If LocateCols(PriceData, HL) = False Then
                 'No ticker or date or close
                 cLog.AddAction("Found a header row in the data file, but couldn't identify ticker, date and close.", System.Reflection.MethodBase.GetCurrentMethod())
@@ -128,7 +210,7 @@ Public Class clsImporter
                 For iCnt = 1 To iMax
                     PriceData = Trim(aData(iCnt))
                     If PriceData <> "" Then
-                        ' A non-numeric price field makes CDbl throw, which ends the whole import.
+                        ' A row with a field that is not a number gets no close, so it is dropped.
                         IDPrice = LineToPrice(PriceData, HL)
                         'Find out if it's intraday or EOD
                         blWriteAsIntraday = IDPrice.Intraday
@@ -141,7 +223,7 @@ Public Class clsImporter
                             If (IDPrice.Close > 0) And (sThisTicker <> "") Then
                                 'We check for end-of-ticker here
                                 If sThisTicker <> sOldTicker Then
-                                    RaiseEvent Progress("Processing ticker " & sThisTicker & ", line " & CStr(iCnt) & " of " & CStr(iMax))
+                                    RaiseEvent Progress("Processing ticker " & sThisTicker & ", line " & CStr(iCnt) & " of " & CStr(iMax), iCnt, iMax)
 
                                     If blWriteAsIntraday Then
                                         StoredTickerIDB = FetchOrCreatePriceData(colData, sThisTicker, True)
@@ -215,7 +297,7 @@ Public Class clsImporter
 
                             'We check for end-of-ticker here
                             If sThisTicker <> sOldTicker Then
-                                RaiseEvent Progress("Processing ticker " & sThisTicker & ", line " & CStr(iCnt) & " of " & CStr(iMax))
+                                RaiseEvent Progress("Processing ticker " & sThisTicker & ", line " & CStr(iCnt) & " of " & CStr(iMax), iCnt, iMax)
 
                                 If blWriteAsIntraday Then
                                     StoredTickerIDB = FetchOrCreatePriceData(colData, sThisTicker, True)
@@ -250,9 +332,13 @@ Public Class clsImporter
         Dim IDPrice As New clsPrice
         Dim aParts() As String
         Dim sDate As String
+        Dim sTime As String = ""
 
-        aParts = Split(ThisLine, ",")
+        aParts = Split(ThisLine, Separator)
+        If HL.TickerCol < 0 Then IDPrice.Ticker = HL.Ticker
 
+        ' A field that is not a number leaves the row with no close, so the row is dropped.
+        On Error GoTo BadRow
         ' Fields past the mapped columns are ignored. Missing trailing fields keep the clsPrice
         ' defaults. Because this is an ElseIf chain, only the first matching column role is
         ' applied to each field.
@@ -277,11 +363,24 @@ Public Class clsImporter
                 IDPrice.DateOfTrade = RFCToDate(sDate)
             ElseIf i = HL.VolumeCol Then
                 IDPrice.Volume = CDbl(aParts(i))
+            ElseIf i = HL.TimeCol Then
+                sTime = Trim(aParts(i))
             End If
         Next
 
+        ' A time of day ("09:30", or "0930") makes the row an intraday price.
+        If sTime <> "" Then
+            If InStr(sTime, ":") = 0 Then sTime = Format(Val(sTime), "00:00")
+            IDPrice.DateOfTrade = IDPrice.DateOfTrade.Add(TimeSpan.Parse(sTime))
+            IDPrice.Intraday = IDPrice.DateOfTrade.TimeOfDay.TotalMinutes > 0
+        End If
+
         aParts = Nothing
 
+        Return IDPrice
+BadRow:
+        cLog.AddAction("Skipped a row that could not be read: " & ThisLine)
+        IDPrice.Close = 0
         Return IDPrice
     End Function
 
@@ -292,6 +391,9 @@ Public Class clsImporter
         ' Make sure the ticker is in the acceptable length range.
         If cPrice.Ticker.Length < oSet.MinTickerLen Then RetVal = False
         If cPrice.Ticker.Length > oSet.MaxTickerLen Then RetVal = False
+        ' A date that could not be read is the zero date, which falls before NoOlderThan.
+        If cPrice.DateOfTrade < oSet.NoOlderThan Or cPrice.DateOfTrade > oSet.NoNewerThan Then RetVal = False
+        If oSet.ExistingTickersOnly AndAlso Not cCo.TickerExists(cPrice.Ticker) Then RetVal = False
 
         Return RetVal
     End Function
