@@ -50,19 +50,15 @@ Public Class clsImportPrices
     End Sub
 
     Public Sub BulkImportFromPath(ByVal Path As String, ByVal DeleteAfterImport As Boolean)
-        RaiseEvent Started()
-        Try
-            Importer.ImportFromPath(Path, PriceFiles)
-            If DeleteAfterImport Then
-                For Each Pattern As String In Split(PriceFiles, ";")
-                    cFile.EraseFile(IO.Path.Combine(Path, Pattern))
-                Next
-            End If
-            RaiseEvent Finished(False)
-        Catch ex As Exception
-            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
-            RaiseEvent Finished(True)
-        End Try
+        Dim Files As New clsCollection(Of String)
+        Dim FilesWithPaths As New clsCollection(Of String)
+
+        cFile.FillFiles(Path, PriceFiles, Files)
+        For Each Filename As String In Files
+            FilesWithPaths.Add(IO.Path.Combine(Path, Filename))
+        Next
+
+        BulkImportFiles(FilesWithPaths, DeleteAfterImport)
     End Sub
 
     Private Sub Importer_Progress(ByVal ProgressString As String, ByVal CurrentCount As Integer, ByVal TotalCount As Integer) Handles Importer.Progress

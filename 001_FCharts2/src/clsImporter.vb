@@ -41,15 +41,7 @@ Public Class clsImporter
     End Function
 
     Public Function ImportFromPath(ByVal ImportPath As String, ByVal ValidExt As String) As Boolean
-        Dim Files As New LibLorbeto.clsCollection(Of String)
-        Dim FilenamesWithPaths As New Collection
 
-        cFile.FillFiles(ImportPath, ValidExt, Files)
-        For Each Filename As String In Files
-            FilenamesWithPaths.Add(IO.Path.Combine(ImportPath, Filename))
-        Next
-
-        Return ImportMultiple(FilenamesWithPaths)
     End Function
 
     ''' <summary>
