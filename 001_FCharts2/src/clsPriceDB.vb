@@ -248,7 +248,7 @@ Public MustInherit Class clsPriceDB
             Exists = PriceExistsInRam(cPrice.Key)
             If Exists Then
                 If ReplaceExisting Then
-                    DeletePriceFromRam(cPrice.DateOfTrade)
+                    listP.Remove(cPrice.Key)
                     Exists = False
                 End If
             End If
@@ -264,7 +264,7 @@ Public MustInherit Class clsPriceDB
     End Function
 
     Public Function UpdatePrice(ByRef cPrice As clsPrice) As Boolean
-        DeletePriceFromRam(cPrice.Key)
+        listP.Remove(cPrice.Key)
         AddPriceToRam(cPrice, False)
     End Function
 
@@ -382,14 +382,13 @@ Public MustInherit Class clsPriceDB
         If cFile.LoadTextFile(Filename, FileContents) Then
             ' Recorded so DiskFileIsNewer can compare against the file's current modified time.
             mvarFileDate = cFile.FileModifiedDate(Filename)
-            ' Each row ends with "</P>" plus CRLF, written by AppendLine in PriceToXML. Element 0
-            ' is the header, and pieces without "<P>", such as the marker line, are skipped.
+            ' Each row ends with "</P>" plus CRLF, written by PriceToXML. Element 0 holds the
+            ' header and the first row, and pieces without "<P>", such as the marker line, are skipped.
             PriceLines = Split(FileContents, "</P>" & vbCrLf)
             If PriceLines.Length > 0 Then
-                'dump the header
                 mvarTicker = Ticker
                 Dim header As String = PriceLines(0)
-                For counter = 1 To PriceLines.Length - 1
+                For counter = 0 To PriceLines.Length - 1
                     If PriceLines(counter).Contains("<P>") Then
                         cPriceA = XMLToPrice(PriceLines(counter))
                         cPriceA.Ticker = Ticker
@@ -498,7 +497,7 @@ Public MustInherit Class clsPriceDB
         If cPrice.ForceReplaceEarlier Then
             retval.Append(cXml.EncloseBool(cPrice.ForceReplaceEarlier, "<*>", "</*>"))
         End If
-        retval.AppendLine("</P>")
+        retval.Append("</P>" & vbCrLf)
 
 
         PriceToXML = retval.ToString
