@@ -166,28 +166,28 @@ Partial Class frmScanner
 		'TabPageScanSettings
 		'
 		Me.TabPageScanSettings.Name = "TabPageScanSettings"
-		Me.TabPageScanSettings.TabIndex = 0
+		Me.TabPageScanSettings.TabIndex = 1
 		Me.TabPageScanSettings.Text = "Scan Settings"
 		Me.TabPageScanSettings.UseVisualStyleBackColor = True
 		'
 		'TabPageWL
 		'
 		Me.TabPageWL.Name = "TabPageWL"
-		Me.TabPageWL.TabIndex = 1
+		Me.TabPageWL.TabIndex = 2
 		Me.TabPageWL.Text = "Watchlists"
 		Me.TabPageWL.UseVisualStyleBackColor = True
 		'
 		'TabPageFilter
 		'
 		Me.TabPageFilter.Name = "TabPageFilter"
-		Me.TabPageFilter.TabIndex = 2
+		Me.TabPageFilter.TabIndex = 3
 		Me.TabPageFilter.Text = "Filters"
 		Me.TabPageFilter.UseVisualStyleBackColor = True
 		'
 		'TabPageResults
 		'
 		Me.TabPageResults.Name = "TabPageResults"
-		Me.TabPageResults.TabIndex = 3
+		Me.TabPageResults.TabIndex = 0
 		Me.TabPageResults.Text = "Results"
 		Me.TabPageResults.UseVisualStyleBackColor = True
 		'
@@ -665,10 +665,10 @@ Partial Class frmScanner
 		Me.Panel1.Controls.Add(Me.cmdListView)
 		Me.Panel1.Controls.Add(Me.cmdHelp)
 		Me.Panel1.Controls.Add(Me.cmdExit)
+		Me.TabControl1.Controls.Add(Me.TabPageResults)
 		Me.TabControl1.Controls.Add(Me.TabPageScanSettings)
 		Me.TabControl1.Controls.Add(Me.TabPageWL)
 		Me.TabControl1.Controls.Add(Me.TabPageFilter)
-		Me.TabControl1.Controls.Add(Me.TabPageResults)
 		Me.TabControl1.Controls.Add(Me.TabPageSE)
 		Me.TabPageScanSettings.Controls.Add(Me.SplitContainer1)
 		Me.TabPageScanSettings.Controls.Add(Me.chkLastDayOnly)

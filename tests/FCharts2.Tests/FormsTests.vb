@@ -1,0 +1,162 @@
+Imports System.IO
+Imports System.Windows.Forms
+
+''' <summary>
+''' The formula library, the scanner and the trade tester's engine, each on a fresh database in a
+''' temporary folder. The program runs unregistered (SE) here, as it does for every user.
+''' </summary>
+Public Class FormsTests
+
+    Private Shared Sub NewDatabase()
+        Dim Folder As String = Path.Combine(Path.GetTempPath, "FCharts2Tests", Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Folder)
+        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
+        cCo = New clsCompanies
+    End Sub
+
+    ''' <summary>
+    ''' One daily price a day, the last one today, with open, high, low and close the same.
+    ''' </summary>
+    Private Shared Function WritePrices(Ticker As String, ParamArray Closes() As Double) As Date
+        cCo.AddNewCompany(Ticker, Ticker & " Ltd")
+        Dim DB As New clsEODDB
+        For i As Integer = 0 To Closes.Length - 1
+            Dim P As New clsPrice
+            P.Ticker = Ticker
+            P.DateOfTrade = Today.AddDays(i - Closes.Length + 1)
+            P.Open = Closes(i) : P.High = Closes(i) : P.Low = Closes(i) : P.Close = Closes(i)
+            P.Volume = 100000
+            DB.AddPriceToRam(P, True)
+        Next
+        DB.SavePriceFile(Ticker)
+        Return Today.AddDays(1 - Closes.Length)
+    End Function
+
+    <Fact>
+    Public Sub FormulaListAddsAndDeletesAFormulaInFormulaeXml()
+        NewDatabase()
+        Using fList As New frmFormulaList
+            Dim Saved As Integer
+            AddHandler fList.FormulaSaved, Sub() Saved += 1
+            Dim NewF As clsFormula = fList.NewFormula()
+            fList.StoreFormula(NewF, "Above EMA", "Close above the first EMA", "close > ema1")
+
+            Dim OnDisk As New clsFormulae
+            OnDisk.Load(FORMULA_DB_FILE)
+            Assert.Equal("Above EMA", OnDisk(NewF.ID).Name)
+            Assert.Equal("close > ema1", OnDisk(NewF.ID).Text)
+
+            fList.DeleteFormula(NewF.ID)
+            OnDisk.Load(FORMULA_DB_FILE)
+            Assert.False(OnDisk.Contains(NewF.ID))
+            Assert.Equal(2, Saved)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScannerSortsTwoTickersByItsBuyFormula()
+        NewDatabase()
+        ' Both fall for 59 days; on the last day AAA jumps above its EMA, the SE scan's buy signal
+        ' (condition 1). BBB never buys, so it has nothing to sell either.
+        Dim Falling(58) As Double
+        For i As Integer = 0 To 58
+            Falling(i) = 20 - i * 0.1
+        Next
+        WritePrices("AAA", Falling.Concat({25.0}).ToArray)
+        WritePrices("BBB", Falling.Concat({14.0}).ToArray)
+        ' Watchlist 0 is every company.
+        cSettings.DeleteASet("ScanWatchID")
+        cSettings.AddToSet("ScanWatchID", 0)
+
+        Using fScan As New frmScanner
+            Dim Finished As Boolean
+            AddHandler fScan.FinishedScan, Sub() Finished = True
+            fScan.Show()
+            fScan.cmdStartScanning.PerformClick()
+            Dim GiveUp As Date = Now.AddSeconds(60)
+            Do While Not (Finished And fScan.cmdStartScanning.Enabled) And Now < GiveUp
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            Loop
+
+            Assert.True(Finished)
+            Assert.StartsWith("0_HEADING_A", fScan.TreeView1.Nodes.Find("AAA", True)(0).Parent.Name)
+            Assert.Equal("0_HEADING_E", fScan.TreeView1.Nodes.Find("BBB", True)(0).Parent.Name)
+        End Using
+    End Sub
+
+    Private Class TesterResults
+        Public Rows As New List(Of String)
+        Public Entries, Exits, Buys, Sells As Integer
+        Public Net As Double
+        Public Finished As Boolean
+
+        Public Sub New(Calc As clsTTCalc)
+            AddHandler Calc.AddListItem, Sub(ByRef LI As ListViewItem) Rows.Add(LI.Text)
+            AddHandler Calc.Results, Sub(E As Integer, X As Integer, B As Integer, S As Integer, Brokerage As Double, N As Double)
+                                         Entries = E : Exits = X : Buys = B : Sells = S : Net = N
+                                     End Sub
+            AddHandler Calc.Finished, Sub() Finished = True
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub TradeTesterTradesAnEntryAndAnExitFormula()
+        NewDatabase()
+        Dim FirstDay As Date = WritePrices("TTT", 10, 10, 12, 14, 11, 10, 13, 15, 16, 16)
+        cSettings.sSet("PositionSize", 1200)
+        cSettings.sSet("Brokerage", 10)
+
+        Dim Settings As New clsTTSettings
+        Settings.Formula(0) = "close > 11"
+        Settings.Formula(1) = "close < 12"
+        Settings.Scan1and2 = True
+        Settings.ScanSpecificTicker = True
+        Settings.SpecificTicker = "TTT"
+        Settings.Frequency = eFrequency.pDAY
+        Settings.UseWhichEntry = ePrice.SameDayClose
+        Settings.UseWhichExit = ePrice.SameDayClose
+        Settings.StartDate = FirstDay
+        Settings.EndDate = Today
+        Settings.AlternatePairs = True
+
+        Dim Calc As New clsTTCalc
+        Dim Got As New TesterResults(Calc)
+        Calc.ManualRecalc(Settings)
+
+        ' Buy 100 at 12, sell at 11: -100 - 20 brokerage. Buy 92 at 13 (1196), still held at the
+        ' last close of 16 (1472): +276 - 20.
+        Assert.True(Got.Finished)
+        Assert.Equal({"TTT buy (1)", "TTT sell (2)", "TTT buy (1)", "TTT last close"}, Got.Rows.ToArray)
+        Assert.Equal(2, Got.Entries)
+        Assert.Equal(1, Got.Exits)
+        Assert.Equal(1200 + 1196, Got.Buys)
+        Assert.Equal(1100 + 1472, Got.Sells)
+        Assert.Equal(-120 + 256, Got.Net, 6)
+    End Sub
+
+    <Fact>
+    Public Sub TradeTesterTradesTheScannersResultsFile()
+        NewDatabase()
+        cSettings.sSet("PositionSize", 1000)
+        cSettings.sSet("Brokerage", 0)
+        Dim LogFile As String = Path.Combine(SCAN_RESULTS_PATH, "Scan Results.csv")
+        File.WriteAllLines(LogFile, {"Match, Ticker, Date, Close",
+            "(1),XYZ," & Today.AddDays(-3).ToShortDateString & ",10",
+            "(2),XYZ," & Today.AddDays(-2).ToShortDateString & ",12",
+            "(1),XYZ," & Today.AddDays(-1).ToShortDateString & ",20",
+            "(LC),XYZ," & Today.ToShortDateString & ",25"})
+
+        Dim Calc As New clsTTCalc
+        Dim Got As New TesterResults(Calc)
+        Calc.FillTTEventsFromScanlog(LogFile, Today.AddDays(-10), Today)
+        Calc.DisplayTrades(Today.AddDays(-10), Today)
+
+        ' 100 bought at 10 and sold at 12; 50 bought at 20 and valued at 25.
+        Assert.Equal(4, Got.Rows.Count)
+        Assert.Equal(2, Got.Entries)
+        Assert.Equal(1, Got.Exits)
+        Assert.Equal(200 + 250, Got.Net, 6)
+    End Sub
+
+End Class
