@@ -10,7 +10,7 @@ Imports LibLorbetoWin.shapeDates
 Imports LibLorbeto.zip.modZip
 Imports LibLorbeto.cColours.modColours
 
-Partial Friend Class frmMain
+Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private Const ProgName As String = "FCharts2"
@@ -332,11 +332,9 @@ Bye:
         If ImportFC1Prices(False) Then
         End If
 
-        If ImportFC1UDIs(False) Then
-        End If
+        ImportFC1UDIs(False)
 
-        If ImportFC1Formulae(False) Then
-        End If
+        ImportFC1Formulae(False)
 
         UpdateDropdowns()
 
