@@ -248,7 +248,7 @@ Public MustInherit Class clsPriceDB
             Exists = PriceExistsInRam(cPrice.Key)
             If Exists Then
                 If ReplaceExisting Then
-                    DeletePriceFromRam(cPrice.DateOfTrade)
+                    listP.Remove(cPrice.Key)
                     Exists = False
                 End If
             End If
@@ -264,7 +264,7 @@ Public MustInherit Class clsPriceDB
     End Function
 
     Public Function UpdatePrice(ByRef cPrice As clsPrice) As Boolean
-        DeletePriceFromRam(cPrice.Key)
+        listP.Remove(cPrice.Key)
         AddPriceToRam(cPrice, False)
     End Function
 
@@ -382,14 +382,13 @@ Public MustInherit Class clsPriceDB
         If cFile.LoadTextFile(Filename, FileContents) Then
             ' Recorded so DiskFileIsNewer can compare against the file's current modified time.
             mvarFileDate = cFile.FileModifiedDate(Filename)
-            ' Each row ends with "</P>" plus CRLF, written by AppendLine in PriceToXML. Element 0
-            ' is the header, and pieces without "<P>", such as the marker line, are skipped.
+            ' Each row ends with "</P>" plus CRLF, written by PriceToXML. Element 0 holds the
+            ' header and the first row, and pieces without "<P>", such as the marker line, are skipped.
             PriceLines = Split(FileContents, "</P>" & vbCrLf)
             If PriceLines.Length > 0 Then
-                'dump the header
                 mvarTicker = Ticker
                 Dim header As String = PriceLines(0)
-                For counter = 1 To PriceLines.Length - 1
+                For counter = 0 To PriceLines.Length - 1
                     If PriceLines(counter).Contains("<P>") Then
                         cPriceA = XMLToPrice(PriceLines(counter))
                         cPriceA.Ticker = Ticker
@@ -489,7 +488,7 @@ Public MustInherit Class clsPriceDB
             retval.Append(cXml.EncloseInt(cPrice.VolDiv, "<DV>", "</DV>"))
         End If
         ' Intraday prices keep their time and an <I> tag. Daily prices are stored by date only.
-        If cPrice.Intraday() Then
+        If cPrice.Intraday Then
             retval.Append(cXml.EncloseDate(cPrice.DateOfTrade, "<D>", "</D>"))
             retval.Append(cXml.EncloseBool(cPrice.Intraday, "<I>", "</I>"))
         Else
@@ -498,7 +497,7 @@ Public MustInherit Class clsPriceDB
         If cPrice.ForceReplaceEarlier Then
             retval.Append(cXml.EncloseBool(cPrice.ForceReplaceEarlier, "<*>", "</*>"))
         End If
-        retval.AppendLine("</P>")
+        retval.Append("</P>" & vbCrLf)
 
 
         PriceToXML = retval.ToString
@@ -641,7 +640,7 @@ Public MustInherit Class clsPriceDB
         If LoadPriceFile(Ticker, True) Then
             For Each cP As clsPrice In listP.Values
                 Try
-                    If cP.Close = 0 Or cP.Open = 0 Or cP.High() = 0 Or cP.Low() = 0 Then
+                    If cP.Close = 0 Or cP.Open = 0 Or cP.High = 0 Or cP.Low = 0 Then
                         MarkDeleted(cP.Key)
                         ZeroFound = True
                     End If

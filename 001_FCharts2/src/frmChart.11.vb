@@ -429,13 +429,13 @@ Partial Public Class frmChart
 
             ' A separate chart is built for printing so the on-screen chart keeps its size. It
             ' takes the current chart's settings and the same price data.
-            Dim ch As New clsChart(-1, PriceData)
+            Dim ch As New clsChart(-1, picStatus, PriceData)
             Dim ChSettings As clsChartSettings = cCh.ChartSettings
             Dim Borders As New clsChartBorders
 
             ' When the borders can't be fitted to the page, nothing is printed and HasMorePages
             ' keeps its default of False.
-            If Not Borders.Recalc(ChSettings.Overlays.IsActive(eOverlays.TRANSOVERLAY), ChSettings.Overlays.IsActive(eOverlays.WATERMARK), CType(PageHeight, Integer), CType(PageWidth, Integer)) Then
+            If Not Borders.Recalc(ChSettings.Overlays.IsActive(eOverlays.TRANSOVERLAY), ChSettings.Overlays.IsActive(eOverlays.PRICEAXIS), CType(PageHeight, Integer), CType(PageWidth, Integer)) Then
                 MsgBox("Unable to draw chart for printing")
                 Exit Sub
             End If

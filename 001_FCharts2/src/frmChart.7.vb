@@ -18,7 +18,7 @@ Partial Public Class frmChart
 
         cCharts(0).Toggle(eOverlays.INDICATOR12OVERLAY)
         '  We need to recalc the formulae
-        If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.FORMULAOVERLAY) Then
+        If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.INDICATOR12OVERLAY) Then
             PriceData.ForceRefresh()
         End If
 
@@ -35,8 +35,8 @@ Partial Public Class frmChart
         ' When not registered, the click silently does nothing.
         If FCVar.Registered Then
             cCharts(0).Toggle(eOverlays.INDICATOR34OVERLAY)
-            ' A forced refresh happens only when the UDI3 overlay is active.
-            If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.UDI3OVERLAY) Then
+            ' A forced refresh happens only when the (3) and (4) indicators overlay is now active.
+            If cCharts(0).ChartSettings.Overlays.IsActive(eOverlays.INDICATOR34OVERLAY) Then
                 PriceData.ForceRefresh()
             End If
             cCharts(0).Redraw()
@@ -153,7 +153,7 @@ Partial Public Class frmChart
 
     Private Sub mnuFlipChart_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFlipChart.Click
         If FCVar.Registered Then
-            DoFlipChart()
+            DoFlipChart(ActiveChart)
         End If
     End Sub
     ''' <summary>
@@ -336,7 +336,7 @@ L0:
 
     Private Sub mnuMainPlain_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuMainPlain.Click
         Try
-            cCh.ChartSettings.Overlays.ClearAllOverlays()
+            cCh.ChartSettings.Overlays.ClearAllOverlays(False)
             cCh.Redraw()
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
