@@ -5,13 +5,20 @@ Imports System.Windows.Forms
 ''' The formula library, the scanner and the trade tester's engine, each on a fresh database in a
 ''' temporary folder. The program runs unregistered (SE) here, as it does for every user.
 ''' </summary>
+<Collection("Database")>
 Public Class FormsTests
+    Implements IDisposable
 
-    Private Shared Sub NewDatabase()
-        Dim Folder As String = Path.Combine(Path.GetTempPath, "FCharts2Tests", Guid.NewGuid.ToString("N"))
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath, "FCForms" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
         Directory.CreateDirectory(Folder)
         SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
         cCo = New clsCompanies
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Folder, True)
     End Sub
 
     ''' <summary>
@@ -34,7 +41,6 @@ Public Class FormsTests
 
     <Fact>
     Public Sub FormulaListAddsAndDeletesAFormulaInFormulaeXml()
-        NewDatabase()
         Using fList As New frmFormulaList
             Dim Saved As Integer
             AddHandler fList.FormulaSaved, Sub() Saved += 1
@@ -55,7 +61,6 @@ Public Class FormsTests
 
     <Fact>
     Public Sub ScannerSortsTwoTickersByItsBuyFormula()
-        NewDatabase()
         ' Both fall for 59 days; on the last day AAA jumps above its EMA, the SE scan's buy signal
         ' (condition 1). BBB never buys, so it has nothing to sell either.
         Dim Falling(58) As Double
@@ -102,7 +107,6 @@ Public Class FormsTests
 
     <Fact>
     Public Sub TradeTesterTradesAnEntryAndAnExitFormula()
-        NewDatabase()
         Dim FirstDay As Date = WritePrices("TTT", 10, 10, 12, 14, 11, 10, 13, 15, 16, 16)
         cSettings.sSet("PositionSize", 1200)
         cSettings.sSet("Brokerage", 10)
@@ -137,7 +141,6 @@ Public Class FormsTests
 
     <Fact>
     Public Sub TradeTesterTradesTheScannersResultsFile()
-        NewDatabase()
         cSettings.sSet("PositionSize", 1000)
         cSettings.sSet("Brokerage", 0)
         Dim LogFile As String = Path.Combine(SCAN_RESULTS_PATH, "Scan Results.csv")
