@@ -48,6 +48,6 @@ Partial Class frmChart
     Private WithEvents mnuDeleteThisStock As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents pbarmain4 As System.Windows.Forms.ToolStripSeparator
     Private WithEvents mnuAddNews As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents mnuMyNotes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMyNotes As System.Windows.Forms.ToolStripMenuItem
 
 End Class

@@ -7,7 +7,6 @@ Imports LibLorbetoWin.Globals
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Dim RunOnExit As String
 
     Private Sub ShowHintForm()
         Try
@@ -290,6 +289,7 @@ Partial Public Class frmMain
             AddHandler NewForm.NewChart, AddressOf MDIChild_NewChart
             AddHandler NewForm.StopRefreshTimer, AddressOf MDIChild_StopRefreshTimer
             AddHandler NewForm.StartRefreshTimer, AddressOf MDIChild_StartRefreshTimer
+            AddHandler NewForm.mnuMyNotes.Click, AddressOf mnuMyNotes_Click
 
             ' The first window is always an MDI child; later ones are children only when UseMDI is
             ' set, otherwise they are top-level windows with their own taskbar button.

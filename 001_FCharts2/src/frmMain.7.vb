@@ -120,7 +120,7 @@ Partial Public Class frmMain
             S = "(c) 2001-" & Year(Now) & " Redgum Labs."
             p.PrintCentered(S)
             p.Print()
-            S = "Settings folder: " & cFile.PathOnly(CurrentSettingsFile)
+            S = "Settings folder: " & cFile.PathOnly(SETTINGS_FILE_WITH_PATH)
             p.PrintCentered(S)
             p.Print()
             S = "This is the freeware (unregistered) version of FCharts, also known as FCharts SE."
@@ -503,7 +503,7 @@ Bye:
             cZ.AddEntry(FORMULA_DB_FILE)
             cZ.AddEntry(WATCHLIST_FILE)
             cZ.AddEntry(UDI_DB_FILE)
-            cZ.AddEntry("xml")
+            cZ.AddEntry(NEWS_PATH_AND_FILE)
             cZ.AddEntries(LAYOUT_PATH, "*.xml", False)
             ' Price files are included only for a full backup. Both intraday and end-of-day price
             ' folders are added.
@@ -616,7 +616,15 @@ Bye:
     End Sub
 
     Private Sub ReadToolbarSettings()
-
+        ' The toolbar stays hidden, as the designer leaves it, until Settings > Show toolbar is
+        ' ticked.
+        ShowToolbarToolStripMenuItem.Checked = cProgramSettings.sGet("MainShowToolbar", False)
+        TSIcons.Visible = ShowToolbarToolStripMenuItem.Checked
+        If cProgramSettings.sGet("SmallToolbarIcons", False) Then
+            TSIcons.ImageScalingSize = New Size(16, 16)
+        Else
+            TSIcons.ImageScalingSize = New Size(24, 24)
+        End If
     End Sub
 
 #End Region

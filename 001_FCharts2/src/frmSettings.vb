@@ -259,12 +259,13 @@ ErrHandler:
         LibLorbetoWin.Globals.modGlobals.cSettings.sSet("AxisFontName", cmbFontName.Text)
 
         TrendlineThickness = CInt(Val(txtTrendLineThickness.Text))
+        LibLorbetoWin.Globals.modGlobals.cSettings.sSet("TrendLineThickness", TrendlineThickness)
 
         FCVar.cProgramSettings.sSet("ShowCrosshairs", chkCrosshairs.Checked)
         FCVar.cProgramSettings.sSet("UseMDI", chkUseMDI.Checked)
 
-        ' ShowToolTips, ShowPriceAtMouse and DebugLogging are only set in memory here. No settings
-        ' file is written for them in this method.
+        ' ShowToolTips, ShowPriceAtMouse and DebugLogging are stored under the names
+        ' CopyLoadedSettingsToVariables reads them back from.
         If chkShowToolTips.Checked = True Then
             ShowToolTips = True
         Else
@@ -288,6 +289,9 @@ ErrHandler:
         Else
             DebugLogging = False
         End If
+        LibLorbetoWin.Globals.modGlobals.cSettings.sSet("ShowToolTips", ShowToolTips)
+        LibLorbetoWin.Globals.modGlobals.cSettings.sSet("ShowPriceAtMouse", FCVar.ShowPriceAtMouse)
+        LibLorbetoWin.Globals.modGlobals.cSettings.sSet("DebugLogging", DebugLogging)
 
         FCVar.cProgramSettings.sSet("ShowHints", chkShowHints.Checked)
 

@@ -27,6 +27,7 @@ Module modSettingsLoad
     TrendlineThickness = CInt(cSettings.sGet("TrendLineThickness", 1))
 
     DebugLogging = CBool(cSettings.sGet("DebugLogging", False))
+    SetPrecision(CInt(cSettings.sGet("Precision", 0)))
 
     LoadRatingTitles()
     ' Index titles are loaded only when Registered is set.

@@ -42,6 +42,7 @@ Namespace SJFile
 
         ''' <summary>The folder part of a path, without the final separator.</summary>
         Public Function PathOnly(Filename As String) As String
+            If Filename Is Nothing Then Return ""
             Dim p As Integer = Filename.LastIndexOfAny(Separators)
             If p < 0 Then Return ""
             Return Filename.Substring(0, p)
