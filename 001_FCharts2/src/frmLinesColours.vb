@@ -116,8 +116,9 @@ Public Class frmLinesColours
     Private Sub frmColours_FormClosing(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' A user close is turned into a Cancel and a hide so the instance survives for reuse.
-        ' Other close reasons still close the form.
-        If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
+        ' Other close reasons still close the form, and so does the close that ends the dialog
+        ' after OK, which Mono reports as a user close.
+        If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing AndAlso Me.DialogResult <> Windows.Forms.DialogResult.OK Then
             e.Cancel = True
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Hide()

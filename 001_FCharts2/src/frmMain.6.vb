@@ -355,10 +355,10 @@ Partial Public Class frmMain
         SuspendLayout()
 
         ' The first remaining window becomes current. Only that window is left attached to this
-        ' form as MDI parent; when UseMDI is set, the others are detached.
+        ' form as MDI parent when UseMDI is off; the others are detached, as NewChartForm makes them.
         If colWindows.Count > 0 Then
             CurrentWindow = colWindows.Item(1)
-            If UseMDI Then
+            If Not UseMDI Then
                 For Each fChart In colWindows
                     fChart.MdiParent = Nothing
                 Next fChart

@@ -8,6 +8,7 @@ Imports System.Windows.Forms
 ''' The program's own helpers: number and ticker formatting, the frequency and span combos, layout
 ''' files, the transaction list and the trendline geometry.
 ''' </summary>
+<Collection("Database")>
 Public Class ModulesTests
 
     <Fact>
