@@ -1,6 +1,10 @@
 Imports System.IO
 Imports LibLorbeto.SJFile
 
+' The tests run one at a time: under MONO_IOMAP=all, Mono's path mapping crashes now and then
+' when several threads use the file system at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class FileTests
     <Fact>
     Public Sub PathPartsWithEitherSeparator()
