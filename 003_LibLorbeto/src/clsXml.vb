@@ -45,8 +45,9 @@ Namespace XMLClasses
             Return OpenTag & Value.ToArgb.ToString(CultureInfo.InvariantCulture) & CloseTag
         End Function
 
-        ''' <summary>Date and time to the minute.</summary>
+        ''' <summary>Date and time to the minute; seconds are added only when there are any.</summary>
         Public Function EncloseDate(Value As Date, OpenTag As String, CloseTag As String) As String
+            If Value.Second <> 0 Then Return EncloseDateWithSeconds(Value, OpenTag, CloseTag)
             Return OpenTag & Value.ToString(DATE_FORMAT, CultureInfo.InvariantCulture) & CloseTag
         End Function
 
