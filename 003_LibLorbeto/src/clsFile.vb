@@ -284,19 +284,19 @@ Namespace SJFile
             Next
         End Sub
 
-        ''' <summary>Adds the full paths of the matching files in Folder and all folders below it.</summary>
+        ''' <summary>Adds the matching files in Folder and all folders below it, as paths relative to Folder.</summary>
         Public Sub FillFilesRecursed(Folder As String, Patterns As String, ByRef Files As clsCollection(Of String))
             StopFill = False
             If Files Is Nothing Then Files = New clsCollection(Of String)
-            FillFolder(Folder, Patterns, Files)
+            FillFolder(Folder, AddSlashIfMissing(Folder).Length, Patterns, Files)
         End Sub
 
-        Private Sub FillFolder(Folder As String, Patterns As String, Files As clsCollection(Of String))
+        Private Sub FillFolder(Folder As String, RootLength As Integer, Patterns As String, Files As clsCollection(Of String))
             If StopFill Then Exit Sub
             RaiseEvent FillingFolder(Folder)
             For Each f As String In MatchingFiles(Folder, Patterns)
                 If StopFill Then Exit Sub
-                Files.Add(f, f)
+                Files.Add(f.Substring(RootLength), f.Substring(RootLength))
             Next
             Dim SubFolders() As String = {}
             Try
@@ -305,7 +305,7 @@ Namespace SJFile
                 ' Folders that cannot be read are skipped.
             End Try
             For Each d As String In SubFolders
-                FillFolder(d, Patterns, Files)
+                FillFolder(d, RootLength, Patterns, Files)
             Next
         End Sub
 

@@ -36,7 +36,7 @@ Public Class FileTests
         AddHandler f.FillingFolder, Sub(Folder) Folders.Add(Folder)
         Dim All As clsCollection(Of String) = Nothing
         f.FillFilesRecursed(Root, "*.txt", All)
-        Assert.Equal({Path.Combine(Root, "a.TXT"), Path.Combine(Root, "Sub", "d.txt")}, All.ToArray)
+        Assert.Equal({"a.TXT", Path.Combine("Sub", "d.txt")}, All.ToArray)
         Assert.Equal(2, Folders.Count)
         Directory.Delete(Root, True)
     End Sub
