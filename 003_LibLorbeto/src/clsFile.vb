@@ -3,7 +3,8 @@ Imports System.Text
 
 Namespace SJFile
     ''' <summary>
-    ''' File and path helpers. Paths may use either \ or / as separator. In the text routines the
+    ''' File and path helpers. Paths may use either \ or / as separator; a path that is Nothing
+    ''' counts as "", as in VB's own string functions. In the text routines the
     ''' Boolean Unicode argument writes UTF-8 with a byte-order mark instead of the system code page;
     ''' reading always honours a byte-order mark.
     ''' </summary>
@@ -42,6 +43,7 @@ Namespace SJFile
 
         ''' <summary>The folder part of a path, without the final separator.</summary>
         Public Function PathOnly(Filename As String) As String
+            Filename = If(Filename, "")
             Dim p As Integer = Filename.LastIndexOfAny(Separators)
             If p < 0 Then Return ""
             Return Filename.Substring(0, p)
@@ -49,6 +51,7 @@ Namespace SJFile
 
         ''' <summary>The file name with its extension, without the folder.</summary>
         Public Function FileOnly(Filename As String) As String
+            Filename = If(Filename, "")
             Return Filename.Substring(Filename.LastIndexOfAny(Separators) + 1)
         End Function
 
@@ -63,6 +66,7 @@ Namespace SJFile
 
         ''' <summary>The whole path less the extension and its dot.</summary>
         Public Function FileWithoutExt(Filename As String) As String
+            Filename = If(Filename, "")
             Dim p As Integer = Filename.LastIndexOf("."c)
             If p <= Filename.LastIndexOfAny(Separators) Then Return Filename
             Return Filename.Substring(0, p)
@@ -70,22 +74,26 @@ Namespace SJFile
 
         ''' <summary>The extension without its dot; "" when there is none.</summary>
         Public Function ExtOnly(Filename As String) As String
+            Filename = If(Filename, "")
             Dim f As String = FileWithoutExt(Filename)
             If f.Length = Filename.Length Then Return ""
             Return Filename.Substring(f.Length + 1)
         End Function
 
         Public Function AddSlashIfMissing(Folder As String) As String
+            Folder = If(Folder, "")
             If Folder.EndsWith("\") OrElse Folder.EndsWith("/") Then Return Folder
             Return Folder & Path.DirectorySeparatorChar
         End Function
 
         Public Function AddForwardSlashIfMissing(Url As String) As String
+            Url = If(Url, "")
             If Url.EndsWith("/") Then Return Url
             Return Url & "/"
         End Function
 
         Public Function RemoveSlashFromEnd(Folder As String) As String
+            Folder = If(Folder, "")
             Return Folder.TrimEnd(Separators)
         End Function
 
@@ -96,6 +104,7 @@ Namespace SJFile
 
         ''' <summary>Drops the characters a file name may not hold.</summary>
         Public Function StripBadFileChar(Name As String) As String
+            Name = If(Name, "")
             Dim sb As New StringBuilder
             For Each c As Char In Name
                 If "\/:*?""<>|".IndexOf(c) < 0 AndAlso Not Path.GetInvalidFileNameChars.Contains(c) Then sb.Append(c)

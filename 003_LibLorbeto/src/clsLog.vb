@@ -2,17 +2,15 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' The program's text log. Actions are held in memory and written to the log file in batches,
-''' and at once for events and errors. NoLogging stops all writing to the file.
+''' The program's text log: each action is added to the log file as a timestamped line, and the
+''' last few are kept for error reports. NoLogging stops all writing to the file.
 ''' </summary>
 Public Class clsLog
     Public NoLogging As Boolean
 
     Private LogFile As String = Path.Combine(Path.GetTempPath(), "LibLorbeto_log.txt")
-    Private Pending As New List(Of String)
     Private Latest As New Queue(Of String)
     Private Const LATEST_COUNT As Integer = 20
-    Private Const FLUSH_COUNT As Integer = 50
 
     '-----------------------------------------------------------------
     ''' <summary>Logs a message, or an exception (its message) with the method it happened in.</summary>
@@ -21,12 +19,10 @@ Public Class clsLog
     End Sub
 
     Public Sub Add(Message As String)
-        Dim Line As String = Format(Now, "yyyy-MM-dd HH:mm:ss") & " " & Message
-        SyncLock Pending
-            Pending.Add(Line)
+        SyncLock Latest
             Latest.Enqueue(Message)
             If Latest.Count > LATEST_COUNT Then Latest.Dequeue()
-            If Pending.Count >= FLUSH_COUNT Then Flush("")
+            Write(Format(Now, "yyyy-MM-dd HH:mm:ss") & " " & Message & vbCrLf)
         End SyncLock
     End Sub
 
@@ -36,7 +32,6 @@ Public Class clsLog
 
     Public Sub AddError(Message As String, Optional Method As MethodBase = Nothing)
         Add("ERROR " & Describe(Message, Method))
-        WriteActionsToLog("")
     End Sub
 
     '-----------------------------------------------------------------
@@ -57,34 +52,29 @@ Public Class clsLog
 
     ''' <summary>The most recent messages, one a line, for error reports.</summary>
     Public Function GetLatest() As String
-        SyncLock Pending
+        SyncLock Latest
             Return vbCrLf & String.Join(vbCrLf, Latest.ToArray())
         End SyncLock
     End Function
 
-    ''' <summary>Writes a marked event to the file at once; Flag adds a separator line before it.</summary>
+    ''' <summary>A marked event; Flag adds a separator line before it.</summary>
     Public Sub LogEvent(Message As String, Optional Flag As Boolean = False)
         If Flag Then Add(New String("-"c, 60))
         Add("EVENT " & Message)
-        WriteActionsToLog("")
     End Sub
 
-    ''' <summary>Writes the actions held so far to the file, followed by Text.</summary>
+    ''' <summary>Adds Text as it is to the end of the log file (a blank line, for example).</summary>
     Public Sub WriteActionsToLog(Text As String)
-        SyncLock Pending
-            Flush(Text)
+        SyncLock Latest
+            Write(Text)
         End SyncLock
     End Sub
 
     '-----------------------------------------------------------------
-    Private Sub Flush(Text As String)
-        Dim Lines As String = ""
-        If Pending.Count > 0 Then Lines = String.Join(vbCrLf, Pending) & vbCrLf
-        Pending.Clear()
+    Private Sub Write(Text As String)
         If NoLogging Then Exit Sub
         Try
-            Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(LogFile)))
-            File.AppendAllText(LogFile, Lines & Text)
+            File.AppendAllText(LogFile, Text)
         Catch ex As Exception
             ' A log that cannot be written must not stop the program.
         End Try

@@ -1,4 +1,4 @@
-''' <summary>Text clean-up helpers.</summary>
+''' <summary>Text clean-up helpers. Text that is Nothing counts as "", as in VB's own string functions.</summary>
 Public Class clsText
     Public Function AddQuotes(Text As String) As String
         Return """" & Text & """"
@@ -6,11 +6,13 @@ Public Class clsText
 
     ''' <summary>Drops the double quotes around a field.</summary>
     Public Function RemoveQuotes(Text As String) As String
+        Text = If(Text, "")
         Return Text.Trim.Trim(""""c)
     End Function
 
     ''' <summary>Removes control characters (tabs, line breaks, nulls) and trims spaces.</summary>
     Public Function cTrim(DirtyString As String) As String
+        DirtyString = If(DirtyString, "")
         Return New String(DirtyString.Where(Function(c) AscW(c) >= 32).ToArray).Trim
     End Function
 
@@ -20,6 +22,7 @@ Public Class clsText
 
     ''' <summary>Removes line breaks, spaces and other control characters from the end.</summary>
     Public Function EatJunkFromEndF(Text As String) As String
+        Text = If(Text, "")
         Dim i As Integer = Text.Length
         While i > 0 AndAlso AscW(Text(i - 1)) <= 32
             i -= 1
@@ -28,6 +31,7 @@ Public Class clsText
     End Function
 
     Public Function RemoveDblSpaces(Text As String) As String
+        Text = If(Text, "")
         While Text.Contains("  ")
             Text = Text.Replace("  ", " ")
         End While

@@ -17,6 +17,7 @@ Public Class FileTests
         Assert.Equal("BHP", f.Fileroot("/d/BHP.txt"))
         Assert.Equal("C:\FCharts", f.RemoveLastFolder("C:\FCharts\Prices\"))
         Assert.Equal("ab", f.StripBadFileChar("a:*?b"))
+        Assert.Equal("", f.PathOnly(Nothing))            ' a path not yet set reads as ""
     End Sub
 
     <Fact>

@@ -4,11 +4,11 @@ Public Class LogTests
     <Fact>
     Public Sub ActionsReachTheFileUnlessLoggingIsOff()
         Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString, "log.txt")
+        Directory.CreateDirectory(Path.GetDirectoryName(FileName))
         Dim Log As New clsLog
         Log.OverrideLogFilename(FileName)
         Log.AddAction("first action")
         Log.AddAction(New InvalidOperationException("broken"), Reflection.MethodBase.GetCurrentMethod)
-        Log.WriteActionsToLog(vbCrLf)
         Dim Text As String = File.ReadAllText(Log.CurrentLogFilename)
         Assert.Contains("first action", Text)
         Assert.Contains("broken [LogTests.ActionsReachTheFileUnlessLoggingIsOff]", Text)
