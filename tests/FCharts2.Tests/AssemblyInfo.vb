@@ -1,0 +1,2 @@
+' WinForms and GDI+ under Mono crash when test classes use them from several threads at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
