@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class clsWWW
 
-    Private Const DEFAULT_BASE_URL As String = "http://www.chartmaker.example/"
+    Private Const DEFAULT_BASE_URL As String = "http://127.0.0.1/"
 
     Public Sub WebSiteVisit(URL As String)
         Try
