@@ -22,7 +22,7 @@ Namespace Globals
         Public cLog As New LibLorbeto.clsLog
         Public cSettings As New LibLorbeto.clsSettings
         Public cSettingsW As New clsSettingsWin(cSettings)
-        Public cFile As New LibLorbeto.SJFile.clsFile
+        Public cFile As New LibLorbeto.SJFile.clsFile(cLog)
         Public cXML As New LibLorbeto.XMLClasses.clsXml
         Public cHtml As New LibLorbeto.XMLClasses.clsXml
         Public cMath As New LibLorbeto.clsMath
