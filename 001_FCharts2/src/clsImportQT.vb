@@ -1,4 +1,4 @@
-Imports LibLorbetoWin.Globals
+﻿Imports LibLorbetoWin.Globals
 
 ''' <summary>
 ''' Parses quote feed text, one CRLF-terminated comma-separated row per quote. It updates the
@@ -142,7 +142,8 @@ Friend Class clsImportQT
 
 
                 ' DateOfTrade is the lookup key below, so quotes with the same key update one bar
-                ' instead of adding another.
+                ' instead of adding another. Each row gets its own price, as the store keeps it.
+                Price = New clsPrice
                 Price.DateOfTrade = cDateSubs.RemoveSeconds(datDate)
 
                 ' One ticker's file is held at a time. It is saved and the next one loaded only
@@ -158,7 +159,7 @@ Friend Class clsImportQT
                 ExistingPrice = DB(Price.DateOfTrade)
                 ' An existing bar keeps its Open, widens Low and High by the last price, and takes
                 ' the latest Close and Volume.
-                If ExistingPrice IsNot Nothing Then
+                If DB.ContainsDate(Price.DateOfTrade) Then
                     strThisTask = "Altering existing price"
                     If dblLast < ExistingPrice.Low Then
                         ExistingPrice.Low = dblLast
@@ -221,7 +222,7 @@ Friend Class clsImportQT
 
                     ' Unlike the intraday update, the end-of-day Open is overwritten with the
                     ' feed's open.
-                    If ExistingPrice IsNot Nothing Then
+                    If EODDB.ContainsDate(datDate) Then
                         strThisTask = "Altering existing price"
                         ExistingPrice.Open = dblOpen
                         If dblLow < ExistingPrice.Low Then
@@ -238,6 +239,7 @@ Friend Class clsImportQT
                         EODDB.AddPriceToRam(ExistingPrice, True)
                     Else
                         strThisTask = "Creating new price"
+                        Price = New clsPrice
                         Price.DateOfTrade = datDate
                         Price.Ticker = strTicker
                         Price.Open = dblOpen

@@ -39,7 +39,7 @@ Public Class clsPrice
         Set(ByVal value As Date)
             mvarDateOfTrade = value
             ' Key is rebuilt on every set, so it always follows DateOfTrade.
-            mvarKey = Format(mvarDateOfTrade, "yyyy-MM-dd hh:mm")
+            mvarKey = Format(mvarDateOfTrade, "yyyy-MM-dd HH:mm")
             ' TimeOfTrade keeps only the hour and minute on the default date and drops seconds. A
             ' midnight date leaves it at the default.
             If mvarDateOfTrade.TimeOfDay.TotalMinutes > 0 Then

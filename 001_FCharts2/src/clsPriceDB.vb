@@ -20,7 +20,7 @@ Public MustInherit Class clsPriceDB
     ''' </summary>
     Dim cXml As New clsXml
     ''' <summary>
-    ''' Keys come from clsPrice.Key or from Format(date, "yyyy-MM-dd hh:mm"). The two must match for
+    ''' Keys come from clsPrice.Key or from Format(date, "yyyy-MM-dd HH:mm"). The two must match for
     ''' the lookups below to find anything.
     ''' </summary>
     Private listP As New SortedList  'holds Price objects, indexed by the Date of each
@@ -93,7 +93,7 @@ Public MustInherit Class clsPriceDB
     'returns True if - and only if - a price for the passed date/time is stored in the collection
     Public Function ContainsDate(ByVal DateOfTrade As Date) As Boolean
         Dim striDate As String
-        striDate = Format(DateOfTrade, "yyyy-MM-dd hh:mm")
+        striDate = Format(DateOfTrade, "yyyy-MM-dd HH:mm")
         ' Falls through to the default False when the key is absent.
         If listP.ContainsKey(striDate) Then
             Return True
@@ -106,7 +106,7 @@ Public MustInherit Class clsPriceDB
         Get
             Dim striDate As String
             Try
-                striDate = Format(DateOfTrade, "yyyy-MM-dd hh:mm")
+                striDate = Format(DateOfTrade, "yyyy-MM-dd HH:mm")
                 If listP.ContainsKey(striDate) Then
                     Return listP.Item(striDate)
                 Else
@@ -271,7 +271,7 @@ Public MustInherit Class clsPriceDB
 
     Public Function DeletePriceFromRam(ByRef DatePlusTime As Date) As Boolean
         Dim striDate As String
-        striDate = Format(DatePlusTime, "yyyy-MM-dd hh:mm")
+        striDate = Format(DatePlusTime, "yyyy-MM-dd HH:mm")
         DeletePriceFromRam = DeletePriceFromRam(striDate)
     End Function
 
@@ -297,7 +297,7 @@ Public MustInherit Class clsPriceDB
 
     Public Function PriceExistsInRam(ByVal DatePlusTime As Date) As Boolean
         Dim retval As Boolean
-        retval = PriceExistsInRam(Format(DatePlusTime, "yyyy-MM-dd hh:mm"))
+        retval = PriceExistsInRam(Format(DatePlusTime, "yyyy-MM-dd HH:mm"))
         Return retval
     End Function
 
@@ -571,7 +571,7 @@ Public MustInherit Class clsPriceDB
         DeletePriceOn = False
 
         ' Assuming no time is passed, we need to build a string that makes up to the start of the day for the dateofprice
-        striDate = Format(DateOfTrade, "yyyy-MM-dd hh:mm")
+        striDate = Format(DateOfTrade, "yyyy-MM-dd HH:mm")
 
         'First load the prices from the Ticker file.
         If LoadPriceFile(Ticker, True) Then
@@ -907,7 +907,7 @@ oh_dear:
 
             ' Built the same way as the keys, so the lookup only matches a price whose date and
             ' time format identically.
-            strDate = Format(DateOfTrade, "yyyy-MM-dd hh:mm")
+            strDate = Format(DateOfTrade, "yyyy-MM-dd HH:mm")
             fs = New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, BufLength, False)
             BUF = New BufferedStream(fs, BufLength)
 

@@ -256,6 +256,10 @@ Partial Public Class clsPriceData
                 ReadFilters(Active1, Active2, Active3, ActiveTimes)
             End If
         End If
+        ' The filtered-out bars leave the store before the prices are calculated from it.
+        If FilterActive Then
+            RemoveFilteredIntraday(MyDB, FirstRec, LastRec, Active1, Active2, Active3, ActiveTimes)
+        End If
         ' PricesReady follows the result of Calc; the counts below are still taken from
         ' cPrices.Close either way.
         If cPrices.Calc(MyDB, mvarFrequency) Then
@@ -266,9 +270,6 @@ Partial Public Class clsPriceData
         ' AbsoluteLastRecord is RecCount - 1, so an empty Close array gives -1.
         mvarLastRec = cPrices.Close.Length - 1
         mvarRecCount = cPrices.Close.Length
-        If FilterActive Then
-            RemoveFilteredIntraday(MyDB, FirstRec, LastRec, Active1, Active2, Active3, ActiveTimes)
-        End If
         mvarPriceCount = mvarRecCount
         RestrictToCurrentSpan(mvarSpan)
         ' Clearing the flag after the span is applied lets the next call with the same ticker take
@@ -310,19 +311,20 @@ Partial Public Class clsPriceData
         For i As Integer = LastRec To FirstRec Step -1
             RemovePrice = False
             ThisPrice = MyDB.PriceByIndex(i)
-            ' DayOfWeek gives 0 for Sunday through 6 for Saturday.
-            DayNum = ThisPrice.DateOfTrade.DayOfWeek
-            ' A bar is dropped if it falls outside any active range; ranges 1, 2 and 3 use
-            ' ActiveTimes columns 1-2, 3-4 and 5-6 as start and end.
+            ' DayOfWeek gives 0 for Sunday through 6 for Saturday; the days' settings run 1 (Sunday)
+            ' to 7.
+            DayNum = ThisPrice.DateOfTrade.DayOfWeek + 1
+            ' A bar is dropped if it falls inside none of its day's active ranges; ranges 1, 2 and
+            ' 3 use ActiveTimes columns 1-2, 3-4 and 5-6 as start and end.
             If Not PassesIntradayFilters(ActiveTimes, Active1, DayNum, 1, 2, ThisPrice.DateOfTrade) Then
                 RemovePrice = True
             End If
-            ' AndAlso skips the later range checks once a bar is already marked for removal.
-            If Not RemovePrice AndAlso Not PassesIntradayFilters(ActiveTimes, Active2, DayNum, 3, 4, ThisPrice.DateOfTrade) Then
-                RemovePrice = True
+            ' AndAlso skips the later range checks once a bar is inside a range.
+            If RemovePrice AndAlso PassesIntradayFilters(ActiveTimes, Active2, DayNum, 3, 4, ThisPrice.DateOfTrade) Then
+                RemovePrice = False
             End If
-            If Not RemovePrice AndAlso Not PassesIntradayFilters(ActiveTimes, Active3, DayNum, 5, 6, ThisPrice.DateOfTrade) Then
-                RemovePrice = True
+            If RemovePrice AndAlso PassesIntradayFilters(ActiveTimes, Active3, DayNum, 5, 6, ThisPrice.DateOfTrade) Then
+                RemovePrice = False
             End If
             If RemovePrice Then
                 MyDB.DeletePriceFromRam(ThisPrice.DateOfTrade)

@@ -79,7 +79,6 @@ L0:
 
     Private Sub ExitForm()
         On Error GoTo L0
-        ExitForm()
         ' A CurrentFeed of 0 skips the stop. Any other feed is stopped before the settings are
         ' saved.
         If CurrentFeed <> 0 Then

@@ -50,6 +50,8 @@ Partial Public Class frmIntraday
                     objEodPrice.DateOfTrade = MktDateNoHrs
                 End If
 
+                ' The ticker's stored bars, so that a bar already stored for this time is found.
+                objIntraDB.LoadPriceFile(Ticker)
                 'If this date is already in the database then update it
                 If objIntraDB.ContainsDate(objEodPrice.DateOfTrade) Then
                     Try
@@ -77,7 +79,7 @@ Partial Public Class frmIntraday
                         objEodPriceExisting.Volume = Vol
                         objEodPriceExisting.Intraday = Intraday
                         ' The overwrite flag is the inverse of DoNotOverwritePrices.
-                        objIntraDB.AddPriceToDisk(objEodPrice, Not (DoNotOverwritePrices))
+                        objIntraDB.AddPriceToDisk(objEodPriceExisting, Not (DoNotOverwritePrices))
                     Catch ex As Exception
                         cLog.AddAction(ex, System.Reflection.MethodInfo.GetCurrentMethod)
                     End Try
@@ -203,7 +205,7 @@ PauseCollectKill:
             If Startup Then
                 TimerCollect.Interval = 100
             Else
-                TimerCollect.Interval = Val(txtDelay.Text) * 1000
+                TimerCollect.Interval = Val(txtXLDelay.Text) * 1000
             End If
             TimerCollect.Enabled = True
         End If

@@ -42,7 +42,7 @@ Public Class frmIntradaySettings
         cSettings.sSet("IntradaySubtractVolume", Me.chkVolume.Checked)
         cSettings.sSet("IntradayAutoFeed", Me.chkAuto.Checked)
         cSettings.sSet("IntradayDebug", Me.chkDebug.Checked)
-        cSettings.SaveSettings(FCVar.SETTINGS_FILE_WITH_PATH)
+        cSettings.SaveSettings(FCVar.DB_SETTINGS_FILEWITHPATH)
     End Sub
 
     Private Sub ReadSettings()

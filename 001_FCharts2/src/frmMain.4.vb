@@ -516,12 +516,12 @@ oops:
                 If p.Numberloaded > 0 Then
                     Dim sp As Integer = p.Span
                     Dim f As Integer = p.Frequency
-                    pc = Con.LatestPrice(CurrentWindow.CurrentCode)
+                    pc = Con.LatestPrice(fc.CurrentCode)
                     ' A chart is redrawn only when the latest stored trade differs from the loaded
                     ' data in date or closing price.
                     If pc.DateOfTrade <> p.MostRecentDate Or pc.Close <> p.MostRecentPrice Then
                         p.ForceRefresh()
-                        fc.DrawAllCharts(CurrentWindow.CurrentCode)
+                        fc.DrawAllCharts(fc.CurrentCode)
                         SuppressComboEvents = False
                         If p.AbsoluteLastRecord > 0 Then
                             ' Sounds are checked per chart, so several charts with the
