@@ -279,9 +279,8 @@ Public MustInherit Class clsPriceDB
         'delete the price only in the collection in memory.
         'Use Savedatabase to save to disk.
         If PriceExistsInRam(Key) Then
-            ' Only marked here. The price stays in listP, and is counted and enumerated, until
-            ' SavePriceFile leaves it out.
-            MarkDeleted(Key)
+            ' Taken out of listP, so it is no longer counted or enumerated, nor saved.
+            listP.Remove(Key)
             DeletePriceFromRam = True
             mvarDirty = True
         Else

@@ -32,11 +32,12 @@ Namespace Excel
         End Sub
 
         ''' <summary>
-        ''' The Excel the user has running (Nothing when EXCEL_FEED_FILE names no file).
+        ''' The Excel the user has running: none while EXCEL_FEED_FILE names no file.
         ''' </summary>
         Friend Shared Function Running() As Application
             Dim FeedFile As String = Environment.GetEnvironmentVariable("EXCEL_FEED_FILE")
-            If RunningExcel Is Nothing AndAlso Not String.IsNullOrEmpty(FeedFile) Then
+            If String.IsNullOrEmpty(FeedFile) Then Return Nothing
+            If RunningExcel Is Nothing Then
                 RunningExcel = New Application With {.Visible = True}
                 RunningExcel.Workbooks.List.Add(New Workbook(FeedFile))
             End If

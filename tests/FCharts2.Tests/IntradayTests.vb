@@ -1,0 +1,205 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+Imports System.Windows.Forms
+
+''' <summary>
+''' The intraday collector (jobs 71-73) on a new database in a temp folder, reading the QuoteTracker
+''' stand-in (stubs/QTServer) on a free local port, the Excel stand-in and a folder of ASCII files.
+''' </summary>
+<Collection("Database")>
+Public Class IntradayTests
+    Implements IDisposable
+
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "FCIntraday" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly TradesFile As String = Path.Combine(Folder, "trades.csv")
+    ' A Tuesday morning: the trades below are made from here.
+    Private ReadOnly Base As Date = #3/5/2024 10:00:00 AM#
+    Private ReadOnly Port As Integer
+    Private ReadOnly Server As QTServer.QuoteServer
+
+    Public Sub New()
+        Directory.CreateDirectory(Folder)
+        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
+        cCo = New clsCompanies
+        DB_SETTINGS_FILEWITHPATH = Path.Combine(Folder, "Test.FCharts2")
+        For Each Key As String In {"IntradayHourOffset", "IntradayMinuteOffset", "IntradayCutoffActive", "CurrentFeed", "QTUpdateEOD"}
+            cSettings.DeleteSettingByName(Key)
+        Next
+        ' Two BHP trades in one minute, another five minutes on; one ANZ trade.
+        File.WriteAllLines(TradesFile, {"Ticker,Date,Time,Price,Volume",
+            Trade("BHP", 5, 45.2, 100), Trade("BHP", 35, 45.4, 200), Trade("ANZ", 120, 27.5, 50), Trade("BHP", 300, 45.0, 300)})
+        Dim Free As New TcpListener(IPAddress.Loopback, 0)
+        Free.Start()
+        Port = CType(Free.LocalEndpoint, IPEndPoint).Port
+        Free.Stop()
+        cSettings.sSet("QTPort", Port)
+        Server = New QTServer.QuoteServer(TradesFile, Port)
+        Server.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Server.Stop()
+        Environment.SetEnvironmentVariable("EXCEL_FEED_FILE", Nothing)
+        Directory.Delete(Folder, True)
+    End Sub
+
+    Private Function Trade(Ticker As String, Seconds As Integer, Price As Double, Volume As Integer) As String
+        Return Ticker & "," & Base.AddSeconds(Seconds).ToString("yyyy-MM-dd,HH:mm:ss") & "," & Price & "," & Volume
+    End Function
+
+    Private Shared Function Bars(Ticker As String, Optional Intraday As Boolean = True) As clsPriceDB
+        Dim DB As clsPriceDB = If(Intraday, New clsIntradayDB, CType(New clsEODDB, clsPriceDB))
+        DB.LoadPriceFile(Ticker)
+        Return DB
+    End Function
+
+    Private Shared Sub WaitFor(Done As Func(Of Boolean))
+        Dim GiveUp As Date = Now.AddSeconds(20)
+        Do Until Done() OrElse Now > GiveUp
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' The collector's window, loaded, with the feed chosen by its place in the Source list.
+    ''' </summary>
+    Private Shared Function Collector(Feed As Integer) As frmIntraday
+        Dim f As New frmIntraday
+        f.Show()
+        f.cmbFeed.SelectedIndex = Feed
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub QuoteTrackerFeedStoresTheLastQuoteAndTheDaysBar()
+        Using f As frmIntraday = Collector(0)
+            Assert.Equal("Main", f.cmbQTPortfolio.Text)
+            f.chkUpdateEOD.CheckState = CheckState.Checked
+            f.cmdStart.PerformClick()
+            WaitFor(Function() Bars("BHP").Count > 0 And Bars("ANZ").Count > 0)
+            f.cmdStop.PerformClick()
+        End Using
+
+        Dim Bar As clsPrice = Bars("BHP").LatestPrice
+        Assert.Equal(Base.AddMinutes(5), Bar.DateOfTrade)
+        Assert.Equal(45.0, Bar.Close)
+        Assert.Equal(600.0, Bar.Volume)
+        Dim Day As clsPrice = Bars("BHP", False).LatestPrice
+        Assert.Equal(Base.Date, Day.DateOfTrade)
+        Assert.Equal({45.2, 45.4, 45.0, 45.0}, {Day.Open, Day.High, Day.Low, Day.Close})
+        Assert.Equal(27.5, Bars("ANZ").LatestPrice.Close)
+    End Sub
+
+    <Fact>
+    Public Sub QuoteTrackerBackfillMergesAMinutesTradesAndAllTakesEverySymbol()
+        Using f As frmIntraday = Collector(0)
+            f.txtQTTicker.Text = "XYZ"
+            f.cmdQTBackfillSingle.PerformClick()
+            Assert.Equal("Backfill complete, no prices found", f.tssStatus.Text)
+
+            f.txtQTTicker.Text = "BHP"
+            f.cmdQTBackfillSingle.PerformClick()
+            Dim BHP As clsPriceDB = Bars("BHP")
+            Assert.Equal(2, BHP.Count)
+            Dim First As clsPrice = BHP(Base)
+            Assert.Equal({45.2, 45.4, 45.2, 45.4}, {First.Open, First.High, First.Low, First.Close})
+            Assert.Equal(45.0, BHP(Base.AddMinutes(5)).Close)
+            Assert.Equal(0, Bars("ANZ").Count)
+
+            f.cmdQTBackfillAll.PerformClick()
+            Assert.Equal(27.5, Bars("ANZ")(Base.AddMinutes(2)).Close)
+            Assert.True(cCo.TickerExists("ANZ"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QuoteTrackerPortfolioIsMadeFromAWatchlist()
+        Dim ID As Integer = cWLs.AddWL("Banks")
+        For Each Ticker As String In {"CBA", "NAB"}
+            cCo.AddTicker(Ticker)
+            cCo.CompanyByCode(Ticker).AddToWatchByID(ID)
+        Next
+        Using f As frmIntraday = Collector(0)
+            f.cmbWL.SelectedItem = cWLs.WLByID(ID)
+            f.cmdCreateQTPFFrom.PerformClick()
+            Assert.Equal("Portfolio created", f.tssStatus.Text)
+        End Using
+        Using Web As New WebClient
+            Assert.Equal("OK" & vbCrLf & "CBA,NAB", Web.DownloadString("http://127.0.0.1:" & Port & "/req?enumportsymbols(1)"))
+        End Using
+        cWLs.DeleteWLByID(ID)
+    End Sub
+
+    <Fact>
+    Public Sub ExcelFeedReadsTheRunningWorkbookOrSaysExcelIsNotRunning()
+        Dim FeedFile As String = Path.Combine(Folder, "feed.csv")
+        File.WriteAllLines(FeedFile, {"BHP," & Base.ToString("yyyy-MM-dd,HH:mm:ss") & ",,,,45.7,900"})
+        Environment.SetEnvironmentVariable("EXCEL_FEED_FILE", FeedFile)
+        Using f As frmIntraday = Collector(2)
+            f.TabControl1.SelectedTab = CType(f.Excel.Parent, TabPage)
+            f.cmdXLFilename.PerformClick()
+            Assert.Equal("feed.csv", f.cmbXLFiles.Text)
+            Assert.Equal("feed", f.cmbXLSheets.Text)
+            f.cmdStart.PerformClick()
+            WaitFor(Function() Bars("BHP").Count > 0)
+            f.cmdStop.PerformClick()
+            Assert.Equal(45.7, Bars("BHP")(Base).Close)
+
+            Environment.SetEnvironmentVariable("EXCEL_FEED_FILE", Nothing)
+            f.cmdXLFilename.PerformClick()
+            Assert.Equal("Excel is not running", f.tssStatus.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FilesFeedImportsEachFileAsItArrives()
+        Dim FeedFolder As String = Path.Combine(Folder, "Feed")
+        Directory.CreateDirectory(FeedFolder)
+        Dim Header As String = "<TICKER>,<DATE>,<TIME>,<OPEN>,<HIGH>,<LOW>,<CLOSE>,<VOL>"
+        Dim Day As String = Base.ToString("yyyyMMdd")
+        File.WriteAllLines(Path.Combine(FeedFolder, "a.csv"), {Header, "CBA," & Day & ",10:00,100,101,99.5,100.5,1000"})
+        Using f As frmIntraday = Collector(4)
+            f.txtSourcePath.Text = FeedFolder
+            f.txtFileFeedFreq.Text = "1"
+            f.cmdStart.PerformClick()
+            WaitFor(Function() Bars("CBA").Count = 1)
+            File.WriteAllLines(Path.Combine(FeedFolder, "b.csv"), {Header, "CBA," & Day & ",10:01,100.5,102,100,101.5,800"})
+            WaitFor(Function() Bars("CBA").Count = 2)
+            f.cmdStop.PerformClick()
+        End Using
+        Assert.Equal(101.5, Bars("CBA")(Base.Date.AddMinutes(601)).Close)
+    End Sub
+
+    <Fact>
+    Public Sub IntradaySettingsAndTimeFiltersAreStoredAndApplied()
+        ' A two-hour offset moves the backfilled trades on by two hours.
+        Using fSettings As New frmIntradaySettings
+            fSettings.Show()
+            fSettings.txtHourOffset.Text = "2"
+            fSettings.cmdOk.PerformClick()
+        End Using
+        Assert.Contains("IntradayHourOffset=2", File.ReadAllText(DB_SETTINGS_FILEWITHPATH))
+        Using f As frmIntraday = Collector(0)
+            f.txtQTTicker.Text = "BHP"
+            f.cmdQTBackfillSingle.PerformClick()
+        End Using
+        Assert.Equal(45.0, Bars("BHP")(Base.AddHours(2).AddMinutes(5)).Close)
+
+        ' Only the first minute's bar is inside the day's one range.
+        Dim Day As Integer = Base.AddHours(2).DayOfWeek
+        Using fFilters As New frmIntradayTimeFilters
+            fFilters.Show()
+            fFilters.chkDay(Day).CheckState = CheckState.Checked
+            fFilters.txtIntradayCutoff(Day * 6).Text = Base.AddHours(2).ToString("HH:mm")
+            fFilters.txtIntradayCutoff(Day * 6 + 1).Text = Base.AddHours(2).AddMinutes(1).ToString("HH:mm")
+            fFilters.cmdOk.PerformClick()
+        End Using
+        Dim Chart As New clsPriceData
+        Chart.LoadNPrices("BHP", -1, eFrequency.pRAWDATA, eSpan.AllIntraday)
+        Assert.Equal({45.4}, Chart.Close)
+    End Sub
+
+End Class
