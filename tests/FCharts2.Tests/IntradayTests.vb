@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
+Imports System.Reflection
 Imports System.Threading
 Imports System.Windows.Forms
 
@@ -201,5 +202,58 @@ Public Class IntradayTests
         Chart.LoadNPrices("BHP", -1, eFrequency.pRAWDATA, eSpan.AllIntraday)
         Assert.Equal({45.4}, Chart.Close)
     End Sub
+
+    <Fact>
+    Public Sub OpenIntradayChartRedrawsWithTheNewPriceAndItsAlertRunsItsProgram()
+        cCo.AddTicker("BHP")
+        Dim DB As New clsIntradayDB
+        For i As Integer = 0 To 2
+            DB.AddPriceToRam(Bar(i, 45 + i / 10), True)
+        Next
+        DB.SavePriceFile("BHP")
+        ' The alert: formula (1) buys above 45.5, its sound is a custom one, and it runs a program.
+        cSettings.sSet("MainFormula0", "close > 45.5")
+        Using fAlerts As New frmAudioAlerts
+            fAlerts.Show()
+            fAlerts.optCustomSound(0).Checked = True
+            fAlerts.cmdOK.PerformClick()
+        End Using
+        Dim Ran As String = Path.Combine(Folder, "ran.txt")
+        cSettings.sSet("Exec1", Executable("alert.sh", "echo ran > '" & Ran & "'"))
+        ' Where no desktop opener is installed, one that runs the file stands in for it.
+        Dim OldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Executable("xdg-open", "exec ""$1""")
+        Environment.SetEnvironmentVariable("PATH", Folder & ":" & OldPath)
+
+        Using Main As New frmMain, Chart As New frmChart("1", "")
+            GetType(frmChart).GetMethod("InitChartWindows", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart, Nothing)
+            Chart.ChangeFreqAndSpan(eFrequency.pONEMIN, eSpan.AllIntraday)
+            Chart.DrawAllCharts("BHP")
+            Chart.cCharts(0).ChartSettings.Overlays.ActivateOverlay(eOverlays.INDICATOR12OVERLAY)
+            CType(GetType(frmMain).GetField("colWindows", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main), Collection).Add(Chart)
+            IForm = New frmIntraday
+            Assert.Equal(45.2, Chart.PriceData.MostRecentPrice)
+
+            DB.AddPriceToDisk(Bar(3, 45.8))
+            GetType(frmMain).GetMethod("RefreshTimer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Nothing, EventArgs.Empty})
+            Assert.Equal(45.8, Chart.PriceData.MostRecentPrice)
+            WaitFor(Function() File.Exists(Ran))
+        End Using
+        Environment.SetEnvironmentVariable("PATH", OldPath)
+        Assert.True(File.Exists(Ran))
+    End Sub
+
+    Private Function Bar(Minute As Integer, Close As Double) As clsPrice
+        Dim P As New clsPrice With {.Ticker = "BHP", .DateOfTrade = Base.AddMinutes(Minute), .Intraday = True}
+        P.Open = Close : P.High = Close : P.Low = Close : P.Close = Close : P.Volume = 100
+        Return P
+    End Function
+
+    Private Function Executable(Name As String, Command As String) As String
+        Dim FileName As String = Path.Combine(Folder, Name)
+        File.WriteAllText(FileName, "#!/bin/sh" & vbLf & Command & vbLf)
+        Process.Start("chmod", "+x " & FileName).WaitForExit()
+        Return FileName
+    End Function
 
 End Class
