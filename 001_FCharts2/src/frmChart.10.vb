@@ -694,7 +694,7 @@ Partial Public Class frmChart
     ''' <summary>
     ''' Reads LAYOUT_PATH\&lt;name&gt;.xml, as SaveLayout writes it, into this window's layout and
     ''' hands each chart pane its settings from it, so a later save holds the panes' current
-    ''' settings. With no such file the window gets one price chart with its axes at the current
+    ''' settings. With no such file the window gets a price chart and a volume chart with their axes at the current
     ''' frequency and span. The layout is kept in cLayouts under its ID. The caller applies the
     ''' layout's frequency and span (RedrawExistingChartsUsingLayout).
     ''' </summary>
@@ -707,12 +707,15 @@ Partial Public Class frmChart
             Else
                 mvarLayout = New clsLayout
                 mvarLayout.Name = strLayoutName
-                mvarLayout.ChartCount = 1
+                mvarLayout.ChartCount = 2
                 mvarLayout.Span = PriceData.Span
                 mvarLayout.Freq = PriceData.Frequency
                 mvarLayout(0).ChartType = eChartTypes.OHLCType
-                mvarLayout(0).Overlays.ActivateOverlay(eOverlays.PRICEAXIS)
-                mvarLayout(0).Overlays.ActivateOverlay(eOverlays.DATEAXIS)
+                mvarLayout(1).ChartType = eChartTypes.VolType
+                For ChartIndex As Integer = 0 To 1
+                    mvarLayout(ChartIndex).Overlays.ActivateOverlay(eOverlays.PRICEAXIS)
+                    mvarLayout(ChartIndex).Overlays.ActivateOverlay(eOverlays.DATEAXIS)
+                Next
             End If
 
             For ChartIndex As Integer = 0 To MaxCharts() - 1

@@ -387,7 +387,7 @@ Partial Public Class frmChart
             RaiseEvent ChangeTicker(cd)
 
             mvarCurrentCodeHidden = cd
-            CurrentCompany = cCo.CompanyByCode(Ticker)
+            CurrentCompany = cCo.CompanyByCode(cd)
 
             'Set Fixed Scale
             chkFixedScale.Checked = CurrentCompany.FixedScale
