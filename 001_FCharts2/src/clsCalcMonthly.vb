@@ -72,16 +72,18 @@ Public Class clsCalcMonthly
                 MonthStartDate = DayNo
             Next n
 
-            Tot = MonthCol.Count
-            ' The month still open when the loop ends is not added to MonthCol. Only the last
-            ' stored item's Close and DateOfTrade are set from it. If the month never changes, Tot
-            ' is 0 and every array is empty.
-            If Tot > 0 Then
-                ' Collection indexes start at 1, so index Tot is the last bar.
-                cPrice = MonthCol(Tot)
+            ' The month still open when the loop ends is the last bar. With no prices Tot is 0
+            ' and every array is empty.
+            If LastPrice >= FirstPrice Then
+                cPrice.Open = Opens(Idx)
+                cPrice.High = MonthHigh
+                cPrice.Low = MonthLow
                 cPrice.Close = MonthClose
                 cPrice.DateOfTrade = MonthStartDate
+                cPrice.Volume = MonthVol
+                MonthCol.Add(cPrice)
             End If
+            Tot = MonthCol.Count
 
             ReDim mvarMonthlyOpen(Tot - 1)
             ReDim mvarMonthlyHigh(Tot - 1)

@@ -22,29 +22,30 @@ Public Class clsCalcRSICalc
             AvgUp = 0
             AvgDn = 0
 
-            ReDim CloseBuffer(RSIPeriod - 1)
+            ' RSIPeriod changes need RSIPeriod + 1 closes in the ring.
+            ReDim CloseBuffer(RSIPeriod)
             ReDim mvarRSI(Pcount)
 
             Index = 0
             c = 0
             For pc = FirstPrice To LastPrice
                 CloseBuffer(Index) = DataArray(pc)
-                ' Until RSIPeriod closes have been seen the ring is not full, so RSI stays 0.
+                ' Until RSIPeriod + 1 closes have been seen the ring is not full, so RSI stays 0.
                 If c >= RSIPeriod Then
                     AvgUp = 0
                     AvgDn = 0
                     ' Index is the slot just written, so NextIndex gives the oldest close and the
                     ' scan walks the ring forward from there.
-                    Index2 = NextIndex(RSIPeriod, Index)
-                    Index3 = NextIndex(RSIPeriod, Index2)
+                    Index2 = NextIndex(RSIPeriod + 1, Index)
+                    Index3 = NextIndex(RSIPeriod + 1, Index2)
                     For i = 0 To RSIPeriod - 1
                         If CloseBuffer(Index2) < CloseBuffer(Index3) Then
-                            AvgUp = AvgUp + CloseBuffer(Index2)
+                            AvgUp = AvgUp + CloseBuffer(Index3) - CloseBuffer(Index2)
                         ElseIf CloseBuffer(Index2) > CloseBuffer(Index3) Then
-                            AvgDn = AvgDn + CloseBuffer(Index2)
+                            AvgDn = AvgDn + CloseBuffer(Index2) - CloseBuffer(Index3)
                         End If
                         Index2 = Index3
-                        Index3 = NextIndex(RSIPeriod, Index2)
+                        Index3 = NextIndex(RSIPeriod + 1, Index2)
                     Next
                     ' The small constant keeps the division finite when AvgDn is zero.
                     RS = AvgUp / (AvgDn + 0.0001)
@@ -53,7 +54,7 @@ Public Class clsCalcRSICalc
                 ElseIf c >= 0 Then
                     mvarRSI(pc) = 0
                 End If
-                Index = NextIndex(RSIPeriod, Index)
+                Index = NextIndex(RSIPeriod + 1, Index)
                 c = c + 1
             Next
 

@@ -68,14 +68,19 @@ Public Class clsCalcWeekly
                 wDate = [cDate]
             Next i
 
-            Dim n As Integer = wWeeklyPrices.Count
-            If n > 0 Then
-                cDailyPrice = CType(wWeeklyPrices.Item(n), clsPrice)
+            ' The week still open when the loop ends is the last bar.
+            If LastPrice >= FirstPrice Then
+                cDailyPrice.Open = Opens(FirstWOc)
+                cDailyPrice.High = wHigh
+                cDailyPrice.Low = wLow
                 cDailyPrice.Close = wClose
                 cDailyPrice.DateOfTrade = wDate
+                cDailyPrice.Volume = wVolume
+                wWeeklyPrices.Add(cDailyPrice)
             End If
+            Dim n As Integer = wWeeklyPrices.Count
 
-            ' With no completed week n is 0, and ReDim(-1) leaves every array empty.
+            ' With no prices n is 0, and ReDim(-1) leaves every array empty.
             ReDim mvarWeeklyOpen(n - 1)
             ReDim mvarWeeklyHigh(n - 1)
             ReDim mvarWeeklyLow(n - 1)

@@ -76,14 +76,18 @@ Public Class clsCalcYearly
                 Close = Closes(Price)
                 LastDate = DateOfTrade
             Next
-            ' The year still open at the end is never added. Its close and date overwrite the last
-            ' finished year instead. With a single year of data, N is 0 and the arrays are empty.
-            N = colYearly.Count
-            If N > 0 Then
-                cPrice = colYearly.Item(N)
+            ' The year still open at the end is the last bar. With no prices N is 0 and the
+            ' arrays are empty.
+            If LastPrice >= FirstPrice Then
+                cPrice.Open = Opens(firstPriceOfBar)
+                cPrice.High = High
+                cPrice.Low = Low
                 cPrice.Close = Close
                 cPrice.DateOfTrade = LastDate
+                cPrice.Volume = Volume
+                colYearly.Add(cPrice)
             End If
+            N = colYearly.Count
             'Stuff the collection into the array
             ReDim mvarYearlyOpen(N - 1)
             ReDim mvarYearlyHigh(N - 1)
