@@ -2422,10 +2422,7 @@ ErrorRead:
     End Sub
 
     Private Sub sError(ByVal ErrorDesc As String)
-        Try
-            Err.Raise(23500, "Parser", ErrorDesc)
-        Catch ex As Exception
-        End Try
+        Err.Raise(23500, "Parser", ErrorDesc)
 
     End Sub
 

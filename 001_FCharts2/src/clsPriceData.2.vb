@@ -379,11 +379,14 @@ PROC_EXIT:
             CalcMAVol()
         End If
 
-        mvarMAVol = Nothing
+        ReDim mvarM_VolumeSpike(RecCount - 1)
+        ReDim mvarM_VolumeFalls(RecCount - 1)
+        ReDim mvarM_VolumeRises(RecCount - 1)
+        ReDim mvarM_PercentVolChange(RecCount - 1)
 
         ' A zero volume on the current or previous record sets all four values to 0, so rise and
-        ' fall runs start again after it.
-        For i = mvarFirstRecordInSpan To mvarLastRecordInSpan
+        ' fall runs start again after it. The first record has no previous one.
+        For i = Math.Max(mvarFirstRecordInSpan, 1) To mvarLastRecordInSpan
 
             If mvarVolume(i) = 0 Or mvarVolume(i - 1) = 0 Then
                 mvarM_VolumeSpike(i) = 0

@@ -306,18 +306,22 @@ ErrLine:
 
     Public Sub SetLongEntryFormula(ByVal EntryFormula As String)
         cLongEntryExit.Interpreter.SetEntryFormula(EntryFormula)
+        cReady.LongEntryExitReady = False
     End Sub
 
     Public Sub SetLongExitFormula(ByVal ExitFormula As String)
         cLongEntryExit.Interpreter.SetExitFormula(ExitFormula)
+        cReady.LongEntryExitReady = False
     End Sub
 
     Public Sub SetShortEntryFormula(ByVal EntryFormula As String)
         cShortEntryExit.Interpreter.SetEntryFormula(EntryFormula)
+        cReady.ShortEntryExitReady = False
     End Sub
 
     Public Sub SetShortExitFormula(ByVal ExitFormula As String)
         cShortEntryExit.Interpreter.SetExitFormula(ExitFormula)
+        cReady.ShortEntryExitReady = False
     End Sub
 
 End Class

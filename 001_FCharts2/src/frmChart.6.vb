@@ -778,17 +778,15 @@ L0:     cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod)
 
         On Error GoTo L0
 
-        ' The text box's Tag holds the formula's index, and FormulaDB is looked up by that index
-        ' as a string. If a step fails, Resume Next logs the error and the following lines run
-        ' anyway.
-        Dim Index As Integer = CInt(txtFormula(LabelIndex).Tag)
-        Dim tmpFormula As clsFormula = FormulaDB(CStr(Index))
-        Dim NewFormulaText As String = FormulaEditor(tmpFormula.Text, tmpFormula.Name, LabelIndex)
+        ' The editor opens on the box's formula under the name saved for that box. OK stores it
+        ' as the box's formula (FormulaText<n>), which the boxes are refilled from. If a step
+        ' fails, Resume Next logs the error and the following lines run anyway.
+        Dim NewFormulaText As String = FormulaEditor(txtFormula(LabelIndex).Text, cSettings.sGet("FormulaName" & LabelIndex, ""), LabelIndex)
 
-        ' The formula boxes are refilled only when the editor returned different text.
-        If NewFormulaText <> tmpFormula.Text Then
-            tmpFormula.Text = NewFormulaText
+        ' The formula boxes are refilled only when the editor returned a formula.
+        If NewFormulaText <> "" Then
             FillFormulaBoxes()
+            DrawAllCharts()
         End If
 
         Exit Sub
@@ -801,6 +799,15 @@ L0:     cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod)
     Private Sub mnuChooseFormula_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuChooseFormula.Click
         FormulaPicker()
         FillFormulaBoxes()
+        DrawAllCharts()
+    End Sub
+
+    ''' <summary>
+    ''' The menu acts on the formula box whose label (or box) it was opened from.
+    ''' </summary>
+    Private Sub ctxFormulaMenu_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxFormulaMenu.Opening
+        LabelIndex = Math.Max(Array.IndexOf(lblFormula, ctxFormulaMenu.SourceControl), Array.IndexOf(txtFormula, ctxFormulaMenu.SourceControl))
+        If LabelIndex < 0 Then LabelIndex = 0
     End Sub
 
 End Class

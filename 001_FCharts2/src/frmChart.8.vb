@@ -713,7 +713,7 @@ err_Renamed:
     ''' </summary>
     Private Sub StoreNewFormula()
         For cnt As Integer = 0 To 3
-            cSettings.sSet("MainFormula" & cnt, txtFormula(cnt).Text)
+            cSettings.sSet("FormulaText" & cnt, txtFormula(cnt).Text)
         Next cnt
         FormulaeToPricedata()
         FillFormulaBoxes()
@@ -729,7 +729,7 @@ err_Renamed:
         ' Both txtFormula and lblFormula must hold at least four elements. A failure on one box is
         ' logged and the loop carries on with the next.
         For cnt As Integer = 0 To 3
-            sFormula = cSettings.sGet("MainFormula" & cnt, "")
+            sFormula = cSettings.sGet("FormulaText" & cnt, "")
             txtFormula(cnt).Text = sFormula
             ToolTip1.SetToolTip(lblFormula(cnt), "Right-click to open formula builder.  Left-click for options.")
         Next cnt

@@ -25,8 +25,7 @@ Friend Class frmFormulaEntry
                 txtDescription.Text = Description
                 txtFormula.Text = tmpFormula
                 
-                    ' The array is zero-based, so FormulaType must be 0 to 3 here. The Tags that
-                    ' feed FormulaIndex run from 1 to 4.
+                    ' The array is zero-based, so FormulaType must be 0 to 3 here.
                     optFormulaType(FormulaType).Checked = True
                 
             Else
@@ -182,9 +181,6 @@ Friend Class frmFormulaEntry
          On Error GoTo L0
             
             Init()
-            For Each rbo As RadioButton In optFormulaType
-                AddHandler rbo.CheckedChanged, AddressOf optFormulaType_CheckedChanged
-            Next
             ' Unregistered copies cannot pick the third or fourth type.
             If FCVar.Registered = False Then
                     optFormulaType(2).Enabled = False
@@ -207,6 +203,10 @@ Friend Class frmFormulaEntry
              Exit Sub
          End If
          optFormulaType = New RadioButton() {_optFormulaType_0, _optFormulaType_1, _optFormulaType_2, _optFormulaType_3}
+         ' Hooked here, before EditFormula checks the formula's type, so FormulaIndex follows it.
+         For Each rbo As RadioButton In optFormulaType
+             AddHandler rbo.CheckedChanged, AddressOf optFormulaType_CheckedChanged
+         Next
         Initialised = True
 
     End Sub
@@ -282,9 +282,9 @@ Friend Class frmFormulaEntry
       End Function
       
       Private Sub optFormulaType_CheckedChanged(sender As Object, e As EventArgs)
-        ' This runs for every button whose state changes, checked or unchecked, and takes that
-        ' button's Tag ("1" to "4").
-        FormulaIndex = CInt(DirectCast(sender, RadioButton).Tag)
+        ' This runs for every button whose state changes, checked or unchecked; the checked one's
+        ' Tag ("1" to "4") gives the 0-based index that the settings keys and formula types use.
+        If DirectCast(sender, RadioButton).Checked Then FormulaIndex = CInt(DirectCast(sender, RadioButton).Tag) - 1
       End Sub
 
     Private Sub _optFormulaType_0_CheckedChanged(sender As Object, e As EventArgs) Handles _optFormulaType_0.CheckedChanged

@@ -69,7 +69,8 @@ FormulaEditorError:
         Dim f As frmFormulaPicker
 
         f = New frmFormulaPicker
-        f.Show()
+        ' Modal: the picks are saved as FormulaText0-3 when the picker is closed with OK.
+        If Registered Then f.Pick1to4() Else f.Pick1and2()
 
     End Sub
 
