@@ -42,10 +42,11 @@ Public Class clsAdvanceDecline
                 lngCompanyCount = lngCompanyCount + 1
 
                 'the prices are read from the database
-                If cCo.Deleted = False Then
-                    ticker = Trim(cCo.Ticker)
+                ticker = Trim(cCo.Ticker)
+                If cCo.Deleted = False AndAlso cFile.FileExists(db.PriceFileWithPath(ticker)) Then
                     oDS = db.ReadPricesAfter(ticker, StartDate)
-                    For Each oPrice In oDS
+                    ' ReadPricesAfter gives the newest first; each close is compared with the day before.
+                    For Each oPrice In oDS.Cast(Of clsPrice).OrderBy(Function(p) p.DateOfTrade)
                         ' Prices after EndDate are skipped and do not advance the day count.
                         If oPrice.DateOfTrade <= EndDate Then
                             'compare each price with the previous price and

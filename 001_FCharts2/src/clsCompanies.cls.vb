@@ -41,8 +41,7 @@ Public Class clsCompanies
         Get
             Dim clsTemp As clsCompany
 
-            ' SortedList returns Nothing for an unknown key, so CompanyTitle requires a ticker
-            ' that is present.
+            ' SortedList returns Nothing for an unknown key.
             clsTemp = listCo.Item(Key.ToUpper)
 
             Return clsTemp
@@ -121,6 +120,7 @@ Public Class clsCompanies
         Dim cTemp As clsCompany
 
         cTemp = Company(Ticker)
+        If cTemp Is Nothing Then Return ""
         Return cTemp.Title
     End Function
     Public Sub ResetAllWatch()

@@ -345,7 +345,7 @@ Public Class clsCompany
         For Each cTmp As clsTran In ptoInvest
             QtyHeld += cTmp.QtyStillHeld
             QtyOfptoinvest += cTmp.QtyStillHeld
-            TotCostOfptoinvest += cTmp.QtyStillHeld * cTmp.Ea + cTmp.ProportionalCosts
+            TotCostOfptoinvest += cTmp.QtyStillHeld * cTmp.Ea + cTmp.Costs * cTmp.QtyStillHeld / cTmp.Qty
         Next
         Dim AvgCost As Double
         If QtyOfptoinvest = 0 Then
@@ -1079,7 +1079,7 @@ Public Class clsCompany
             If IndexCount() > 0 Then
                 xmlstr.AppendLine(vbTab & vbTab & "<INDEXES>")
                 For i = 1 To IndexCount()
-                    xmlstr.AppendLine(vbTab & vbTab & vbTab & cXML.EncloseBool(InIndex(i), "<ININDEX>", "</ININDEX>"))
+                    xmlstr.AppendLine(vbTab & vbTab & vbTab & cXML.EncloseInt(mvarInIndex(i), "<ININDEX>", "</ININDEX>"))
                 Next
                 xmlstr.AppendLine(vbTab & vbTab & "</INDEXES>")
             End If
@@ -1120,6 +1120,11 @@ Public Class clsCompany
             If mvarTotalPaid <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarTotalPaid, "<TotalPaid>", "</TotalPaid>"))
             If mvarYield <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarYield, "<Yield>", "</Yield>"))
             If mvarNTA <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarNTA, "<NTA>", "</NTA>"))
+            If mvarDividend <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarDividend, "<Dividend>", "</Dividend>"))
+            If mvarDividend2 <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarDividend2, "<Dividend2>", "</Dividend2>"))
+            If mvarEarnings <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarEarnings, "<Earnings>", "</Earnings>"))
+            If mvarPE <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarPE, "<PE>", "</PE>"))
+            If mvarCGVI <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarCGVI, "<CGVI>", "</CGVI>"))
 
             If mvarOptionsExercise <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarOptionsExercise, "<OptionsExercise>", "</OptionsExercise>"))
             If mvarOptionsIssued <> 0 Then xmlstr.AppendLine(vbTab & vbTab & cXML.EncloseFloat(mvarOptionsIssued, "<OptionsIssued>", "</OptionsIssued>"))
@@ -1182,6 +1187,9 @@ Public Class clsCompany
             mvarDebtEquity = cXML.ExtractFloat(XMLData, "<DebtEquity>", "</DebtEquity>")
 
             mvarLastNTA = cXML.ExtractFloat(XMLData, "<LastNTA>", "</LastNTA>")
+            mvarIssuedShares = cXML.ExtractFloat(XMLData, "<IssuedShares>", "</IssuedShares>")
+            mvarLastClose = cXML.ExtractFloat(XMLData, "<LastClose>", "</LastClose>")
+            mvarLastDate = cXML.ExtractDate(XMLData, "<LastDate>", "</LastDate>")
 
             mvarBreakevenMultiplier = cXML.ExtractFloat(XMLData, "<BreakevenMultiplier>", "</BreakevenMultiplier>")
             mvarRating = cXML.ExtractInt(XMLData, "<Rating>", "</Rating>")
@@ -1207,7 +1215,7 @@ Public Class clsCompany
             cXML.ExtractXMLArray(XMLData, "<INDEXES>", "</INDEXES>", "</ININDEX>", cary)
             For i = 0 To cary.Length - 1
                 If InStr(1, cary(i), "<ININDEX>", CompareMethod.Text) > 0 Then
-                    InIndex(cXML.ExtractInt(cary(i), "<INDEX>", "</INDEX>")) = True
+                    InIndex(cXML.ExtractInt(cary(i), "<ININDEX>", "</ININDEX>")) = True
                 End If
             Next
             cXML.ExtractXMLArray(XMLData, "<TRANS>", "</TRANS>", "</TRAN>", cary)

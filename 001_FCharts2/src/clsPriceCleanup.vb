@@ -124,7 +124,7 @@ Error_Handler:
     Public Sub WipeOrphanPrices()
         On Error GoTo Error_Handler
         Dim cBDB As New clsEODDB
-        Dim cBDBI As New clsEODDB
+        Dim cBDBI As New clsIntradayDB
         Dim StartFolder, DataPath As String
 
         Dim NumCount, CurrentCount As Integer

@@ -248,6 +248,7 @@ Partial Public Class frmChart
                 tsi.Enabled = False
             Next
             mnu1and2Indicators.Enabled = True
+            mnuAddNews.Enabled = False
 
             'Index charts
             mnuAddToIndex.Enabled = False

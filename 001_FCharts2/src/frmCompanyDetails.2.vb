@@ -188,14 +188,14 @@ Partial Friend Class frmCompanyDetails
                 txtCompanyTitle.Text = .Title
                 txtComments.Text = .Comments
                 txtSector.Text = UCase(.Sector)
-                ' Date.FromOADate(0) marks an unset date and is shown blank rather than as a real
-                ' date.
-                If .ExDivDate = Date.FromOADate(0) Then
+                ' A date up to Date.FromOADate(0), such as an unset Date, is shown blank rather
+                ' than as a real date.
+                If .ExDivDate <= Date.FromOADate(0) Then
                     lblExDivDate0.Text = ""
                 Else
                     lblExDivDate0.Text = cDateSubs.ShortFormatDate(.ExDivDate)
                 End If
-                If .ExDivDate2 = Date.FromOADate(0) Then
+                If .ExDivDate2 <= Date.FromOADate(0) Then
                     lblExDivDate1.Text = ""
                 Else
                     lblExDivDate1.Text = cDateSubs.ShortFormatDate(.ExDivDate2)
@@ -219,7 +219,7 @@ Partial Friend Class frmCompanyDetails
                         chkIndex(i).Checked = False
                     End If
                 Next
-                If .OptionsExpiry = Date.FromOADate(0) Then
+                If .OptionsExpiry <= Date.FromOADate(0) Then
                     lblExpiryDate.Text = ""
                 Else
                     lblExpiryDate.Text = cDateSubs.ShortFormatDate(.OptionsExpiry)

@@ -139,7 +139,7 @@ ErrHandler:
 	Private Sub cmdScanResults_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdScanResults.Click
 		Dim LogFilename As String
 		On Error GoTo ErrHandler
-		LogFilename = cFileSel.GetFile(DATAPATH, "*.log")
+		LogFilename = cFileSel.GetFile(SCAN_RESULTS_PATH, "*.csv")
 		' An empty name means no log file was chosen.
 		If LogFilename <> "" Then
 			Me.Text = "Trade Tester: " & CurrentCode

@@ -198,8 +198,9 @@ L0:
 
     Private Sub frmPriceDetails_FormClosing(ByVal eventSender As Object, ByVal eventArgs As FormClosingEventArgs) Handles MyBase.FormClosing
 
-        ' Closing with the window's close box counts as Cancel, so the caller sees no change.
-        If eventArgs.CloseReason = CloseReason.UserClosing Then
+        ' Closing with the window's close box counts as Cancel, so the caller sees no change. Mono
+        ' also raises this after OK or Delete has hidden the dialog; that close keeps the change.
+        If eventArgs.CloseReason = CloseReason.UserClosing AndAlso Me.Visible Then
             DetailsAltered = False
         End If
         eventArgs.Cancel = eventArgs.Cancel
