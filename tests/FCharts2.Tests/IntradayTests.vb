@@ -212,7 +212,7 @@ Public Class IntradayTests
         Next
         DB.SavePriceFile("BHP")
         ' The alert: formula (1) buys above 45.5, its sound is a custom one, and it runs a program.
-        cSettings.sSet("MainFormula0", "close > 45.5")
+        cSettings.sSet("FormulaText0", "close > 45.5")
         Using fAlerts As New frmAudioAlerts
             fAlerts.Show()
             fAlerts.optCustomSound(0).Checked = True
