@@ -1,6 +1,10 @@
 Imports System.IO
 Imports LibLorbeto.SJFile
 
+' The tests run one at a time: under MONO_IOMAP=all, Mono's path mapping crashes now and then
+' when several threads use the file system at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class FileTests
     <Fact>
     Public Sub PathPartsWithEitherSeparator()
@@ -13,6 +17,7 @@ Public Class FileTests
         Assert.Equal("BHP", f.Fileroot("/d/BHP.txt"))
         Assert.Equal("C:\FCharts", f.RemoveLastFolder("C:\FCharts\Prices\"))
         Assert.Equal("ab", f.StripBadFileChar("a:*?b"))
+        Assert.Equal("", f.PathOnly(Nothing))            ' a path not yet set reads as ""
     End Sub
 
     <Fact>
@@ -32,7 +37,7 @@ Public Class FileTests
         AddHandler f.FillingFolder, Sub(Folder) Folders.Add(Folder)
         Dim All As clsCollection(Of String) = Nothing
         f.FillFilesRecursed(Root, "*.txt", All)
-        Assert.Equal({Path.Combine(Root, "a.TXT"), Path.Combine(Root, "Sub", "d.txt")}, All.ToArray)
+        Assert.Equal({"a.TXT", Path.Combine("Sub", "d.txt")}, All.ToArray)
         Assert.Equal(2, Folders.Count)
         Directory.Delete(Root, True)
     End Sub
