@@ -92,7 +92,7 @@ Public Class frmDiagnose
 				' Case-insensitive substring test, so the first keyword found anywhere in the path
 				' adds it once.
 				If InStr(1, FileString, KeyWord, CompareMethod.Text) Then
-					Report.List1.Items.Add(Files.Item(i))
+					Report.List1.Items.Add(DirectoryString & Files.Item(i))
 					Exit For
 				End If
 			Next

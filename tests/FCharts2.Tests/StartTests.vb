@@ -204,7 +204,10 @@ Public Class StartTests
 
     <Fact>
     Public Sub DiagnosticReportListsTheCompanyFileItFound()
-        CoDB.WriteDatabase(cCo, XML_COMPANY_FILENAME)
+        ' A copy of a database in a folder below the data folder.
+        Dim Copy As String = Path.Combine(DATAPATH, "Copy", "FC2Co.xml")
+        Directory.CreateDirectory(Path.GetDirectoryName(Copy))
+        CoDB.WriteDatabase(cCo, Copy)
         Dim Found As String() = Nothing
         OnDialog(Of frmDiagnose)(Sub(d)
                                      OnDialog(Of frmDiagnoseReport)(Sub(r)
@@ -216,7 +219,7 @@ Public Class StartTests
                                      d.Close()
                                  End Sub)
         S.Main.mnuDiagnose.PerformClick()
-        Assert.Contains(XML_COMPANY_FILENAME, Found)
+        Assert.Contains(Copy, Found)
     End Sub
 
     <Fact>
