@@ -66,6 +66,7 @@ Public Class clsImportFC1Formulae
         s = cFCIni.sGet("FormulaText" & i, "")
         If s <> "" Then
           f = New clsFormula
+          f.ID = "FC1_" & i
           f.Text = s
           f.Desc = cFCIni.sGet("FormulaDesc" & i, "")
           f.Name = cFCIni.sGet("FormulaName" & i, "")

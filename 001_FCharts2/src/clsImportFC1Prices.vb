@@ -71,7 +71,7 @@ Public Class clsImportFC1Prices
             PriceFile = IO.Path.Combine(PricePath, PriceFile)
 
             ' We only want to deal with files without an extension or .idy files
-            If cFile.ExtOnly(PriceFile) = "" Or cFile.ExtOnly(PriceFile).ToLower = ".idy" Then
+            If cFile.ExtOnly(PriceFile) = "" Or cFile.ExtOnly(PriceFile).ToLower = "idy" Then
                 Ticker = cFile.FileWithoutExt(cFile.FileOnly(PriceFile))
                 ImportPriceFile(Ticker, PriceFile)
                 RaiseEvent Progress("Importing " & cFile.FileOnly(PriceFile), Cnt, Files.Count)

@@ -102,7 +102,10 @@ Public Class clsImporter
             ' Any first row containing "close" in any case is treated as a header.
             If LooksLikeHeader(Top_Row) Then
                 'We have been passed a header row.
-                ImportSuccess = ImportDataWithHeader(u, AllData, oSet, UCase(cFile.FileWithoutExt(cFile.FileOnly(Filename))))
+                Dim FileTicker As String = UCase(cFile.FileWithoutExt(cFile.FileOnly(Filename)))
+                ' The clipboard's rows carry their own ticker; the name of its temporary file is none.
+                If FileTicker = "CLIPDATA" Then FileTicker = ""
+                ImportSuccess = ImportDataWithHeader(u, AllData, oSet, FileTicker)
             Else
                 'No header row. Assume default.
                 ImportSuccess = ImportDataWithoutHeader(u, AllData, oSet)

@@ -207,8 +207,7 @@ L0:
         Else
             If List1.SelectedIndex <> -1 Then
                 cLog.AddAction("Reading BODHI registry keys", System.Reflection.MethodBase.GetCurrentMethod)
-                cLog.AddAction("Stub", System.Reflection.MethodBase.GetCurrentMethod)
-                BodhiPath = My.Computer.Registry.CurrentUser.GetValue(BODHI_KEY & "\" & List1.Text)
+                BodhiPath = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\" & BODHI_KEY & "\" & List1.Text, "", "")
             End If
         End If
 
@@ -329,8 +328,7 @@ L0:
         Else
             cLog.AddAction("Reading Registry Key", System.Reflection.MethodBase.GetCurrentMethod)
             SaveLog(cLog.GetLatest)
-            cLog.AddAction("Stub", System.Reflection.MethodBase.GetCurrentMethod)
-            BodhiPath = My.Computer.Registry.CurrentUser.GetValue(BODHI_KEY & "\" & List1.Text)
+            BodhiPath = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\" & BODHI_KEY & "\" & List1.Text, "", "")
         End If
 
         If BodhiPath = "" Then
@@ -520,17 +518,15 @@ L0:
         Dim Q As Object
         Dim vSubKeyNames As Object
         List1.Items.Clear()
-        cLog.AddAction("Stub", System.Reflection.MethodBase.GetCurrentMethod)
 
-        vSubKeyNames = My.Computer.Registry.CurrentUser.GetSubKeyNames()(BODHI_KEY)
+        vSubKeyNames = My.Computer.Registry.CurrentUser.OpenSubKey(BODHI_KEY).GetSubKeyNames()
 
         ' 8200 is vbArray + vbString; anything other than a string array leaves List1 empty.
         If VarType(vSubKeyNames) <> 8200 Then
             Exit Sub
         End If
         For i = 0 To UBound(vSubKeyNames)
-            cLog.AddAction("Stub", System.Reflection.MethodBase.GetCurrentMethod)
-            Q = My.Computer.Registry.CurrentUser.GetSubKeyNames()("Databases\BodhiOne\" & vSubKeyNames(i))
+            Q = My.Computer.Registry.CurrentUser.OpenSubKey("Databases\BodhiOne\" & vSubKeyNames(i)).GetSubKeyNames()
             ' Each list entry is "<subkey>\<subsubkey>" under BODHI_KEY. The same text is used
             ' later to read the database path from the registry.
             For i2 = 0 To UBound(Q)
@@ -603,7 +599,7 @@ L0:
             For i = 0 To Cnt - 1
                 BadInput = False
                 gBodhiData = bPr(i)
-                cPrice.DateOfTrade = DateValue(Format(gBodhiData.DateOfTrade, "YYYY-MM-dd"))
+                cPrice.DateOfTrade = Date.FromOADate(gBodhiData.DateOfTrade).Date
                 If Not BadInput Then cPrice.Open = MyRound(gBodhiData.Open)
                 If Not BadInput Then cPrice.Close = MyRound(gBodhiData.Close)
                 If Not BadInput Then cPrice.High = MyRound(gBodhiData.High)
@@ -740,8 +736,7 @@ L0:
         Dim StrPath As String
 
         ' The registry value under BODHI_KEY plus the selected entry holds the database folder.
-        StrPath = My.Computer.Registry.CurrentUser.GetValue(BODHI_KEY & "\" & List1.Text)
-        cLog.AddAction("Stub", System.Reflection.MethodBase.GetCurrentMethod)
+        StrPath = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\" & BODHI_KEY & "\" & List1.Text, "", "")
         FillEventList(StrPath)
 
         Exit Sub
@@ -783,10 +778,10 @@ L0:
                             Else
                                 sDone = "  "
                             End If
-                            ' List2 is sorted, so the leading "YYYY/MM/dd" text orders items by
+                            ' List2 is sorted, so the leading "yyyy/MM/dd" text orders items by
                             ' event date. The run of tabs pushes the record number out of the
                             ' visible columns.
-                            If Fact <> "" Then List2.Items.Add(Format(bEvent.Taken, "YYYY/MM/dd") & vbTab & File & vbTab & sDone & Fact & vbTab & vbTab & vbTab & vbTab & vbTab & i)
+                            If Fact <> "" Then List2.Items.Add(Format(Date.FromOADate(bEvent.Taken), "yyyy/MM/dd") & vbTab & File & vbTab & sDone & Fact & vbTab & vbTab & vbTab & vbTab & vbTab & i)
                         End If
                     End If
                 Next i
@@ -831,9 +826,7 @@ L0:
         Dim Cls2 As clsEODDB
 
         cSubs.BusyMouse()
-        EventPath = My.Computer.Registry.CurrentUser.GetValue(BODHI_KEY & "\" & List1.Text)
-
-        cLog.AddAction("Stub", System.Reflection.MethodBase.GetCurrentMethod)
+        EventPath = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\" & BODHI_KEY & "\" & List1.Text, "", "")
 
         Cls2 = New clsEODDB
 
@@ -878,7 +871,7 @@ L0:
                         ' and later prices are left as stored.
                         If cPrice.DateOfTrade < Date.FromOADate(bEvent.Taken) Then
                             ApplyEvent(bEvent, cPrice)
-                            Cls2.AddPriceToDisk(cPrice, False)
+                            Cls2.AddPriceToDisk(cPrice, True)
                         End If
                     Next cPrice
 

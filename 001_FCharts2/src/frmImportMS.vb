@@ -598,14 +598,14 @@ Partial Public Class frmImportMS
         ' Any file of the same name in the output folder is erased first, so the move can take its
         ' name.
         cFile.EraseFile(Path.Combine(txtOutputPath.Text, s))
-        Rename(Path.Combine(Path.Combine(FCVar.DATAPATH, "msdata"), s), Path.Combine(txtOutputPath.Text, s))
+        Rename(Path.Combine(FCVar.MSDATAPATH, s), Path.Combine(txtOutputPath.Text, s))
         s = Dir()
       Loop
     End If
     s = "Deleting temporary files"
     SaveLog(s, False)
     cDelay.DoEvents()
-    cFile.EraseFile(Path.Combine(Path.Combine(FCVar.DATAPATH, "msdata"), "*.txt"))
+    cFile.EraseFile(Path.Combine(FCVar.MSDATAPATH, "*.txt"))
     cDelay.DoEvents()
 
     cDelay.DoEvents()
@@ -690,9 +690,9 @@ ErrHandler:
 
     'In all cases, the data is stored in files f???.dat or f???.mwd
     'The name of the files can be extracted from the xmaster, emaster, or master files in the ms data storage folder
-    filexmaster = Path.Combine(MSBasePath, "xmaster")
-    fileemaster = Path.Combine(MSBasePath, "emaster")
-    filemaster = Path.Combine(MSBasePath, "master")
+    filexmaster = Path.Combine(MSBasePath, "XMASTER")
+    fileemaster = Path.Combine(MSBasePath, "EMASTER")
+    filemaster = Path.Combine(MSBasePath, "MASTER")
     ReDim FileList(5000)
     ReDim Tickers(5000)
     ReDim TimeFrame(5000)
@@ -730,7 +730,7 @@ ErrHandler:
           ' Tickers outside the MinCodeLen..MaxCodeLen settings are logged and left out.
           If Len(tickercode) >= MinCodeLen And Len(tickercode) <= MaxCodeLen Then
             FileCount = FileCount + 1
-            FileList(FileCount) = Path.Combine(MSBasePath, "F" & CStr(FileNum) & ".dat")
+            FileList(FileCount) = Path.Combine(MSBasePath, "F" & CStr(FileNum) & ".DAT")
             TimeFrame(FileCount) = Chr(Emaster_D.Time_Frame)
             NumFields(FileCount) = Emaster_D.Number_Of_Fields
             Tickers(FileCount) = tickercode
@@ -818,7 +818,7 @@ ErrHandler:
           tickercode = Trim(tickercode)
           If Len(tickercode) >= MinCodeLen And Len(tickercode) <= MaxCodeLen Then
             FileCount = FileCount + 1
-            FileList(FileCount) = Path.Combine(MSBasePath, "F" & CStr(FileNum) & ".dat")
+            FileList(FileCount) = Path.Combine(MSBasePath, "F" & CStr(FileNum) & ".DAT")
             TimeFrame(FileCount) = Chr(Master_D.Time_Frame)
             NumFields(FileCount) = Master_D.Number_Of_Fields
             Tickers(FileCount) = tickercode

@@ -52,6 +52,13 @@ Partial Public Class frmMain
 
 	Public Sub New()
 		InitializeComponent()
+		' Files dropped on the window, or on the MDI area that covers it, are imported.
+		AllowDrop = True
+		For Each c As MdiClient In Controls.OfType(Of MdiClient)()
+			c.AllowDrop = True
+			AddHandler c.DragEnter, AddressOf frmMain_DragEnter
+			AddHandler c.DragDrop, AddressOf frmMain_DragDrop
+		Next
 	End Sub
 
 	Private Sub mnuMyNotes_Click(eventSender As System.Object, eventArgs As System.EventArgs)
@@ -138,6 +145,19 @@ Partial Public Class frmMain
 		End Try
 
 
+	End Sub
+
+	Private Sub frmMain_DragEnter(sender As Object, e As DragEventArgs) Handles Me.DragEnter
+		If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
+	End Sub
+
+	Private Sub frmMain_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
+		' DragImport reads the dropped names as a Files collection that counts from 1.
+		Dim Files As New Collection
+		For Each f As String In e.Data.GetData(DataFormats.FileDrop)
+			Files.Add(f)
+		Next
+		DragImport(New With {.Files = Files}, e.Effect, 0, 0, e.X, e.Y)
 	End Sub
 
 #End Region

@@ -425,9 +425,6 @@ Bye:
 
     Private Sub CreateImporter()
         NewImp = New clsImportPrices
-        AddHandler NewImp.Progress, AddressOf ImportProgress
-        AddHandler NewImp.Started, AddressOf StartedImport
-        AddHandler NewImp.Finished, AddressOf FinishedImport
     End Sub
 
     Private Sub LoadRecentFileList()

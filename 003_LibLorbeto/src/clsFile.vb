@@ -213,6 +213,8 @@ Namespace SJFile
         Public Sub EraseFile(Filename As String)
             Try
                 If File.Exists(Filename) Then File.Delete(Filename)
+                ' A name with wildcards erases every file in its folder that it matches.
+                If Filename.Contains("*") Then MatchingFiles(PathOnly(Filename), FileOnly(Filename)).ForEach(AddressOf File.Delete)
             Catch ex As Exception
                 If Log IsNot Nothing Then Log.AddAction(ex, Reflection.MethodBase.GetCurrentMethod)
             End Try

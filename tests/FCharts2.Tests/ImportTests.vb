@@ -1,7 +1,51 @@
 Imports System.IO
+Imports System.Windows.Forms
 
 ''' <summary>
-''' The price and company data imports (jobs 7, 10, 17-21), on a new database in a temp folder.
+''' Answers the program's message boxes and file dialogs while a click runs: each reply in turn is
+''' a DialogResult for a message box, or a name typed into a file dialog ("" takes what the dialog
+''' shows, Nothing cancels it). Message boxes past the replies get OK.
+''' </summary>
+Friend Class DialogReplies
+    Implements IDisposable
+
+    Private WithEvents Ticker As New Timer With {.Interval = 100}
+    Private ReadOnly Replies As New Queue(Of Object)
+
+    Public Sub New(ParamArray Answers() As Object)
+        For Each a As Object In Answers
+            Replies.Enqueue(a)
+        Next
+        Ticker.Start()
+    End Sub
+
+    Private Sub Ticker_Tick() Handles Ticker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+            Dim Reply As Object = If(Replies.Count > 0, Replies.Peek, Nothing)
+            If f.GetType.Name = "MessageBoxForm" Then
+                f.DialogResult = If(Reply Is Nothing, DialogResult.OK, CType(Reply, DialogResult))
+            ElseIf f.GetType.Name = "DialogForm" Then
+                Dim Buttons = f.Controls.OfType(Of Button)()
+                If Reply Is Nothing Then
+                    Buttons.First(Function(b) b.Text = "Cancel").PerformClick()
+                Else
+                    If CStr(Reply) <> "" Then f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = CStr(Reply)
+                    Buttons.First(Function(b) b.Text = "Open" OrElse b.Text = "Save" OrElse b.Text = "OK").PerformClick()
+                End If
+            Else
+                Continue For
+            End If
+            If Replies.Count > 0 Then Replies.Dequeue()
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ticker.Dispose()
+    End Sub
+End Class
+
+''' <summary>
+''' The price and company data imports (jobs 7-16, 17-21), on a new database in a temp folder.
 ''' </summary>
 <Collection("Database")>
 Public Class ImportTests
@@ -91,6 +135,126 @@ Public Class ImportTests
         Assert.Equal(#3/10/2008#, Co.ExDivDate)
         Assert.Equal(8.0, FCVar.cCo.CompanyByCode("NEW").PE)
         Assert.Equal(0.0, FCVar.cCo.CompanyByCode("NEW").Dividend)
+    End Sub
+
+    ''' <summary>
+    ''' A field as frmImportMS reads it: a Microsoft Binary Format single in 4 bytes, then the fifth
+    ''' byte its VB6-sized arrays hold.
+    ''' </summary>
+    Private Shared Function Mbf(Value As Single) As Byte()
+        Dim b() As Byte = BitConverter.GetBytes(Value)
+        If Value = 0 Then Return New Byte(4) {}
+        Dim Exponent As Integer = ((b(3) And &H7F) << 1) Or (b(2) >> 7)
+        Return {b(0), b(1), CByte((b(2) And &H7F) Or (b(3) And &H80)), CByte(Exponent + 2), 0}
+    End Function
+
+    ''' <summary>
+    ''' Record bytes: pairs of an offset and a byte, an ASCII text or a byte array.
+    ''' </summary>
+    Private Shared Function Rec(Size As Integer, ParamArray Parts() As Object) As Byte()
+        Dim r(Size - 1) As Byte
+        For i As Integer = 0 To Parts.Length - 1 Step 2
+            Dim Bytes() As Byte = If(TypeOf Parts(i + 1) Is String, Text.Encoding.ASCII.GetBytes(CStr(Parts(i + 1))),
+                If(TypeOf Parts(i + 1) Is Byte(), CType(Parts(i + 1), Byte()), {CByte(Parts(i + 1))}))
+            Bytes.CopyTo(r, CInt(Parts(i)))
+        Next
+        Return r
+    End Function
+
+    ''' <summary>
+    ''' A MetaStock data file: a first record the converter skips, then one record a day from
+    ''' 10 March 2008: the date (years from 1900), each price at the day's close, the volume.
+    ''' </summary>
+    Private Shared Sub WriteMSData(FileName As String, Fields As Integer, ParamArray Closes() As Single)
+        Using w As New BinaryWriter(File.Create(FileName))
+            w.Write(New Byte(Fields * 5 - 1) {})
+            For d As Integer = 0 To Closes.Length - 1
+                w.Write(Mbf(1080310 + d))
+                For f As Integer = 2 To Fields - 1
+                    w.Write(Mbf(Closes(d)))
+                Next
+                w.Write(Mbf(1000))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MetaStockMastersAreConvertedImportedAndCopied()
+        Dim MS As String = Path.Combine(Folder, "MS")
+        Dim SubFolder As String = Path.Combine(MS, "Sub")
+        Dim Out As String = Path.Combine(Folder, "Out")
+        Directory.CreateDirectory(SubFolder)
+        ' EMASTER: a 195 byte header, then 204 byte entries; XMASTER: 151 byte header and entries.
+        File.WriteAllBytes(Path.Combine(MS, "EMASTER"), New Byte(194) {}.Concat(Rec(204, 3, 1, 8, 7, 15, "EEE", 67, "D")).ToArray)
+        WriteMSData(Path.Combine(MS, "F1.DAT"), 7, 10, 11)
+        File.WriteAllBytes(Path.Combine(MS, "XMASTER"), New Byte(150) {}.Concat(Rec(151, 2, "XXX", 63, "D", 66, 44, 67, 1)).ToArray)
+        WriteMSData(Path.Combine(MS, "F300.MWD"), 7, 20, 21, 22)
+        ' MASTER in a folder below: a 57 byte header, then 60 byte entries, here of 5 fields.
+        File.WriteAllBytes(Path.Combine(SubFolder, "MASTER"), New Byte(56) {}.Concat(Rec(60, 0, 2, 5, 5, 38, "D", 43, "MMM")).ToArray)
+        WriteMSData(Path.Combine(SubFolder, "F2.DAT"), 5, 30)
+        ' Left by an earlier run: it must not be imported again.
+        WriteFile(FCVar.MSDATAPATH, "OLD.txt", "<TICKER>,<DATE>,<CLOSE>", "OLD,20080310,5")
+
+        Using f As New frmImportMS, Replies As New DialogReplies(DialogResult.OK)
+            f.Show()
+            f.txtMSPath.Text = MS
+            f.txtOutputPath.Text = Out
+            f.chkDateCutoff.Checked = False
+            f.chkImportIntoFC.Checked = True
+            f.chkExportAscii.Checked = True
+            f.cmdOK.PerformClick()
+        End Using
+
+        Assert.Equal(11.0, Prices("EEE")(#3/11/2008#).Close)
+        Assert.Equal(3, Prices("XXX").Count)
+        Assert.Equal(30.0, Prices("MMM")(#3/10/2008#).Open)
+        Assert.False(FCVar.cCo.TickerExists("OLD"))
+        Assert.Equal({"EEE.txt", "MMM.txt", "XXX.txt"}, Directory.GetFiles(Out).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
+        Assert.Empty(Directory.GetFiles(FCVar.MSDATAPATH))
+    End Sub
+
+    <Fact>
+    Public Sub BodhiPricesAndASplitComeFromTheFolderInTheRegistry()
+        Dim Bodhi As String = Path.Combine(Folder, "Bodhi")
+        Directory.CreateDirectory(Bodhi)
+        ' "<T> D.BOT": records of the date (OLE), open, high, low, close (singles), then gross,
+        ' volume and open interest (doubles).
+        Using w As New BinaryWriter(File.Create(Path.Combine(Bodhi, "ABC D.BOT")))
+            For d As Integer = 0 To 2
+                w.Write(#3/10/2008#.AddDays(d).ToOADate)
+                For Each v As Single In {10, 12, 9, 10 + d}
+                    w.Write(v)
+                Next
+                w.Write(0.0) : w.Write(1000.0) : w.Write(0.0)
+            Next
+        End Using
+        ' "<T> D.BOE": records of the date taken, the factor, 244 bytes of detail and the reason
+        ' (5 is a split).
+        File.WriteAllBytes(Path.Combine(Bodhi, "ABC D.BOE"), BitConverter.GetBytes(#3/12/2008#.ToOADate).
+            Concat(BitConverter.GetBytes(0.5F)).Concat(Rec(245, 244, 5)).ToArray)
+        Dim Key As String = "Databases\BodhiOne\Test" & Guid.NewGuid.ToString("N")
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key & "\Main").SetValue("", Bodhi)
+        Try
+            Using f As New frmImportBodhi, Replies As New DialogReplies()
+                f.Show()
+                f.List1.SelectedIndex = f.List1.FindStringExact(Key.Substring(19) & "\Main")
+                f.chkAfterDate.Checked = False
+                f.cmdImport.PerformClick()
+                Assert.Equal(11.0, Prices("ABC")(#3/11/2008#).Close)
+
+                Assert.Contains("ABC" & vbTab & "  Split 2", CStr(f.List2.Items(0)))
+                f.List2.SetSelected(0, True)
+                f.cmdApplyEvents.PerformClick()
+            End Using
+        Finally
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(Key)
+        End Try
+
+        ' Prices before the split are halved and their volume doubled.
+        Dim DB As clsEODDB = Prices("ABC")
+        Assert.Equal(5.5, DB(#3/11/2008#).Close)
+        Assert.Equal(2000.0, DB(#3/11/2008#).Volume)
+        Assert.Equal(12.0, DB(#3/12/2008#).Close)
     End Sub
 
 End Class
