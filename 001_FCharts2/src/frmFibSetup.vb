@@ -78,9 +78,8 @@ ErrorHandler:
 	'* Note:    this item is always in a trusted station
 	'**********************************************************************************************************
 	Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
-		' The form is hidden, not closed. Nothing is written, so shared values and settings stay
-		' as they were.
-		Me.Hide()
+		' Nothing is written, so shared values and settings stay as they were.
+		Me.Close()
 	End Sub
 	
 	'**********************************************************************************************************
@@ -144,7 +143,7 @@ ErrorHandler:
 		
 		cSettings.sSet("ShowFibDiags", chkHideDiagonal.Checked)
 		
-		Me.Hide()
+		Me.Close()
 		Exit Sub
 		
 ErrorHandler: 

@@ -93,7 +93,7 @@ ErrorHandler:
 		Dim Cancel As Boolean = eventArgs.Cancel
 
 		' if we are exiting, exit through the "Exit" procedure
-		If eventArgs.CloseReason = CloseReason.UserClosing Then
+		If eventArgs.CloseReason = CloseReason.UserClosing And DialogResult <> DialogResult.OK Then
 			ExitForm()
 		End If
 
@@ -186,7 +186,7 @@ ErrorHandler:
 			SelectedFormula = lblFormula(CurrentFormula - 1).Text
 		End If
 
-		Hide()
+		DialogResult = DialogResult.OK
 		cDelay.DoEvents()
 		Exit Sub
 
@@ -603,7 +603,7 @@ ErrorHandler:
 		' Must run after any picker change, since those changes were written to the settings as
 		' they happened.
 		RestoreCurrent()
-		Hide()
+		DialogResult = DialogResult.Cancel
 		cDelay.DoEvents()
 		Exit Sub
 
