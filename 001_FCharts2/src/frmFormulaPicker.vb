@@ -286,6 +286,8 @@ ErrorHandler:
 	End Sub
 
 	Public Sub Pick1to4()
+		' The control arrays are needed before ShowDialog runs Load.
+		Init()
 		For cnt = 0 To 3
 			lblNumber(cnt).Visible = True
 		Next
@@ -298,6 +300,7 @@ ErrorHandler:
 	Public Sub Pick1and2()
 		On Error GoTo ErrorHandler
 
+		Init()
 		BackupCurrent()
 
 		Frame1(2).Visible = False
