@@ -14,7 +14,7 @@ Public Class clsCalcUDI
 #Region "Calculating UDI methods"
     ''' <summary>
     ''' Bars outside FirstPrice to LastPrice stay zero, and an empty formula gives all zeros and
-    ''' returns True. Any error returns False, but error 23500 is not logged.
+    ''' returns True. Any error returns False; a formula error (23500) is shown to the user, not logged.
     ''' </summary>
     Public Function CalcUDI(ByRef PriceData As clsPriceData, ByRef cUDI As clsUDI, ByVal FirstPrice As Integer, ByVal LastPrice As Integer) As Boolean
         Dim RetVal As Boolean = False
@@ -39,7 +39,7 @@ Public Class clsCalcUDI
             RetVal = True
         Catch Ex As Exception
             If Err.Number = 23500 Then
-                Dim Description As String = Err.Description & CalcName
+                MsgBox(Err.Description & CalcName)
             Else
                 cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
             End If
