@@ -1380,7 +1380,8 @@ L0:
             ' chart type that switches DateAxis off affects only this drawing.
             chOpt.DateAxis = CurrentOverlays.IsActive(eOverlays.Dateaxis)
             chOpt.PriceAxis = CurrentOverlays.IsActive(eOverlays.Priceaxis)
-            chOpt.isLogscale = ChartSettings.LogScale
+            ' The log scale is available for price charts only.
+            chOpt.isLogscale = ChartSettings.LogScale And IsPriceChart(ChartType)
             chOpt.isOverlay = False
             Dim DA As New clsDrawPriceAxis(cVar)
             Dim DXA As New clsDrawDateAxis(cVar)

@@ -169,10 +169,10 @@ Public Class clsChartOptions
     ''' Resets each chart option to its false or 0 default
     ''' </summary>
     Public Sub ResetChartOptions()
-        ' OnePercentMargins, ProtectHiLo and the fixed bounds are not touched here.
+        ' OnePercentMargins, ProtectHiLo, the fixed bounds and the chart's log scale (set for each
+        ' drawing from its settings) are not touched here.
         NoOpenTick = False
         isOverlay = False
-        isLogscale = False
         SuppressOpen = False
         SkinnyHistogramBars = False
         HistogramWithLine = False

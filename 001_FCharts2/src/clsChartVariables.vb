@@ -116,6 +116,15 @@ Public Class clsChartVariables
     End Function
 
     ''' <summary>
+    ''' Pixels from the top of the chart down to Price. On the log scale the distance follows the
+    ''' price's log as clsLogScale gives it, otherwise the price itself.
+    ''' </summary>
+    Friend Function YFromTop(ByVal Price As Double, ByVal LogScale As Boolean) As Double
+        If LogScale Then Return (LogChartHigh - LogOrNot(Price, True)) * LogPxPerDollar
+        Return (ChartRange - (Price - ChartLow)) * PxPerDollar
+    End Function
+
+    ''' <summary>
     ''' Nudges the bounds outward by the step picked from the current range. For example, a range of
     ''' 3 gives step 0.1. A high of 10.37 leaves 0.07, which is over half a step, so 0.1 is added to
     ''' give 10.47.

@@ -10,7 +10,7 @@ Public Class clsConvertCoords
                                          cVar As clsChartVariables, _
                                          ByRef chOpt As clsChartOptions, _
                                          chBorders As clsChartBorders) As Single
-        Return chBorders.BotOfChart - (modIndicatorsProSubs.LogOrNot(cY1 - cVar.ChartLow, chOpt.isLogscale) * cVar.PxPerDollar)
+        Return CSng(chBorders.TopOfChart + cVar.YFromTop(cY1, chOpt.isLogscale))
     End Function
     Public Function ConvertDateToXCoord(Pricedata As clsPriceData, _
                                         DateToCompare As Date, _
@@ -78,8 +78,8 @@ Public Class clsConvertCoords
         Dim Range, RangeTop As Double
 
         If chOpt.isLogscale Then
-            Range = cVar.ChartRange
-            RangeTop = cVar.ChartHigh
+            Range = cVar.LogChartRange
+            RangeTop = cVar.LogChartHigh
         Else
             Range = cVar.ChartRange
             RangeTop = cVar.ChartHigh
@@ -93,8 +93,12 @@ Public Class clsConvertCoords
             Else
                 ' This reverses the vertical mapping, measured down from TopBorder. Example:
                 ' ChartHigh 50, YPos 120, TopBorder 20, PxPerDollar 10 gives 40.
-                PriceAtY = RangeTop - (YPos - chBorders.TopBorder) / cVar.PxPerDollar
-                If chOpt.isLogscale Then PriceAtY = Math.Exp(PriceAtY - 1)
+                If chOpt.isLogscale Then
+                    ' Back from the log scale that clsLogScale sets (1 + Log10 of the price).
+                    PriceAtY = 10 ^ (RangeTop - (YPos - chBorders.TopBorder) / cVar.LogPxPerDollar - 1)
+                Else
+                    PriceAtY = RangeTop - (YPos - chBorders.TopBorder) / cVar.PxPerDollar
+                End If
             End If
         End If
     End Function

@@ -73,10 +73,10 @@ Public Class clsDrawCandle : Inherits clsCommon
                 X2 = X1
 
                 'Work out charting variables for Price
-                Y1 = chBorders.TopOfChart + (cVar.ChartRange - HighPriceDiff) * cVar.PxPerDollar
+                Y1 = chBorders.TopOfChart + cVar.YFromTop(HighPrice, chOpt.isLogscale)
                 ' Y grows downward from TopOfChart. With ChartLow 10, ChartRange 5 and PxPerDollar
                 ' 20, a low of 12 maps to TopOfChart + (5 - 2) * 20 = TopOfChart + 60.
-                Y2 = chBorders.TopOfChart + (cVar.ChartRange - LowPriceDiff) * cVar.PxPerDollar
+                Y2 = chBorders.TopOfChart + cVar.YFromTop(LowPrice, chOpt.isLogscale)
 
                 ' A candle with equal open and close is coloured as an up candle.
                 If ClosePrice >= OpenPrice Then
@@ -103,13 +103,13 @@ Public Class clsDrawCandle : Inherits clsCommon
                 ' The higher price always goes in Y1, so the body height Y2 - Y1 is never
                 ' negative.
                 If ClosePrice < OpenPrice Then
-                    Y1 = chBorders.TopOfChart + (cVar.ChartRange - OpenPriceDiff) * cVar.PxPerDollar
-                    Y2 = chBorders.TopOfChart + (cVar.ChartRange - ClosePriceDiff) * cVar.PxPerDollar
+                    Y1 = chBorders.TopOfChart + cVar.YFromTop(OpenPrice, chOpt.isLogscale)
+                    Y2 = chBorders.TopOfChart + cVar.YFromTop(ClosePrice, chOpt.isLogscale)
                 ElseIf ClosePrice > OpenPrice Then
-                    Y1 = chBorders.TopOfChart + (cVar.ChartRange - ClosePriceDiff) * cVar.PxPerDollar
-                    Y2 = chBorders.TopOfChart + (cVar.ChartRange - OpenPriceDiff) * cVar.PxPerDollar
+                    Y1 = chBorders.TopOfChart + cVar.YFromTop(ClosePrice, chOpt.isLogscale)
+                    Y2 = chBorders.TopOfChart + cVar.YFromTop(OpenPrice, chOpt.isLogscale)
                 Else
-                    Y1 = chBorders.TopOfChart + (cVar.ChartRange - ClosePriceDiff) * cVar.PxPerDollar
+                    Y1 = chBorders.TopOfChart + cVar.YFromTop(ClosePrice, chOpt.isLogscale)
                     ' When open equals close, the body is given a 2-pixel height so it stays
                     ' visible.
                     Y2 = Y1 + 2F

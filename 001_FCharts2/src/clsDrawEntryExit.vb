@@ -84,7 +84,7 @@ Public Class clsDrawEntryExit
                         'Entry signal
                         LowPrice = LowPrices(RecNum)
                         PriceDiff = LowPrice - cVar.ChartLow
-                        Y1 = chBorders.TopOfChart + (cVar.ChartRange - PriceDiff) * cVar.PxPerDollar
+                        Y1 = chBorders.TopOfChart + cVar.YFromTop(LowPrice, chOpt.isLogscale)
                         ' Y becomes the top of the circle, so entry markers hang LowOffset px
                         ' below the low.
                         Y1 += LowOffset
@@ -98,7 +98,7 @@ Public Class clsDrawEntryExit
                         'Exit signal
                         HighPrice = Prices(RecNum)
                         PriceDiff = HighPrice - cVar.ChartLow
-                        Y1 = chBorders.TopOfChart + (cVar.ChartRange - PriceDiff) * cVar.PxPerDollar
+                        Y1 = chBorders.TopOfChart + cVar.YFromTop(HighPrice, chOpt.isLogscale)
                         ' HighOffset must exceed the circle diameter, because the circle is
                         ' drawn downward from Y1 and would otherwise cover the high.
                         Y1 -= HighOffset

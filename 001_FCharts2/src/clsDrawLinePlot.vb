@@ -61,7 +61,7 @@ Public Class clsDrawLinePlot
                 X1 = chBorders.LeftSide + cVar.PxPerDate * CurrentRecord
                 X2 = PrevX1
                 ' e.g. ChartLow 10, ChartRange 20, price 25 gives TopOfChart + 5 * PxPerDollar.
-                Y1 = CSng(chBorders.TopOfChart + (cVar.ChartRange - PriceDiff) * cVar.PxPerDollar)
+                Y1 = CSng(chBorders.TopOfChart + cVar.YFromTop(Price, chOpt.isLogscale))
                 Y2 = PrevY1
                 ' Each segment takes the colour of its end point's sign, which replaces the solid
                 ' pen, dash style and width.

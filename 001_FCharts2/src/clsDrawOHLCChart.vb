@@ -120,8 +120,8 @@ Partial Public Class clsDrawOHLCChart
                 X2 = X1
 
                 'Work out the Y points for each line
-                Y1 = chBorders.TopOfChart + ((cVar.ChartRange - HighPriceDiff) * cVar.PxPerDollar)
-                Y2 = chBorders.TopOfChart + ((cVar.ChartRange - LowPriceDiff) * cVar.PxPerDollar)
+                Y1 = chBorders.TopOfChart + cVar.YFromTop(HighPrice, chOpt.isLogscale)
+                Y2 = chBorders.TopOfChart + cVar.YFromTop(LowPrice, chOpt.isLogscale)
 
                 Dim topOfChart As Single = Y1
                 Dim leftOfChart As Single = chBorders.TopOfChart
@@ -170,7 +170,7 @@ Partial Public Class clsDrawOHLCChart
                 'Draw the open tick
                 If NoOpen = False Then
 
-                    Y1 = chBorders.TopOfChart + ((cVar.ChartRange - OpenPriceDiff) * cVar.PxPerDollar)
+                    Y1 = chBorders.TopOfChart + cVar.YFromTop(OpenPrice, chOpt.isLogscale)
                     Y2 = Y1
                     ' The open tick reaches HalfBarWidth to the left of the bar, and the close
                     ' tick reaches the same distance to the right.
@@ -181,7 +181,7 @@ Partial Public Class clsDrawOHLCChart
 
                 End If
 
-                Y1 = chBorders.TopOfChart + ((cVar.ChartRange - ClosePriceDiff) * cVar.PxPerDollar)
+                Y1 = chBorders.TopOfChart + cVar.YFromTop(ClosePrice, chOpt.isLogscale)
                 Y2 = Y1
                 G.DrawLine(ChartPen, X1, Y1, X2 + cVar.HalfBarWidth, Y2)
                 'Make a note for later

@@ -69,6 +69,9 @@ Public Class clsDrawOverlays
 
         End If
 
+        ' UDIs above keep their own linear scale; the other overlays follow the chart's scale.
+        tChOpts.isLogscale = chOpt.isLogscale
+
         For Each overlay As clsOverlaySettings In cOverlays
 
             ' Overlays such as OBV, RSI, CCI and ATR change the fixed range in tChOpts, and some

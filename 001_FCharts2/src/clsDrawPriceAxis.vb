@@ -140,7 +140,7 @@ Public Class clsDrawPriceAxis
                 ' Pixels are measured down from the top, so the distance above the low is
                 ' subtracted from the range. Example (linear): low 10, range 5, price 12, 40 px
                 ' per dollar gives top + 120.
-                LineYPosition = chBorders.TopOfChart + CDbl(ChartRange - (LogOrNot(Price, chOpt.isLogscale) - LogOrNot(cVar.ChartLow, chOpt.isLogscale))) * cVar.PxPerDollar
+                LineYPosition = chBorders.TopOfChart + cVar.YFromTop(Price, chOpt.isLogscale)
                 ' Lifting the label by the font size puts the text above its line.
                 LabelYPosition = LineYPosition - FontSize
 
@@ -164,8 +164,8 @@ Public Class clsDrawPriceAxis
             Dim strMeasureCloseLabel As SizeF = G.MeasureString(Format(Close, ""), LabelFont)
 
 
-            ' Centres the close box on the close price, using the linear range.
-            LabelYPosition = chBorders.TopOfChart + (cVar.ChartRange - PriceDiff) * cVar.PxPerDollar
+            ' Centres the close box on the close price.
+            LabelYPosition = chBorders.TopOfChart + cVar.YFromTop(Close, chOpt.isLogscale)
             LabelYPosition -= strMeasureCloseLabel.Height / 2
 
 
