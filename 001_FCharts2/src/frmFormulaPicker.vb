@@ -93,7 +93,7 @@ ErrorHandler:
 		Dim Cancel As Boolean = eventArgs.Cancel
 
 		' if we are exiting, exit through the "Exit" procedure
-		If eventArgs.CloseReason = CloseReason.UserClosing Then
+		If eventArgs.CloseReason = CloseReason.UserClosing And DialogResult <> DialogResult.OK Then
 			ExitForm()
 		End If
 
@@ -186,7 +186,7 @@ ErrorHandler:
 			SelectedFormula = lblFormula(CurrentFormula - 1).Text
 		End If
 
-		Hide()
+		DialogResult = DialogResult.OK
 		cDelay.DoEvents()
 		Exit Sub
 
@@ -286,6 +286,8 @@ ErrorHandler:
 	End Sub
 
 	Public Sub Pick1to4()
+		' The control arrays are needed before ShowDialog runs Load.
+		Init()
 		For cnt = 0 To 3
 			lblNumber(cnt).Visible = True
 		Next
@@ -298,6 +300,7 @@ ErrorHandler:
 	Public Sub Pick1and2()
 		On Error GoTo ErrorHandler
 
+		Init()
 		BackupCurrent()
 
 		Frame1(2).Visible = False
@@ -603,7 +606,7 @@ ErrorHandler:
 		' Must run after any picker change, since those changes were written to the settings as
 		' they happened.
 		RestoreCurrent()
-		Hide()
+		DialogResult = DialogResult.Cancel
 		cDelay.DoEvents()
 		Exit Sub
 
