@@ -36,7 +36,6 @@ Public Class SJScrollbarV
     Private moThumbHeld As Boolean = False
 
     Public Event ValueChanged As EventHandler
-    Public Shadows Event Scroll As EventHandler
 
     Private WithEvents TimerRepeat As New Windows.Forms.Timer
 
@@ -341,7 +340,6 @@ Public Class SJScrollbarV
         If lOldValue <> moValue Then
             Call Me.SetThumbTop()
             RaiseEvent ValueChanged(Me, New System.EventArgs)
-            RaiseEvent Scroll(Me, New System.EventArgs)
             Me.Invalidate()
             Return True
         Else
@@ -378,7 +376,6 @@ Public Class SJScrollbarV
         If moThumbHeld Then
             MoveThumb(e.Y)
             RaiseEvent ValueChanged(Me, New System.EventArgs)
-            RaiseEvent Scroll(Me, New System.EventArgs)
         End If
     End Sub
 
