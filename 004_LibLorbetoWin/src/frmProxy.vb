@@ -40,7 +40,7 @@ Public Class frmProxy
     ''' <summary>
     ''' Puts the stored proxy settings in force for the program's web requests.
     ''' </summary>
-    Public Shared Sub ApplyProxy()
+    Private Shared Sub ApplyProxy()
         If Not cSettings.sGet("ProxyUse", False) Then
             Net.WebRequest.DefaultWebProxy = Net.WebRequest.GetSystemWebProxy()
             Exit Sub
