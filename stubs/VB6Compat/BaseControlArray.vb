@@ -105,7 +105,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
     Public Class CheckBoxArray
         Inherits BaseControlArray(Of CheckBox)
 
-        Public Event CheckedChanged As EventHandler
         Public Event CheckStateChanged As EventHandler
 
         Public Sub New(ByVal Container As IContainer)
@@ -113,7 +112,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
         End Sub
 
         Protected Overrides Sub HookUpEvents(ByVal Ctl As CheckBox)
-            AddHandler Ctl.CheckedChanged, Sub(s, e) If Not Initializing Then RaiseEvent CheckedChanged(s, e)
             AddHandler Ctl.CheckStateChanged, Sub(s, e) If Not Initializing Then RaiseEvent CheckStateChanged(s, e)
         End Sub
     End Class

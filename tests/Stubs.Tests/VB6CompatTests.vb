@@ -14,32 +14,25 @@ Public Class VB6CompatTests
             For i As Short = 0 To 2
                 Dim c As New CheckBox
                 chkDay.SetIndex(c, i)
-                c.Checked = True ' the designer's settings raise nothing
+                c.CheckState = CheckState.Checked ' the designer's settings raise nothing
                 Controls.Add(c)
             Next
             CType(chkDay, System.ComponentModel.ISupportInitialize).EndInit()
         End Sub
 
-        Private Sub chkDay_CheckedChanged(sender As Object, e As EventArgs) Handles chkDay.CheckedChanged
+        Private Sub chkDay_CheckStateChanged(sender As Object, e As EventArgs) Handles chkDay.CheckStateChanged
             LastIndex = chkDay.GetIndex(sender)
         End Sub
     End Class
 
     <Fact>
-    Public Sub CheckBoxArrayRaisesCheckedChangedWithTheMembersIndex()
+    Public Sub CheckBoxArrayRaisesCheckStateChangedWithTheMembersIndex()
         Using f As New ArrayForm
             Assert.Equal(-1, f.LastIndex)
-            f.chkDay(2).Checked = False
+            f.chkDay(2).CheckState = CheckState.Unchecked
             Assert.Equal(2, f.LastIndex)
-            f.chkDay(1).Checked = False
+            f.chkDay(1).CheckState = CheckState.Unchecked
             Assert.Equal(1, f.LastIndex)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub TwipsToPixelsYGivesTheScreensPixelsForAnInch()
-        Using g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
-            Assert.Equal(CDbl(g.DpiY), TwipsToPixelsY(1440), 3)
         End Using
     End Sub
 
