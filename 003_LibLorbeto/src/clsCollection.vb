@@ -28,9 +28,6 @@ Public Class clsCollection(Of T)
 
     Public Property ZeroBased As Boolean
 
-    Public Sub New()
-    End Sub
-
     '-----------------------------------------------------------------
     Private Function Position(IndexOrKey As Object) As Integer
         If TypeOf IndexOrKey Is String Then
@@ -117,7 +114,6 @@ Public Class clsCollectionZB(Of T)
     Inherits clsCollection(Of T)
 
     Public Sub New()
-        MyBase.New()
         ZeroBased = True
     End Sub
 End Class
