@@ -257,4 +257,127 @@ Public Class ImportTests
         Assert.Equal(12.0, DB(#3/12/2008#).Close)
     End Sub
 
+    <Fact>
+    Public Sub ClipboardRowsAndDroppedFilesBecomePrices()
+        Using m As New frmMain
+            ' Tab-separated rows with their tickers; a header without a ticker column names none.
+            Clipboard.SetText("ANZ" & vbTab & "20080310" & vbTab & "20" & vbTab & "21" & vbTab & "19" & vbTab & "20.5" & vbTab & "100" & vbCrLf &
+                              "BHP,20080310,35,36,34,35.5,200")
+            Using New DialogReplies(DialogResult.Yes)
+                m.ImportFromClipboardToolStripMenuItem.PerformClick()
+            End Using
+            Clipboard.SetText("Date,Open,High,Low,Close,Volume" & vbCrLf & "20080310,1,1,1,1,1")
+            Using New DialogReplies(DialogResult.Yes)
+                m.ImportFromClipboardToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal(20.5, Prices("ANZ")(#3/10/2008#).Close)
+            Assert.Equal(35.5, Prices("BHP")(#3/10/2008#).Close)
+            Assert.False(FCVar.cCo.TickerExists("CLIPDATA"))
+
+            Dim Dropped() As String = {WriteFile(Folder, "CBA.csv", "Date,Close", "20080310,40"), WriteFile(Folder, "NAB.csv", "Date,Close", "20080310,30")}
+            Dim Drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, Dropped), 0, 10, 10, DragDropEffects.Copy, DragDropEffects.Copy)
+            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m, {Drop})
+        End Using
+        Assert.Equal(40.0, Prices("CBA")(#3/10/2008#).Close)
+        Assert.Equal(30.0, Prices("NAB")(#3/10/2008#).Close)
+    End Sub
+
+    <Fact>
+    Public Sub CompanyDataFormAddsTickersTitlesAndFundamentals()
+        Using f As New frmImportCoData
+            f.Show()
+            f.txtTickers.Text = "bhp ""cba""" & vbCrLf & "'NAB'"
+            Using New DialogReplies(DialogResult.OK)
+                f.cmdAddMultiple.PerformClick()
+            End Using
+            Using New DialogReplies(WriteFile(Folder, "tickers.csv", "TICKER,NAME", "ANZ,ANZ Bank"))
+                f.cmdImportTickers.PerformClick()
+            End Using
+            Using New DialogReplies(WriteFile(Folder, "titles.sym", "BHP Billiton,BHP,ASX", "Westpac,WBC,ASX"))
+                f.cmdImportTitles.PerformClick()
+            End Using
+            Using New DialogReplies(WriteFile(Folder, "fund.csv", "<TICKER>,<PE>,<Sector>", "NAB,9.5,Banks"))
+                f.cmdImportCoData.PerformClick()
+            End Using
+        End Using
+
+        For Each T As String In {"BHP", "CBA", "NAB", "ANZ", "WBC"}
+            Assert.True(FCVar.cCo.TickerExists(T), T)
+        Next
+        Assert.Equal("BHP Billiton", FCVar.cCo.CompanyByCode("BHP").Title)
+        Assert.Equal("Westpac", FCVar.cCo.CompanyByCode("WBC").Title)
+        Assert.Equal(9.5, FCVar.cCo.CompanyByCode("NAB").PE)
+        Assert.Equal("BANKS", FCVar.cCo.CompanyByCode("NAB").Sector)
+    End Sub
+
+    <Fact>
+    Public Sub ComsecContractNotesBecomeTransactionsOfKnownCompanies()
+        FCVar.cCo.AddTicker("BHP")
+        Dim Notes As String = WriteFile(Folder, "comsec.csv", "Confirmation Contract Notes Summary",
+            "Contract Number,Trade Date,B/S,Code,Qty,Price,Brokerage,Other,Settlement Due,Status",
+            "C1,2008-03-10,B,BHP,100,35.5,19.95,0,2008-03-13,Confirmed",
+            "C2,2008-03-11,S,BHP,40,36,19.95,0,2008-03-14,Confirmed",
+            "C3,2008-03-11,B,BHP,10,36,19.95,0,2008-03-14,Cancelled",
+            "C4,2008-03-11,B,XYZ,10,1,19.95,0,2008-03-14,Confirmed")
+        Using f As New frmImportCoData, Replies As New DialogReplies(Notes)
+            f.Show()
+            f.cmdImportComsec.PerformClick()
+        End Using
+
+        Dim Co As clsCompany = FCVar.cCo.CompanyByCode("BHP")
+        Assert.Equal(2, Co.TranCount)
+        Dim Buy As clsTran = CType(Co.colTrans(1), clsTran)
+        Assert.Equal(eTranTypes.eBuy, Buy.TranType)
+        Assert.Equal(100, Buy.Qty)
+        Assert.Equal(35.5, Buy.Ea)
+        Assert.Equal("Contract Number C1", Buy.Desc)
+        Assert.False(FCVar.cCo.TickerExists("XYZ"))
+    End Sub
+
+    ''' <summary>
+    ''' An FCharts 1.x price record (60 bytes): date, open, close, low, high as Currency, volume,
+    ''' a flag, open interest and the deleted flag.
+    ''' </summary>
+    Private Shared Sub WriteFC1Price(w As BinaryWriter, Day As Date, Close As Decimal)
+        w.Write(Day.ToOADate)
+        For Each p As Decimal In {Close - 1, Close, Close - 2, Close + 1}
+            w.Write(Decimal.ToOACurrency(p))
+        Next
+        w.Write(500.0) : w.Write(CShort(0)) : w.Write(0.0) : w.Write(CShort(0))
+    End Sub
+
+    <Fact>
+    Public Sub FCharts1CompaniesPricesFormulaeAndUDIsAreImported()
+        Dim FC1 As String = Path.Combine(Folder, "FC1")
+        Dim FC1Prices As String = Path.Combine(FC1, "Prices")
+        Directory.CreateDirectory(FC1Prices)
+        ' Company2.dat: 1178 byte records; title at 42, P/E at 262.
+        File.WriteAllBytes(Path.Combine(FC1Prices, "Company2.dat"), Rec(1178, 2, "BHP", 42, "BHP Ltd", 262, BitConverter.GetBytes(12.5)))
+        Using w As New BinaryWriter(File.Create(Path.Combine(FC1Prices, "BHP")))
+            WriteFC1Price(w, #3/10/2008#, 35)
+            WriteFC1Price(w, #3/11/2008#, 36)
+        End Using
+        Using w As New BinaryWriter(File.Create(Path.Combine(FC1Prices, "BHP.idy")))
+            WriteFC1Price(w, #3/11/2008 10:30:00 AM#, 37)
+        End Using
+        Dim Ini As String = WriteFile(FC1, "FCharts.ini", "[Formulae]", "FormulaText1=close > ema1", "FormulaName1=Above",
+                                      "FormulaText2=close < ema1", "FormulaName2=Below", "UV1Formula=ema(close,5)", "WATCHTITLE1=Banks")
+        cNews = New clsNews
+
+        Assert.True(New clsImportFC1Companies().ConvertFC1Companies(Path.Combine(FC1Prices, "Company2.dat")))
+        Assert.True(New clsImportFC1Prices().ImportAllPriceData(FC1Prices))
+        Assert.True(New clsImportFC1UDI().ImportUDI(Ini))
+        Assert.True(New clsImportFC1Formulae().ImportFormulae(Ini))
+
+        Assert.Equal("BHP Ltd", FCVar.cCo.CompanyByCode("BHP").Title)
+        Assert.Equal(12.5, FCVar.cCo.CompanyByCode("BHP").PE)
+        Assert.Equal("Banks", cWLs.WLByID(1).Title)
+        Assert.Equal(36.0, Prices("BHP")(#3/11/2008#).Close)
+        Dim Intraday As New clsIntradayDB
+        Intraday.LoadPriceFile("BHP")
+        Assert.Equal(37.0, Intraday.LatestPrice.Close)
+        Assert.Equal("ema(close,5)", UDIDB("UDI1").Text)
+        Assert.Equal({"Above", "Below"}, FormulaDB.Cast(Of clsFormula).Where(Function(f) f.ID.StartsWith("FC1_")).Select(Function(f) f.Name))
+    End Sub
+
 End Class
