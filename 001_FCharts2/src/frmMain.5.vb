@@ -394,9 +394,9 @@ vbError:
 
 
         FileToOpen = ""
-        ' Text compare makes this match in any letter case. It also matches any argument that
-        ' begins with /IMPORT, including /IMPORTFILE.
-        If InStr(1, CommandLine, "/IMPORT", CompareMethod.Text) Then
+        ' Text compare makes this match in any letter case. The space after it leaves /IMPORTFILE
+        ' to the single-file import below.
+        If InStr(1, CommandLine, "/IMPORT ", CompareMethod.Text) Then
             Splash.lblProgress.Text = "Bulk Importing"
             cDelay.DoEventsForced()
 
