@@ -51,7 +51,7 @@ Friend Class frmAddTrendLine
 	End Sub
 	
 	Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
-		Me.Close()
+		Me.Hide()
 		cDelay.DoEvents()
 	End Sub
 
@@ -102,7 +102,7 @@ Friend Class frmAddTrendLine
         Price1 = CDec(Val(txtPrice_0.Text))
         Price2 = CDec(Val(txtPrice_1.Text))
         Saved = True
-        Me.Close()
+        Me.Hide()
         cDelay.DoEvents()
         Exit Sub
 L0:

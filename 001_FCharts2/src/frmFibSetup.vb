@@ -78,8 +78,9 @@ ErrorHandler:
 	'* Note:    this item is always in a trusted station
 	'**********************************************************************************************************
 	Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
-		' Nothing is written, so shared values and settings stay as they were.
-		Me.Close()
+		' The form is hidden, not closed. Nothing is written, so shared values and settings stay
+		' as they were.
+		Me.Hide()
 	End Sub
 	
 	'**********************************************************************************************************
@@ -143,7 +144,7 @@ ErrorHandler:
 		
 		cSettings.sSet("ShowFibDiags", chkHideDiagonal.Checked)
 		
-		Me.Close()
+		Me.Hide()
 		Exit Sub
 		
 ErrorHandler: 

@@ -32,9 +32,9 @@ Friend Class frmFormulaBuilder
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 		' Cancel leaves EnteredFormula empty, while OK stores the cleaned text.
 		EnteredFormula = ""
-		' A closed dialog is not disposed, so the form and EnteredFormula stay readable after it
+		' Hidden rather than closed, so the form and EnteredFormula stay readable after it
 		' returns.
-		Me.Close()
+		Me.Hide()
 		modGlobals.cDelay.DoEvents()
 	End Sub
 
@@ -56,7 +56,7 @@ Friend Class frmFormulaBuilder
 		' One Replace pass turns each pair of spaces into one. For example, "A" & vbCrLf & "B"
 		' becomes "A  B" and then "A B".
 		EnteredFormula = Trim(Replace(EnteredFormula, "  ", " "))
-		Me.Close()
+		Me.Hide()
 		modGlobals.cDelay.DoEvents()
 		Exit Sub
 		

@@ -37,8 +37,8 @@ Friend Class frmFormulaEntry
                 
             End If
             
-            ' ShowDialog blocks until cmdExit or cmdOK closes the form. A closed dialog is not
-            ' disposed, so the caller can still read EnteredFormula afterwards.
+            ' ShowDialog blocks until cmdExit or cmdOK hides the form. The form is hidden rather
+            ' than closed, so the caller can still read EnteredFormula afterwards.
             Me.ShowDialog()
             
             Exit Sub
@@ -53,7 +53,7 @@ Friend Class frmFormulaEntry
       End Sub
       Private Sub cmdExit_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles cmdExit.Click
          
-         Me.Close()
+         Me.Hide()
         cDelay.DoEvents()
          
       End Sub
@@ -111,7 +111,7 @@ Friend Class frmFormulaEntry
                 EnteredFormula = txtFormula.Text
                 
                 
-                Me.Close()
+                Me.Hide()
                 cDelay.DoEvents()
                 
             End If
