@@ -586,6 +586,12 @@ L0:
     Private Sub Chart_DoubleClick(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles PB.DoubleClick
         ' ' dummy function to avoid error when doubleclicking on some types of chart
         If Initialising Then Exit Sub
+        ' A double click on a line opens it for editing.
+        Dim P As Point = PB.PointToClient(Control.MousePosition)
+        Dim L As clsLine = SegmentAt(P.X, P.Y)
+        For i As Integer = 1 To mvarCurrentCompany.LineCount
+            If mvarCurrentCompany.colLines(i) Is L Then EditLine(ChartIndex, i)
+        Next
 
     End Sub
     Private Sub DrawMouseValue(NewValue As Double)

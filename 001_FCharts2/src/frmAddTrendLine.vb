@@ -158,6 +158,7 @@ L0:
             ' label (0) from the To label (1).
             For Each C1 In picColour
                 C1.Tag = i
+                AddHandler C1.Click, AddressOf picColour_Click
                 i += 1
             Next C1
             i = 0

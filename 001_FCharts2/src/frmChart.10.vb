@@ -694,7 +694,7 @@ Partial Public Class frmChart
     ''' <summary>
     ''' Reads LAYOUT_PATH\&lt;name&gt;.xml, as SaveLayout writes it, into this window's layout and
     ''' hands each chart pane its settings from it, so a later save holds the panes' current
-    ''' settings. With no such file the window gets a price chart and a volume chart with their axes at the current
+    ''' settings. With no such file the window gets a price chart with its trendlines and a volume chart, both with axes, at the current
     ''' frequency and span. The layout is kept in cLayouts under its ID. The caller applies the
     ''' layout's frequency and span (RedrawExistingChartsUsingLayout).
     ''' </summary>
@@ -712,6 +712,7 @@ Partial Public Class frmChart
                 mvarLayout.Freq = PriceData.Frequency
                 mvarLayout(0).ChartType = eChartTypes.OHLCType
                 mvarLayout(1).ChartType = eChartTypes.VolType
+                mvarLayout(0).ShowTrendlines = True
                 For ChartIndex As Integer = 0 To 1
                     mvarLayout(ChartIndex).Overlays.ActivateOverlay(eOverlays.PRICEAXIS)
                     mvarLayout(ChartIndex).Overlays.ActivateOverlay(eOverlays.DATEAXIS)
@@ -733,7 +734,7 @@ Partial Public Class frmChart
     End Sub
     ''' <summary>
     ''' Shows each toolbar panel, the watchlist box and the info panels of the charts in use as
-    ''' their menu items are ticked.
+    ''' their menu items are ticked, and turns line drawing on with the drawing tools.
     ''' </summary>
     Public Sub UpdateToolbarVisibility()
         TableLayout1And2.Visible = Show12FormulaBoxesToolStripMenuItem.Checked
@@ -748,6 +749,10 @@ Partial Public Class frmChart
         SplitterWL.Visible = ShowWatchlistsToolStripMenuItem.Checked
         For ChartIndex As Integer = 0 To ChartCount - 1
             cCharts(ChartIndex).picFloat.Visible = ShowInfoBarsToolStripMenuItem.Checked
+        Next
+        ' With the drawing tools showing, a left drag on a chart draws; otherwise it zooms.
+        For Each c As clsChart In cCharts
+            If ShowDrawingToolsToolStripMenuItem.Checked Then c.EnableLineDrawing() Else c.DisableLineDrawing()
         Next
     End Sub
     Private Sub SaveWindowSettings()
