@@ -591,8 +591,8 @@ Public MustInherit Class clsPriceDB
         ' Delete prices before a particular date
         If LoadPriceFile(Ticker, True) Then
             For Each cP As clsPrice In listP.Values
-                ' Strictly before: a price dated exactly on DeleteBeforeThisDate is kept.
-                If cP.DateOfTrade < DeleteBeforeThisDate Then
+                ' On or before: every price of that day goes too, intraday ones included.
+                If cP.DateOfTrade.Date <= DeleteBeforeThisDate.Date Then
                     cP.Deleted = True
                 End If
             Next
@@ -605,8 +605,8 @@ Public MustInherit Class clsPriceDB
         'Delete prices after a particular date
         If LoadPriceFile(Ticker, True) Then
             For Each cP As clsPrice In listP.Values
-                ' Strictly after: a price dated exactly on DeleteAfterThisDate is kept.
-                If cP.DateOfTrade > DeleteAfterThisDate Then
+                ' On or after: every price of that day goes too.
+                If cP.DateOfTrade.Date >= DeleteAfterThisDate.Date Then
                     cP.Deleted = True
                 End If
             Next

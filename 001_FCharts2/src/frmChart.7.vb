@@ -60,9 +60,9 @@ Partial Public Class frmChart
 
 
                 vDetail.DisplayPrice(LastPrice, LastPrice, LastPrice, LastPrice, 0, 0, Now.Date, PriceData.Intraday, CurrentCode)
-                ' Charts are recalculated only if the editor reports a change.
+                ' Prices are reloaded and the charts redrawn only if the editor reports a change.
                 If vDetail.DetailsAltered Then
-                    RedrawCharts(True)
+                    RefreshAndDraw()
                 End If
             End If
         Catch ex As Exception

@@ -27,7 +27,7 @@ L0:
 
         On Error GoTo L0
 
-        ScanCompanies(cmbFormula.Text, "addto", "watch", CStr(cmbWatchlists.SelectedIndex))
+        ScanCompanies(cmbFormula.Text, "addto", "watch", CStr(cmbWatchlists.SelectedItem.ID))
         Exit Sub
 
 L0:
@@ -231,10 +231,11 @@ L0:
         Dim B As Integer
         Dim S1 As String
 
-        ' Line breaks, double quotes and apostrophes become spaces and repeated spaces collapse,
-        ' leaving tickers separated by single spaces. For example "BHP", a line break, then "CBA
-        ' 'NAB'" becomes "BHP CBA NAB".
+        ' Line breaks, commas, double quotes and apostrophes become spaces and repeated spaces
+        ' collapse, leaving tickers separated by single spaces. For example "BHP", a line break,
+        ' then "CBA, 'NAB'" becomes "BHP CBA NAB".
         s = Replace(txtTickers.Text, vbCrLf, " ")
+        s = Replace(s, ",", " ")
         s = Replace(s, vbCr, " ")
         s = Replace(s, vbLf, " ")
         s = Replace(s, """", " ")
@@ -286,7 +287,7 @@ L0:
 
         If Registered Then
             lblInstructions.Text = "Moving companies matching your formula to " & cmbWatchlists.Text
-            ScanCompanies(cmbFormula.Text, "moveto", "watch", CStr(cmbWatchlists.SelectedIndex))
+            ScanCompanies(cmbFormula.Text, "moveto", "watch", CStr(cmbWatchlists.SelectedItem.ID))
             lblInstructions.Text = "Process Complete"
         End If
 
@@ -340,7 +341,7 @@ L0:
         On Error GoTo L0
 
         If Registered Then
-            ScanCompanies(cmbFormula.Text, "removefrom", "watch", CStr(cmbWatchlists.SelectedIndex))
+            ScanCompanies(cmbFormula.Text, "removefrom", "watch", CStr(cmbWatchlists.SelectedItem.ID))
         End If
         Exit Sub
 
@@ -806,16 +807,15 @@ L0:
 
         Dim wl As clsWatchListItem
 
-        ' Flags are cleared before the file is chosen, so they stay cleared even if the dialog is
-        ' cancelled.
+        sFile = cFileSel.AskForFilename("Choose a CSV or TXT file", DATAPATH, "*.CSV;*.TXT")
+        If sFile = "" Then Exit Sub
+
+        ' Flags are cleared only after a file has been chosen, so cancelling leaves them intact.
         If ClearFirst Then
             For Each cC In cCo
                 cC.ClearWatchLists()
             Next
         End If
-
-        sFile = cFileSel.AskForFilename("Choose a CSV or TXT file", DATAPATH, "*.CSV;*.TXT")
-        If sFile = "" Then Exit Sub
 
         iFile = FreeFile()
         FileOpen(iFile, sFile, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)

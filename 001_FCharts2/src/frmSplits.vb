@@ -84,7 +84,8 @@ Partial Public Class frmSplits
         Me.txtSplitCode.MaxLength = 40
 
         Me.lblMulDivDate.Text = cDateSubs.ShortFormatDate(Now)
-        Me.lblSplitDate.Text = cDateSubs.ShortFormatDate(Now)
+        ' The chart's Stock Split fills the date of the pointed bar before the form loads.
+        If Me.lblSplitDate.Text = "" Then Me.lblSplitDate.Text = cDateSubs.ShortFormatDate(Now)
         Me.tssLastSplit.Text = "Last Split: " & cSettings.sGet("LastSplit", "None")
 
     End Sub
