@@ -68,8 +68,8 @@ On Error GoTo ErrHandler
 
                     For Each cPrice In cEOD
                         ' Prices dated before StartDate are skipped but do not end the loop, so
-                        ' any order of prices works.
-                        If cPrice.DateOfTrade >= StartDate Then
+                        ' any order of prices works. LastDayOnly keeps the latest price alone.
+                        If cPrice.DateOfTrade >= StartDate And (Not LastDayOnly Or cPrice Is cEOD.LatestPrice) Then
                             ExportPrice(cPrice, Outfile, IncludeTickerCol, False)
                         End If
                     Next
@@ -176,14 +176,13 @@ Public Sub CreateEodFile _
             If (lAllRecords = True) Or c.InWatchByID(InWatchID) = True Then
                 cEOD.LoadPriceFile(c.StockCode)
                 For Each cPrice As clsPrice In cEOD
-                    ' Stops at the first price dated before FileDate, so this relies on prices
-                    ' enumerating newest first. Only the first matching price per stock is
-                    ' written.
+                    ' Prices enumerate oldest first, so the scan stops at the first price dated
+                    ' after FileDate. Only the first matching price per stock is written.
                     If cPrice.DateOfTrade.Date = FileDate.Date Then
                         ExportPrice(cPrice, Outfile, True, Intraday)
                         lHasRecord = True
                         Exit For
-                    ElseIf cPrice.DateOfTrade.Date < FileDate.Date Then
+                    ElseIf cPrice.DateOfTrade.Date > FileDate.Date Then
                         Exit For
                     End If
                 Next
@@ -304,9 +303,9 @@ Public Sub ExportToIntraday(ByVal LastPriceOnly As Boolean, ByVal StartDate As D
 
                 cIntra.LoadPriceFile(StockCode)
 
-                ' Walks from the top index down to 1. With LastPriceOnly, only the first
-                ' qualifying price reached this way is written.
-                For p = cIntra.Count To 1 Step -1
+                ' Walks from the newest price down to the oldest. With LastPriceOnly, only the
+                ' first qualifying price reached this way is written.
+                For p = cIntra.Count - 1 To 0 Step -1
 
                     cPrice = cIntra.PriceByIndex(p)
 
@@ -402,9 +401,9 @@ Public Sub ExportIntradayToEod(ByVal OutputPath As String)
                             LastIndex = Infile.Count - 1
                             ' Walks back through today's prices. Open is overwritten each step, so
                             ' it ends as the open of the earliest price dated today. The walk
-                            ' stops at index 0 or at the first price from another day.
+                            ' stops after index 0 or at the first price from another day.
                             Do Until cLastPrice.DateOfTrade.Date <> Now.Date
-                                If LastIndex <= 0 Then Exit Do
+                                If LastIndex < 0 Then Exit Do
 
                                 cLastPrice = Infile.PriceByIndex(LastIndex)
 

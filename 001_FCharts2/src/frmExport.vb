@@ -121,7 +121,7 @@ fhd:
             Exporting = True
             DisableControls()
             Dim ExportPrices As New clsExportPrices
-            ExportPrices.ExportIntradayToEod(IO.Path.Combine(FCVar.DATAPATH, "Output"))
+            ExportPrices.ExportIntradayToEod(FCVar.OUTPUT_PATH)
             EnableControls()
             Exporting = False
         End If
@@ -246,7 +246,7 @@ hell:
         If chkInWatch.Checked = False Or cmbExportWL.SelectedIndex = 0 Then
             wlID = 0
         Else
-            wlID = cWLs.WLByTitle(cmbExportWL.Text).ID
+            wlID = cmbExportWL.SelectedItem.ID
         End If
 
         Dim wlTitle As String
@@ -314,7 +314,7 @@ hell:
         If chkInWatch.Checked = False Or cmbExportWL.SelectedIndex = 0 Then
             wlID = 0
         Else
-            wlID = cWLs.WLByTitle(cmbExportWL.Text).ID
+            wlID = cmbExportWL.SelectedItem.ID
         End If
 
         Dim wlTitle As String
