@@ -150,6 +150,7 @@ Public Class clsChart
 
         Else
             CurrentTicker = Ticker
+            mvarCurrentCompany = cCo.CompanyByCode(Ticker)
             Draw = Redraw()
 
         End If
@@ -191,8 +192,8 @@ Public Class clsChart
             Exit Function
 
         ElseIf Ticker <> "" Then
-            ' mvarCurrentCompany is looked up only here, when a different ticker is passed in.
-            ' Draw and the constructor set CurrentTicker without looking up the company.
+            ' mvarCurrentCompany is looked up here, when a different ticker is passed in, and by
+            ' Draw. The constructor sets CurrentTicker without looking up the company.
             If CurrentTicker <> Ticker Then
                 ' ' look for it now
                 CurrentTicker = Ticker

@@ -412,10 +412,11 @@ Partial Public Class frmChart
         Dim ChartTopY As Integer = 0
         Try
 
-            'X,Y,WIDTH,HEIGHT floats!
-            RequiredChartHeight = CType(e.PageSettings.PrintableArea.Height, Integer)
-            RequiredChartWidth = CType(e.PageSettings.PrintableArea.Width, Integer)
-            ChartTopY = CType(e.PageSettings.PrintableArea.Top, Integer)
+            ' The page inside its margins, which every print system gives (Mono leaves
+            ' PageSettings.PrintableArea empty).
+            RequiredChartHeight = e.MarginBounds.Height
+            RequiredChartWidth = e.MarginBounds.Width
+            ChartTopY = e.MarginBounds.Top
 
             ' Landscape passes the printable height and width through unchanged, while portrait
             ' swaps them; e.g. a portrait area 780 wide by 1080 high gives PageHeight 780 and
@@ -465,10 +466,8 @@ Partial Public Class frmChart
                 gx.DrawImage(bmapMain, New Point(0, bmapInfo.Height))
                 gx.Dispose()
 
-                With e.Graphics
-                    .DrawImage(bmapBoth, e.PageSettings.PrintableArea.Left, e.PageSettings.PrintableArea.Top)
-                    .Dispose()
-                End With
+                ' The page's graphics belong to the print controller, which ends the page with them.
+                e.Graphics.DrawImage(bmapBoth, e.MarginBounds.Left, e.MarginBounds.Top)
             Else
                 MsgBox("Failed to print chart")
             End If

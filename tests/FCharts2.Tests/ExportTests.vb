@@ -2,6 +2,81 @@ Imports System.IO
 Imports System.Windows.Forms
 
 ''' <summary>
+''' A printer for Mono's print system, which asks CUPS for its printers: named as the CUPS_SERVER,
+''' it answers every IPP request with one printer, Test, and serves that printer's PPD.
+''' </summary>
+Friend Class FakePrinter
+    Implements IDisposable
+
+    Private ReadOnly Listener As New Net.HttpListener
+    Private ReadOnly Address As String
+
+    Private Const PPD As String = "*PPD-Adobe: ""4.3""" & vbLf & "*FormatVersion: ""4.3""" & vbLf & "*FileVersion: ""1.0""" & vbLf &
+        "*LanguageVersion: English" & vbLf & "*LanguageEncoding: ISOLatin1" & vbLf & "*PCFileName: ""TEST.PPD""" & vbLf &
+        "*Manufacturer: ""Test""" & vbLf & "*Product: ""(Test)""" & vbLf & "*PSVersion: ""(3010.000) 0""" & vbLf &
+        "*ModelName: ""Test""" & vbLf & "*ShortNickName: ""Test""" & vbLf & "*NickName: ""Test""" & vbLf &
+        "*OpenUI *PageSize: PickOne" & vbLf & "*DefaultPageSize: A4" & vbLf & "*PageSize A4: ""<</PageSize[595 842]>>setpagedevice""" & vbLf &
+        "*CloseUI: *PageSize" & vbLf & "*DefaultImageableArea: A4" & vbLf & "*ImageableArea A4: ""18 36 577 806""" & vbLf &
+        "*DefaultPaperDimension: A4" & vbLf & "*PaperDimension A4: ""595 842""" & vbLf
+
+    Public Sub New()
+        Dim Probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Probe.Start()
+        Address = "127.0.0.1:" & CType(Probe.LocalEndpoint, Net.IPEndPoint).Port
+        Probe.Stop()
+        ' libcups names a loopback server "localhost" in its requests.
+        Listener.Prefixes.Add("http://" & Address & "/")
+        Listener.Prefixes.Add("http://" & Address.Replace("127.0.0.1", "localhost") & "/")
+        Listener.Start()
+        Environment.SetEnvironmentVariable("CUPS_SERVER", Address)
+        Call New Threading.Thread(AddressOf Serve) With {.IsBackground = True}.Start()
+    End Sub
+
+    Private Sub Serve()
+        Do
+            Dim c As Net.HttpListenerContext
+            Try
+                c = Listener.GetContext
+            Catch ex As Exception
+                Exit Do
+            End Try
+            Dim Reply() As Byte = Text.Encoding.ASCII.GetBytes(PPD)
+            If c.Request.HttpMethod = "POST" Then
+                Dim Request As New MemoryStream
+                c.Request.InputStream.CopyTo(Request)
+                ' IPP 2.0, successful-ok, the request's id; its charset and language; the printer.
+                Dim r As New List(Of Byte) From {2, 0, 0, 0}
+                r.AddRange(Request.ToArray.Skip(4).Take(4))
+                r.Add(1)
+                Attribute(r, &H47, "attributes-charset", "utf-8")
+                Attribute(r, &H48, "attributes-natural-language", "en")
+                r.Add(4)
+                Attribute(r, &H42, "printer-name", "Test")
+                Attribute(r, &H45, "printer-uri-supported", "ipp://" & Address & "/printers/Test")
+                r.Add(3)
+                Reply = r.ToArray
+                c.Response.ContentType = "application/ipp"
+            End If
+            c.Response.ContentLength64 = Reply.Length
+            c.Response.OutputStream.Write(Reply, 0, Reply.Length)
+            c.Response.Close()
+        Loop
+    End Sub
+
+    Private Shared Sub Attribute(r As List(Of Byte), Tag As Byte, Name As String, Value As String)
+        r.Add(Tag)
+        For Each Part As String In {Name, Value}
+            r.Add(0) : r.Add(CByte(Part.Length))
+            r.AddRange(Text.Encoding.ASCII.GetBytes(Part))
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Listener.Close()
+    End Sub
+End Class
+
+''' <summary>
 ''' Data > Export and the chart window's exports, images and printing (jobs 25-28), on a new
 ''' database in a temp folder.
 ''' </summary>
@@ -112,6 +187,89 @@ Public Class ExportTests
             Click(f.cmdExportTitles)
             Assert.Equal("AAA Ltd,AAA,ASX", File.ReadAllLines(Path.Combine(DATAPATH, "AllTitles.sym"))(0))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' A chart window showing AAA's daily prices, with its menu items found by name.
+    ''' </summary>
+    Private Shared Function NewChart() As frmChart
+        Dim Chart As New frmChart("1", "")
+        Chart.Show()
+        GetType(frmChart).GetMethod("InitChartWindows", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Chart, Nothing)
+        Chart.ChangeFreqAndSpan(eFrequency.pDAY, eSpan.AllData)
+        Chart.DrawAllCharts("AAA")
+        Return Chart
+    End Function
+
+    Private Shared Sub ClickMenu(Chart As frmChart, Name As String, ParamArray Replies() As Object)
+        Dim Item = CType(GetType(frmChart).GetProperty(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Chart), ToolStripMenuItem)
+        Using New DialogReplies(Replies)
+            Item.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChartExportsItsPricesAndUDIs()
+        Using Chart As frmChart = NewChart()
+            ClickMenu(Chart, "mnuExportEOD", DialogResult.OK)
+            Assert.Equal({Row("AAA", Today.AddDays(-2), 8), Row("AAA", Today.AddDays(-1), 9), Row("AAA", Today, 10)}, File.ReadAllLines(Path.Combine(DATAPATH, "AAA.txt")))
+            ClickMenu(Chart, "AllDataToEODIntradayFileToolStripMenuItem")
+            Assert.Equal(3, Output("AAA.txt").Length)
+            ClickMenu(Chart, "mnuExportUDI", DialogResult.OK)
+            Dim UDIRows() As String = File.ReadAllLines(Path.Combine(DATAPATH, "AAA_UDI.txt"))
+            Assert.Equal(3, UDIRows.Length)
+            Assert.Equal(MAX_UDI() + 1, UDIRows(2).Split(","c).Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChartImageIsSavedAndCopied()
+        Dim Png As String = Path.Combine(Folder, "chart.png")
+        Using Chart As frmChart = NewChart()
+            ClickMenu(Chart, "mnuMainSave", Png, DialogResult.OK)
+            Using Saved As New Drawing.Bitmap(Png)
+                Assert.Equal(Chart.CopyCurrentChartToBitmap.Size, Saved.Size)
+                Dim Colours As New HashSet(Of Integer)
+                For x As Integer = 0 To Saved.Width - 1 Step 4
+                    For y As Integer = 0 To Saved.Height - 1 Step 4
+                        Colours.Add(Saved.GetPixel(x, y).ToArgb)
+                    Next
+                Next
+                Assert.True(Colours.Count > 2)
+            End Using
+            Clipboard.Clear()
+            ClickMenu(Chart, "CopyChartToClipboardToolStripMenuItem")
+            Assert.True(Clipboard.ContainsImage)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewShowsTheChart()
+        Dim Pages As Integer
+        Dim Colours As New HashSet(Of Integer)
+        Dim Preview As Action(Of Form) =
+            Sub(f)
+                ' The preview's document printed again, as the preview prints it.
+                Dim Doc As Drawing.Printing.PrintDocument = CType(f, PrintPreviewDialog).Document
+                Dim Controller As New Drawing.Printing.PreviewPrintController
+                Doc.PrintController = Controller
+                Using New DialogReplies()
+                    Doc.Print()
+                End Using
+                Pages = Controller.GetPreviewPageInfo.Length
+                Dim Page As Drawing.Bitmap = CType(Controller.GetPreviewPageInfo(0).Image, Drawing.Bitmap)
+                For x As Integer = 0 To Page.Width - 1 Step 3
+                    For y As Integer = 0 To Page.Height - 1 Step 3
+                        Colours.Add(Page.GetPixel(x, y).ToArgb)
+                    Next
+                Next
+                f.Close()
+            End Sub
+        Using Printer As New FakePrinter, Chart As frmChart = NewChart()
+            ClickMenu(Chart, "PrintToolStripMenuItem", "", Preview)
+        End Using
+        Assert.Equal(1, Pages)
+        Assert.True(Colours.Count > 2)
     End Sub
 
 End Class

@@ -3,8 +3,9 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' Answers the program's message boxes and file dialogs while a click runs: each reply in turn is
-''' a DialogResult for a message box, or a name typed into a file dialog ("" takes what the dialog
-''' shows, Nothing cancels it). Message boxes past the replies get OK.
+''' a DialogResult for a message box, a name typed into a file dialog ("" takes what the dialog
+''' shows, Nothing cancels it), or what to do with another modal form. Message boxes past the
+''' replies get OK.
 ''' </summary>
 Friend Class DialogReplies
     Implements IDisposable
@@ -23,7 +24,10 @@ Friend Class DialogReplies
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
             Dim Reply As Object = If(Replies.Count > 0, Replies.Peek, Nothing)
             If f.GetType.Name = "MessageBoxForm" Then
-                f.DialogResult = If(Reply Is Nothing, DialogResult.OK, CType(Reply, DialogResult))
+                f.DialogResult = If(TypeOf Reply Is DialogResult, CType(Reply, DialogResult), DialogResult.OK)
+                If Not TypeOf Reply Is DialogResult Then Continue For
+            ElseIf TypeOf Reply Is Action(Of Form) AndAlso f.Modal Then
+                CType(Reply, Action(Of Form))(f)
             ElseIf f.GetType.Name = "DialogForm" Then
                 Dim Buttons = f.Controls.OfType(Of Button)()
                 If Reply Is Nothing Then
