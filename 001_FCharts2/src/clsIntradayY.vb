@@ -14,6 +14,7 @@ Public Class clsIntradayY
         URL = Replace(URL, "@@@", Ticker)
         Try
             GrabData = cNet.DownloadToString(URL)
+            If GrabData = "" Then GrabData = "ERROR: No data from " & URL
         Catch ex As Exception
             GrabData = "ERROR: " & ex.Message
         End Try

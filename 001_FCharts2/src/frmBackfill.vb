@@ -88,7 +88,7 @@ Public Class frmBackfill
 
             ' Files are erased when SuppressWarnings is set or the user answers Yes. Otherwise the
             ' old files stay and the bulk import reads them with the new ones.
-            If SuppressWarnings Or Not SuppressWarnings And MsgBox("There are " & MF.Count() & " price files in the temporary folder. Would you like to clear them before proceeding?" & vbCrLf & "(Recommend YES. If you don't clear them, they will be imported along with any new data.)", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            If SuppressWarnings OrElse Not SuppressWarnings AndAlso MsgBox("There are " & MF.Count() & " price files in the temporary folder. Would you like to clear them before proceeding?" & vbCrLf & "(Recommend YES. If you don't clear them, they will be imported along with any new data.)", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 For Index = 1 To MF.Count()
                     cFile.EraseFile(IO.Path.Combine(TEMP_DATA_PATH, MF(Index)))
                 Next

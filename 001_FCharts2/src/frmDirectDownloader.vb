@@ -28,9 +28,6 @@ Public Class frmDirectDownloader
         InitializeComponent()
         cProgress = New LibLorbetoWin.clsProgress
         cInet = New LibLorbeto.clsInternet
-		If Not FCVar.Registered Then
-			DisableProFeatures()
-		End If
 
 		Me.lblDownload.Text = ""
 
@@ -63,6 +60,9 @@ Public Class frmDirectDownloader
         txtMinOffset(0) = _txtMinOffset_0
         txtMinOffset(1) = _txtMinOffset_1
         txtMinOffset(2) = _txtMinOffset_2
+		If Not FCVar.Registered Then
+			DisableProFeatures()
+		End If
 
         For i As Integer = 0 To 2
             ' Settings keys are numbered 1 to 3, while the control arrays are indexed 0 to 2.

@@ -222,7 +222,7 @@ Public Class frmDownload
                             If UBound(DateArr) > 1 Then
                                 ' Field 1 is read as month/day/year and written as yyyyMMdd, with
                                 ' month and day padded to two digits.
-                                sArr(1) = DateArr(2) & Format(DateArr(0), "00") & Format(DateArr(1), "00")
+                                sArr(1) = DateArr(2) & Format(Val(DateArr(0)), "00") & Format(Val(DateArr(1)), "00")
                                 NewF.WriteLine(Replace(Join(sArr, ","), vbCr, ""))
                             End If
                         End If

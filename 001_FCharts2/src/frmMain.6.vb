@@ -7,8 +7,6 @@ Imports LibLorbetoWin.Globals
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Dim RunOnExit As String
-
     Private Sub ShowHintForm()
         Try
             Dim fDlg As New frmHints
@@ -107,11 +105,7 @@ Partial Public Class frmMain
             Dim FilenameOnly As String
             For i = 1 To n
                 Dim s As String
-                If i = 1 Then
-                    s = "ManualFundURL"
-                Else
-                    s = "ManualFundURL" & i
-                End If
+                s = "ManualFundURL" & i
                 URL = cSettings.sGet(s, "")
                 ' A URL is downloaded only when its setting is non-empty and its box was ticked.
                 If Not (URL = "") Then
@@ -425,7 +419,7 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Only records the path of the downloaded installer; nothing in this handler runs it.
+    ''' Records the path of the downloaded installer, which EndProgram runs once the program has closed.
     ''' </summary>
     Public Sub Updater_InstallFile(SaveToFolder As String, UpdateFilename As String) Handles Updater.InstallFile
         RunOnExit = Path.Combine(SaveToFolder, UpdateFilename)
