@@ -447,9 +447,9 @@ oops:
                 End If
             End If
 
-            ' Unless Repeat is checked, stepping stops when the current ticker matches the one
-            ' stored at the start.
-            If RepeatToolStripMenuItem.Checked = False Then
+            ' Unless Repeat is checked, stepping stops when a move (which sets TimerCount back to
+            ' DelaySeconds) comes back to the ticker stored at the start.
+            If RepeatToolStripMenuItem.Checked = False And TimerCount = DelaySeconds Then
                 If CurrentWindow.CurrentCode = cSettings.sGet("AutoFirstTickerShown", "") Then CancelAutoMove()
             End If
         Catch ex As Exception
