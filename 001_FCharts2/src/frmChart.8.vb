@@ -659,6 +659,8 @@ Partial Public Class frmChart
     Private Sub SetBWBars()
         ' Each call flips the setting, so calling it twice restores the original look.
         cCh.ChartSettings.BlackPriceBars = Not cCh.ChartSettings.BlackPriceBars
+        ' The bar drawing reads the choice from the settings.
+        cSettings.sSet("BlackPriceBars", cCh.ChartSettings.BlackPriceBars)
         cCh.Redraw("")
     End Sub
 
