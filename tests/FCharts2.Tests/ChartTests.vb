@@ -1,0 +1,217 @@
+Imports System.IO
+Imports System.Drawing
+Imports System.Windows.Forms
+
+''' <summary>
+''' The chart window (jobs 29-45) on a new database in a temp folder, as the SE edition draws it:
+''' a price pane and a volume pane.
+''' </summary>
+<Collection("Database")>
+Public Class ChartTests
+    Implements IDisposable
+
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath, "FCChart" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(Folder)
+        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
+        cCo = New clsCompanies
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Folder, True)
+    End Sub
+
+    ''' <summary>
+    ''' One bar a weekday from Monday 1 Jan 2024: open and close as given, high one above, low one
+    ''' below, volume 1000 times the bar number.
+    ''' </summary>
+    Private Shared Sub WritePrices(Ticker As String, ParamArray Closes() As Double)
+        cCo.AddNewCompany(Ticker, Ticker & " Ltd")
+        Dim DB As New clsEODDB
+        Dim D As Date = #1/1/2024#
+        For i As Integer = 0 To Closes.Length - 1
+            Dim P As New clsPrice With {.Ticker = Ticker, .DateOfTrade = D, .Open = Closes(i), .High = Closes(i) + 1,
+                                        .Low = Closes(i) - 1, .Close = Closes(i), .Volume = 1000 * (i + 1)}
+            DB.AddPriceToRam(P, True)
+            D = D.AddDays(If(D.DayOfWeek = DayOfWeek.Friday, 3, 1))
+        Next
+        DB.SavePriceFile(Ticker)
+    End Sub
+
+    Private Shared Function Rising(First As Double, Last As Double) As Double()
+        Return Enumerable.Range(0, CInt(Last - First) + 1).Select(Function(i) First + i).ToArray
+    End Function
+
+    Private Shared Function Ctl(Of T)(o As Object, Name As String) As T
+        Return CType(o.GetType().GetProperty(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(o), T)
+    End Function
+
+    ''' <summary>True where bar Rec leaves a mark at Price, placed on the linear or log scale.</summary>
+    Private Shared Function Drawn(C As clsChart, Rec As Integer, Price As Double, LogScale As Boolean) As Boolean
+        Dim B As Bitmap = CType(C.PB.Image, Bitmap)
+        Dim X As Integer = CInt(C.chBorders.LeftSide + C.cVar.PxPerDate * (Rec - C.chOpt.FirstRecord))
+        Dim Y As Integer = CInt(C.chBorders.TopOfChart + C.cVar.YFromTop(Price, LogScale))
+        Return Enumerable.Range(X - 1, 3).Any(Function(px) B.GetPixel(px, Y).ToArgb <> BackgroundColour.ToArgb)
+    End Function
+
+    <Fact>
+    Public Sub ShowDrawsEachBarWhereThePriceScalePutsIt()
+        WritePrices("AAA", Rising(10, 39))
+        WritePrices("BBB", 5, 6)
+        Using f As New frmChart("1", "")
+            f.cmbCode.Text = "aaa"
+            f.ClickedShow()
+            Dim C As clsChart = f.cCharts(0)
+            Assert.Equal("AAA", f.CurrentCode)
+            For Each Rec As Integer In {0, 15, 29}
+                Assert.True(Drawn(C, Rec, 10 + Rec, False))
+            Next
+            Assert.False(Drawn(C, 15, 30, False))
+            Assert.Equal(eChartTypes.VolType, f.cCharts(1).ChartSettings.ChartType)
+            Assert.NotNull(f.cCharts(1).PB.Image)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NextAndPreviousStepThroughTheTickersAndWrapAround()
+        WritePrices("AAA", 1, 2)
+        WritePrices("BBB", 3, 4)
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            f.ShowNextTicker()
+            Assert.Equal("BBB", f.CurrentCode)
+            f.ShowNextTicker()
+            Assert.Equal("AAA", f.CurrentCode)
+            f.ShowPrevTicker()
+            Assert.Equal("BBB", f.CurrentCode)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyBarsGroupTheDaysOfEachWeekIncludingTheOpenOne()
+        ' Two full weeks and Monday to Wednesday of the third.
+        WritePrices("AAA", Rising(1, 13))
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            f.Show()
+            Ctl(Of ComboBox)(f, "cmbFrequency").SelectedIndex = eFrequency.pWEEK
+            Dim PD As clsPriceData = f.PriceData
+            Assert.Equal(3, PD.RecCount)
+            Assert.Equal({1.0, 6, 11}, PD.Open)
+            Assert.Equal({5.0, 10, 13}, PD.Close)
+            Assert.Equal(14.0, PD.High(2))
+            Assert.Equal(10.0, PD.Low(2))
+            Assert.Equal(36000.0, PD.Volume(2))
+            Assert.Equal(#1/19/2024#, PD.DateOfTrade(2))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IndicatorsOfAShortSeries()
+        Dim Closes() As Double = {10, 11, 10.5, 12, 11, 13}
+        Dim EMA As New clsCalcEMA
+        EMA.CalcEma(Closes, 3, 0)
+        Assert.Equal({10, 10.5, 10.5, 11.25, 11.125, 12.0625}, EMA.EMA)
+
+        Dim MACD As New clsCalcMACD
+        MACD.CalcMACD(Closes, 3, 5, 2, 0, 5)
+        Assert.Equal(0.42876, MACD.Value1(5), 5)
+        Assert.Equal(0.35340, MACD.MACDSignal(5), 5)
+
+        ' Rises 1.5 and 2 against a fall of 1 over the last three changes.
+        Dim RSI As New clsCalcRSICalc
+        RSI.CalcRSI(Closes, 3, 2, 0, 5)
+        Assert.Equal(77.776, RSI.RSI(5), 3)
+
+        Assert.Equal(2.5, New clsCalcMom().CalcMom(Closes, 3, 0, 5)(5))
+    End Sub
+
+    <Fact>
+    Public Sub FormulaBoxesMarkTheirBarsAndTheParserReportsASyntaxError()
+        WritePrices("AAA", 10, 10, 13, 11, 14, 9)
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            Ctl(Of TextBox)(f, "txtFormula1").Text = "close > close[1]"
+            Ctl(Of TextBox)(f, "txtFormula2").Text = "close < close[1]"
+            f.DrawAllCharts("AAA")
+            Assert.Equal({False, False, True, False, True, False}, f.PriceData.LongEntry.Take(6))
+            Assert.Equal({False, False, False, True, False, True}, f.PriceData.LongExit.Take(6))
+            Assert.Equal("close > close[1]", cSettings.sGet("FormulaText0", ""))
+
+            Dim P As New clsParser("test")
+            P.SetFormula("(close + open) / 2 + close[1]")
+            Assert.Equal(23.0, CDbl(P.Evaluate(f.PriceData, 2)))
+            P.SetFormula("close >> open")
+            Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Sub() P.Evaluate(f.PriceData, 2))
+            Assert.Contains("got '>>'", ex.Message)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UdiIsKeptInUdiXmlAndCalculatedFromItsFormula()
+        Dim Saved As New clsUDIs
+        Saved.AddUDI(New clsUDI With {.ID = "UDI1", .Name = "Range", .Text = "high - low", .DrawHist = True, .LineColour = Color.Orange})
+        Saved.Save(UDI_DB_FILE)
+        UDIDB = New clsUDIs
+        UDIDB.Load(UDI_DB_FILE)
+        Assert.Equal("Range", UDIDB("UDI1").Name)
+        Assert.True(UDIDB("UDI1").DrawHist)
+        Assert.Equal(Color.Orange.ToArgb, UDIDB("UDI1").LineColour.ToArgb)
+
+        WritePrices("AAA", 10, 12, 11)
+        Dim PD As New clsPriceData
+        PD.LoadPrices("AAA", eFrequency.pDAY, eSpan.AllData)
+        Assert.Equal({2.0, 2, 2}, PD.UDI("UDI1"))
+    End Sub
+
+    <Fact>
+    Public Sub LogScalePlacesPricesByTheirLogAndAPaneCanBeRemoved()
+        WritePrices("AAA", Rising(10, 100))
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            Dim C As clsChart = f.cCharts(0)
+            C.ChartSettings.LogScale = True
+            C.Redraw()
+            ' 55 sits about a quarter of the way down from 100 to 10 on the log scale, half way on
+            ' the linear one.
+            Dim LogY As Double = (C.cVar.LogChartHigh - New clsLogScale().CalcLog(55, 1, True)) * C.cVar.LogPxPerDollar
+            Assert.Equal(LogY, C.cVar.YFromTop(55, True), 3)
+            Assert.True(Drawn(C, 45, 55, True))
+            Assert.False(Drawn(C, 45, 55, False))
+
+            Assert.Equal(2, Ctl(Of Integer)(f, "ChartCount"))
+            f.DecreaseChartCount()
+            Assert.Equal(1, Ctl(Of Integer)(f, "ChartCount"))
+            Assert.False(f.cCharts(1).Pnl.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LineDrawnWithTheMouseIsKeptInTheCompanyFile()
+        WritePrices("AAA", Rising(10, 39))
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            f.ToggleDrawingToolbar()
+            Dim C As clsChart = f.cCharts(0)
+            Dim Mouse = Sub(Name As String, X As Integer, Y As Integer)
+                            GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C.PB, {New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0)})
+                        End Sub
+            Mouse("OnMouseDown", 100, 300)
+            Mouse("OnMouseMove", 300, 200)
+            Mouse("OnMouseUp", 300, 200)
+            Dim Drawn As clsLine = cCo.CompanyByCode("AAA").Line(1)
+
+            CoDB.WriteDatabase(cCo, XML_COMPANY_FILENAME)
+            Dim Read As New clsCompanies
+            CoDB.ReadDatabase(Read, XML_COMPANY_FILENAME)
+            Dim L As clsLine = Read.CompanyByCode("AAA").Line(1)
+            Assert.Equal(1, Read.CompanyByCode("AAA").LineCount)
+            Assert.Equal(eLineModes.ePlain, L.Mode)
+            Assert.True(Drawn.cX(0) < Drawn.cX(1) And Drawn.cY(0) < Drawn.cY(1))
+            Assert.Equal({Drawn.cX(0), Drawn.cX(1)}, {L.cX(0), L.cX(1)})
+            Assert.Equal(Drawn.cY(1), L.cY(1), 4)
+        End Using
+    End Sub
+
+End Class
