@@ -12,7 +12,12 @@ Friend Class clsNewsDB
     Implements IEnumerable
 
     Private colNews As New Collection
-    Private NewsFileWithPath As String = Path.Combine(DATAPATH, "xml")
+    ' The news file of the database now open.
+    Private ReadOnly Property NewsFileWithPath As String
+        Get
+            Return Path.Combine(DATAPATH, "xml")
+        End Get
+    End Property
 
 #Region " Public Methods "
     Public ReadOnly Property Count() As Integer

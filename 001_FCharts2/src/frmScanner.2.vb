@@ -36,7 +36,8 @@ Partial Public Class frmScanner
 
         If GotList = False Then
             MsgBox("No watchlists selected for scan. Scanning all stocks.")
-            colScanWatch.Clear()
+            ' Watchlist 0 is "All".
+            colScanWatch.Add(0, "0")
         End If
 
         ' Formula and frequency checks apply only when Registered is set.

@@ -1,0 +1,207 @@
+Imports System.IO
+Imports System.Windows.Forms
+
+''' <summary>
+''' Price maintenance, companies and watchlists, the advance/decline count, the live scanner,
+''' transactions and news, each on a new database in a temp folder.
+''' </summary>
+<Collection("Database")>
+Public Class DataTests
+    Implements IDisposable
+
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath, "FCData" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(Folder)
+        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
+        cCo = New clsCompanies
+        cWLs.LoadWatchlists()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Folder, True)
+    End Sub
+
+    ''' <summary>
+    ''' One price a day (or a minute apart from 10:00 today for intraday), the last one today.
+    ''' </summary>
+    Private Shared Function WritePrices(DB As clsPriceDB, Ticker As String, ParamArray Closes() As Double) As Date
+        cCo.AddNewCompany(Ticker, Ticker & " Ltd")
+        For i As Integer = 0 To Closes.Length - 1
+            Dim P As New clsPrice
+            P.Ticker = Ticker
+            P.Intraday = TypeOf DB Is clsIntradayDB
+            P.DateOfTrade = If(P.Intraday, Today.AddHours(10).AddMinutes(i), Today.AddDays(i - Closes.Length + 1))
+            P.Open = Closes(i) : P.High = Closes(i) : P.Low = Closes(i) : P.Close = Closes(i)
+            P.Volume = 1000
+            DB.AddPriceToRam(P, True)
+        Next
+        DB.SavePriceFile(Ticker)
+        Return Today.AddDays(1 - Closes.Length)
+    End Function
+
+    <Fact>
+    Public Sub PriceCleanupErasesOnOrBeforeTheDateAndOrphanPrices()
+        Dim EOD As New clsEODDB
+        Dim FirstDay As Date = WritePrices(EOD, "AAA", 10, 11, 12, 13)
+        WritePrices(New clsIntradayDB, "ZZZ", 5, 6)
+        cCo.DeleteNow("ZZZ")
+
+        Dim Cleaner As New clsPriceCleanup
+        Cleaner.DeletePricesBefore(CStr(FirstDay.AddDays(1)), False)
+        Cleaner.WipeOrphanPrices()
+
+        Dim Fcp As String = File.ReadAllText(EOD.PriceFileWithPath("AAA"))
+        Assert.DoesNotContain("<D>" & FirstDay.AddDays(1).ToString("yyyy-MM-dd") & "</D>", Fcp)
+        Assert.Contains("<D>" & FirstDay.AddDays(2).ToString("yyyy-MM-dd") & "</D>", Fcp)
+        Assert.Equal(2, Fcp.Split({"<P>"}, StringSplitOptions.None).Length - 1)
+        Assert.False(File.Exists(New clsIntradayDB().PriceFileWithPath("ZZZ")))
+    End Sub
+
+    <Fact>
+    Public Sub CompanyRecordKeepsItsFieldsInFC2CoXml()
+        cCo.AddNewCompany("AAA", "Alpha Ltd")
+        With cCo.CompanyByCode("AAA")
+            .Sector = "XMJ"
+            .PE = 12.5
+            .Dividend = 0.4
+            .IssuedShares = 2000000
+            .InIndex(3) = True
+            .AddToWatchByID(2)
+        End With
+        CoDB.WriteDatabase(cCo, XML_COMPANY_FILENAME)
+        Assert.Contains("<PE>12.5</PE>", File.ReadAllText(XML_COMPANY_FILENAME))
+
+        Dim Back As New clsCompanies
+        CoDB.ReadDatabase(Back, XML_COMPANY_FILENAME)
+        With Back.CompanyByCode("AAA")
+            Assert.Equal("Alpha Ltd", .Title)
+            Assert.Equal("XMJ", .Sector)
+            Assert.Equal(12.5, .PE)
+            Assert.Equal(0.4, .Dividend)
+            Assert.Equal(2000000.0, .IssuedShares)
+            Assert.True(.InIndex(3))
+            Assert.False(.InIndex(1))
+            Assert.True(.InWatchByID(2))
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub WatchlistsAreKeptInWatchlistsXmlAndFilledByTheSetupForm()
+        cCo.AddNewCompany("AAA", "Alpha Ltd")
+        cCo.AddNewCompany("BBB", "Beta Ltd")
+        Dim Miners As Integer = cWLs.AddWL("Miners")
+        cWLs.DeleteWLByID(2)
+        cWLs.SaveWatchlists()
+        Dim Xml As String = File.ReadAllText(WATCHLIST_FILE)
+        Assert.Contains("<TITLE>Miners</TITLE>", Xml)
+        Assert.DoesNotContain("Close Watch", Xml)
+
+        Using f As New frmSetupWatchIndex
+            f.Show()
+            f.cmbWLReset.SelectedItem = cWLs.WLByID(Miners)
+            f.txtTickers.Text = "AAA, BBB"
+            f.cmdManualAdd.PerformClick()
+        End Using
+
+        cWLs.LoadWatchlists()
+        Assert.Equal(Miners, cWLs.WLByTitle("Miners").ID)
+        Assert.True(cCo.CompanyByCode("AAA").InWatchByID(Miners))
+        Assert.True(cCo.CompanyByCode("BBB").InWatchByID(Miners))
+    End Sub
+
+    <Fact>
+    Public Sub AdvanceDeclineCountsEachCloseAgainstTheDayBefore()
+        WritePrices(New clsEODDB, "AAA", 10, 11, 12)
+        WritePrices(New clsEODDB, "BBB", 10, 9, 8)
+        cCo.AddNewCompany("CCC", "No prices Ltd")
+
+        Using f As New frmAdvanceDecline
+            f.Show()
+            f.cmdCalc.PerformClick()
+            Assert.StartsWith("Advances 2, declines 2, unchanged 0", f.lblTotals.Text)
+            Assert.Equal(2, f.lvResults.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LiveScannerListsOnlyTheTickersMatchingOnTheLastBar()
+        WritePrices(New clsIntradayDB, "AAA", 10, 11, 13)
+        WritePrices(New clsIntradayDB, "BBB", 10, 13, 11)
+
+        Using f As New frmIntradayScanner
+            f.Show()
+            f.cmbWatch.SelectedIndex = 0
+            f.txtScanFormula.Text = "close > 12"
+            f.txtScanInterval.Text = "0"
+            f.cmdStart.PerformClick()
+            Dim GiveUp As Date = Now.AddSeconds(30)
+            Do Until f.TreeView1.Nodes.ContainsKey("MainTreeRoot") Or Now > GiveUp
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            Loop
+            f.cmdStart.PerformClick()
+
+            Dim Found = f.TreeView1.Nodes("MainTreeRoot").Nodes
+            Assert.Equal(1, Found.Count)
+            Assert.Equal("AAA", Found(0).Name)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartUpLeavesTheProOnlyControlsDisabled()
+        ' The program's own start-up, in a settings folder of its own, with no update check.
+        Dim Config As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Folder)
+        Directory.CreateDirectory(Path.Combine(Folder, "FCharts2"))
+        File.WriteAllText(Path.Combine(Folder, "FCharts2", "FCharts2.ini"), "ShowHints=False" & vbCrLf)
+        File.WriteAllText(Path.Combine(Folder, "FCharts2", "FCharts2.updater.ini"), "NoAutoCheck=True" & vbCrLf)
+        Try
+            Using Main As New frmMain
+                Main.Show()
+                Main.TimerUpdate.Enabled = False
+                Main.RefreshTimer.Enabled = False
+                Assert.False(Registered)
+                For Each Pro As Object In {Main.cmdPortfolio, Main.tsbHoldings, Main.PortfolioToolStripMenuItem,
+                                           Main.NewsToolStripMenuItem, Main.NewsToolStripMenuItem1,
+                                           Main.cmdListView, Main.ListViewToolStripMenuItem, Main.cmdTradeTester,
+                                           Main.TradeTesterToolStripMenuItem, Main.TradePositionSizerToolStripMenuItem,
+                                           Main.FormulaLibraryToolStripMenuItem, Main.CreateEditIndexesToolStripMenuItem}
+                    Assert.False(Pro.Enabled, Pro.Name)
+                Next
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Config)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BuyAndPartialSellLeaveTheHoldingAndItsShareOfCosts()
+        cCo.AddNewCompany("TRX", "Trx Ltd")
+        Dim Co As clsCompany = cCo.CompanyByCode("TRX")
+        Dim Buy As New clsTran With {.TranType = eTranTypes.eBuy, .TranDate = Today.AddDays(-10), .Qty = 100, .Ea = 2, .Brokerage = 10}
+        Dim Sell As New clsTran With {.TranType = eTranTypes.eSell, .TranDate = Today.AddDays(-5), .Qty = 40, .Ea = 3, .Brokerage = 10}
+        Co.AddTrans(Buy, True)
+        Co.AddTrans(Sell, True)
+        Co.RecalcHoldings()
+
+        ' 40 sold for 110 against 80 paid plus 4 of the buy's costs; 60 held at 120 plus the other 6.
+        Assert.Equal(26, Sell.NetProfit, 6)
+        Assert.Equal(60, Co.QtyHeld)
+        Assert.Equal(126, Co.TotalPaid, 6)
+        Assert.Equal(2.1, Co.AutoPaidEach, 6)
+    End Sub
+
+    <Fact>
+    Public Sub NewsItemIsSavedAndReadBack()
+        cCo.AddNewCompany("AAA", "Alpha Ltd")
+        Dim News As New clsNewsDB
+        News.AddNewsItem("AAA", #3/10/2026#, "Half-year result", True)
+
+        Dim Back As New clsNewsDB
+        Back.LoadAllNews(NEWS_PATH_AND_FILE, True)
+        Assert.Equal("Half-year result" & vbCrLf, Back.GetNewsOnDate("AAA", #3/10/2026#))
+        Assert.False(Back.NewsOnDate("AAA", #3/11/2026#))
+    End Sub
+
+End Class
