@@ -7,7 +7,6 @@ Imports LibLorbetoWin.Globals
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Dim RunOnExit As String
 
     Private Sub ShowHintForm()
         Try
@@ -290,6 +289,7 @@ Partial Public Class frmMain
             AddHandler NewForm.NewChart, AddressOf MDIChild_NewChart
             AddHandler NewForm.StopRefreshTimer, AddressOf MDIChild_StopRefreshTimer
             AddHandler NewForm.StartRefreshTimer, AddressOf MDIChild_StartRefreshTimer
+            AddHandler NewForm.mnuMyNotes.Click, AddressOf mnuMyNotes_Click
 
             ' The first window is always an MDI child; later ones are children only when UseMDI is
             ' set, otherwise they are top-level windows with their own taskbar button.
@@ -355,10 +355,10 @@ Partial Public Class frmMain
         SuspendLayout()
 
         ' The first remaining window becomes current. Only that window is left attached to this
-        ' form as MDI parent; when UseMDI is set, the others are detached.
+        ' form as MDI parent when UseMDI is off; the others are detached, as NewChartForm makes them.
         If colWindows.Count > 0 Then
             CurrentWindow = colWindows.Item(1)
-            If UseMDI Then
+            If Not UseMDI Then
                 For Each fChart In colWindows
                     fChart.MdiParent = Nothing
                 Next fChart

@@ -1,25 +1,24 @@
 Namespace My
 
     ''' <summary>
-    ''' Most of the program's dialogs are shown with ShowDialog and close with Me.Hide. Under Mono,
-    ''' ShowDialog then returns but leaves the windows it disabled for the dialog disabled, so the
-    ''' program stops taking input. Once no modal dialog is showing, they are enabled again.
+    ''' Most dialogs here end ShowDialog with Me.Hide(). Under Mono, the windows that ShowDialog
+    ''' disabled are enabled again only when the dialog closes, not when it is hidden as on .NET,
+    ''' so the main window would stay disabled. Once no modal dialog is showing, they are enabled
+    ''' again.
     ''' </summary>
     Partial Friend Class MyApplication
 
-        Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As ApplicationServices.StartupEventArgs) Handles Me.Startup
-            AddHandler System.Windows.Forms.Application.Idle, AddressOf EnableFormsAfterDialog
+        Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
+            AddHandler System.Windows.Forms.Application.Idle, AddressOf EnableFormsAfterHiddenDialog
         End Sub
 
-        Private Sub EnableFormsAfterDialog(ByVal sender As Object, ByVal e As System.EventArgs)
-            For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
-                If f.Modal AndAlso f.Visible Then Exit Sub
-            Next
-            For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
+        Private Sub EnableFormsAfterHiddenDialog(sender As Object, e As EventArgs)
+            Dim Forms As List(Of Form) = System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList
+            If Forms.Any(Function(f) f.Modal AndAlso f.Visible) Then Exit Sub
+            For Each f As Form In Forms
                 If Not f.Enabled Then f.Enabled = True
             Next
         End Sub
 
     End Class
-
 End Namespace
