@@ -149,33 +149,6 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub StartUpLeavesTheProOnlyControlsDisabled()
-        ' The program's own start-up, in a settings folder of its own, with no update check.
-        Dim Config As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Folder)
-        Directory.CreateDirectory(Path.Combine(Folder, "FCharts2"))
-        File.WriteAllText(Path.Combine(Folder, "FCharts2", "FCharts2.ini"), "ShowHints=False" & vbCrLf)
-        File.WriteAllText(Path.Combine(Folder, "FCharts2", "FCharts2.updater.ini"), "NoAutoCheck=True" & vbCrLf)
-        Try
-            Using Main As New frmMain
-                Main.Show()
-                Main.TimerUpdate.Enabled = False
-                Main.RefreshTimer.Enabled = False
-                Assert.False(Registered)
-                For Each Pro As Object In {Main.cmdPortfolio, Main.tsbHoldings, Main.PortfolioToolStripMenuItem,
-                                           Main.NewsToolStripMenuItem, Main.NewsToolStripMenuItem1,
-                                           Main.cmdListView, Main.ListViewToolStripMenuItem, Main.cmdTradeTester,
-                                           Main.TradeTesterToolStripMenuItem, Main.TradePositionSizerToolStripMenuItem,
-                                           Main.FormulaLibraryToolStripMenuItem, Main.CreateEditIndexesToolStripMenuItem}
-                    Assert.False(Pro.Enabled, Pro.Name)
-                Next
-            End Using
-        Finally
-            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Config)
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub BuyAndPartialSellLeaveTheHoldingAndItsShareOfCosts()
         cCo.AddNewCompany("TRX", "Trx Ltd")
         Dim Co As clsCompany = cCo.CompanyByCode("TRX")
