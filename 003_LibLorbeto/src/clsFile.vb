@@ -262,17 +262,10 @@ Namespace SJFile
             End Try
         End Function
 
-        ''' <summary>Opens a file or folder with the system's handler (xdg-open outside Windows).</summary>
+        ''' <summary>Runs a program, or opens a file or folder with the system's handler (Mono hands these to xdg-open).</summary>
         Public Sub RunFile(Filename As String)
             Try
-                If Environment.OSVersion.Platform = PlatformID.Win32NT Then
-                    Process.Start(Filename)
-                Else
-                    Dim psi As New ProcessStartInfo("xdg-open")
-                    psi.Arguments = """" & Path.GetFullPath(Filename.Replace("\"c, Path.DirectorySeparatorChar)) & """"
-                    psi.UseShellExecute = False
-                    Process.Start(psi)
-                End If
+                Process.Start(Path.GetFullPath(Filename.Replace("\"c, Path.DirectorySeparatorChar)))
             Catch ex As Exception
                 If Log IsNot Nothing Then Log.AddAction("Cannot open " & Filename & ": " & ex.Message, Reflection.MethodBase.GetCurrentMethod)
             End Try
