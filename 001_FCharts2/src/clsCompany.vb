@@ -943,9 +943,10 @@ Public Class clsCompany
     Public Property Deleted() As Boolean
 
         Set(ByVal value As Boolean)
-
+            mvarDeleted = value
         End Set
         Get
+            Return mvarDeleted
         End Get
     End Property
     ''' <summary>

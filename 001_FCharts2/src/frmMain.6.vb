@@ -466,10 +466,10 @@ Partial Public Class frmMain
         Dim URL As String
         Dim Temp As String
 
-        ' "@@@" in the stored URL template is replaced by the trimmed ticker. If the setting is
-        ' missing, an empty address is visited.
+        ' "@@@" in the stored URL template is replaced by the trimmed ticker and "#" by its first
+        ' letter, as the URL settings say. If the setting is missing, an empty address is visited.
         URL = cSettings.sGet("YHSingleURL", "")
-        Temp = Replace(URL, "@@@", Ticker.Trim)
+        Temp = Replace(Replace(URL, "@@@", Ticker.Trim), "#", Strings.Left(Ticker.Trim, 1))
 
         cWWW.WebSiteVisit(Temp)
 

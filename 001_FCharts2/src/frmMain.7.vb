@@ -30,6 +30,7 @@ Partial Public Class frmMain
             Me.FormulaLibraryToolStripMenuItem.Enabled = False
             Me.AutoShowSettings.Enabled = False
             SetupIndexesToolStripMenuItem.Enabled = False
+            Me.mnuSetupNews.Enabled = False
             MarkProMenuItems(Me.MainMenu1.Items)
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)

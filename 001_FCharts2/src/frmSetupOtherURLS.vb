@@ -50,12 +50,12 @@ Partial Public Class frmSetupOtherURLS
         ' Only registered copies save these; otherwise their fields are hidden and the stored
         ' values stay untouched.
         If Registered Then
-            cSettings.sSet("FundamentalsURL", txtFundURL)
-            cSettings.sSet("AnnounceURL", txtAnnounceURL)
+            cSettings.sSet("FundamentalsURL", txtFundURL.Text)
+            cSettings.sSet("AnnounceURL", txtAnnounceURL.Text)
         End If
 
         ' Saved whatever the registration state, as its frame is never hidden.
-        cSettings.sSet("YHSingleURL", txtYahooSingle)
+        cSettings.sSet("YHSingleURL", txtYahooSingle.Text)
 
 	End Sub
 

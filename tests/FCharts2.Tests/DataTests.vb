@@ -87,6 +87,19 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub CleanupDeletesEveryTransactionThenEveryCompany()
+        cCo.AddNewCompany("AAA", "Alpha Ltd")
+        cCo.CompanyByCode("AAA").AddTrans(New clsTran With {.TranType = eTranTypes.eBuy, .TranDate = Today, .Qty = 10, .Ea = 1}, False)
+        CoDB.WriteDatabase(cCo, XML_COMPANY_FILENAME)
+        Assert.Contains("<TRANS>", File.ReadAllText(XML_COMPANY_FILENAME))
+
+        EraseAllTrans()
+        Assert.DoesNotContain("<TRANS>", File.ReadAllText(XML_COMPANY_FILENAME))
+        EraseAllCompanies()
+        Assert.DoesNotContain("<Ticker>", File.ReadAllText(XML_COMPANY_FILENAME))
+    End Sub
+
+    <Fact>
     Public Sub WatchlistsAreKeptInWatchlistsXmlAndFilledByTheSetupForm()
         cCo.AddNewCompany("AAA", "Alpha Ltd")
         cCo.AddNewCompany("BBB", "Beta Ltd")
