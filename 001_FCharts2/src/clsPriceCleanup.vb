@@ -60,7 +60,7 @@ Error_Handler:
             ' The "Data_" prefix is stripped, so a file named Data_ABC.fcp is checked as ticker
             ' ABC.
             sCode = Replace(cFile.FileOnly(cFile.FileWithoutExt(sFile)), "Data_", "")
-            If Not cCo.TickerExists(sCode) Then
+            If Not cCo.TickerExists(sCode) OrElse cCo(sCode).Deleted Then
                 cFile.EraseFile(sFile)
                 ' Progress is raised only for erased files, so the count jumps past files that are
                 ' kept.
