@@ -55,9 +55,9 @@ ErrorHandler:
         ' Nothing happens unless the loaded list holds at least one ticker.
         If cList.TickerCount > 0 Then
             For Each cCo In FCVar.cCo
-                ' Ratings below 500 are lifted by 500 for the cull and lowered again afterwards,
-                ' so surviving companies keep their original rating.
-                If cCo.Rating < 500 Then
+                ' Listed companies with ratings below 500 are lifted by 500 for the cull and
+                ' lowered again afterwards, so they survive with their original rating.
+                If cCo.Rating < 500 AndAlso cList.IndexOfTicker(cCo.Ticker) <> -1 Then
                     cCo.Rating = cCo.Rating + 500
                 End If
             Next

@@ -286,8 +286,8 @@ ErrorHandler:
         Dim cCo As clsCompany
 
         For Each cCo In listCo.Values
-            ' A rating of exactly 500 also counts, and companies are only flagged Deleted.
-            If cCo.Rating <= 500 Then
+            ' Companies are only flagged Deleted.
+            If cCo.Rating < 500 Then
                 cCo.Deleted = True
             End If
         Next

@@ -59,6 +59,23 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub KeepListErasesOnlyTheCompaniesItDoesNotName()
+        WritePrices(New clsEODDB, "AAA", 10, 11)
+        WritePrices(New clsEODDB, "BBB", 10, 11)
+        Dim Keep As String = Path.Combine(Folder, "keep.txt")
+        File.WriteAllText(Keep, "# companies to keep" & vbCrLf & "AAA" & vbCrLf)
+
+        Dim List As New clsCodeList
+        List.LoadList(Keep)
+        List.KeepAllInList()
+
+        Assert.False(cCo.CompanyByCode("AAA").Deleted)
+        Assert.True(cCo.CompanyByCode("BBB").Deleted)
+        Assert.True(File.Exists(New clsEODDB().PriceFileWithPath("AAA")))
+        Assert.False(File.Exists(New clsEODDB().PriceFileWithPath("BBB")))
+    End Sub
+
+    <Fact>
     Public Sub CompanyRecordKeepsItsFieldsInFC2CoXml()
         cCo.AddNewCompany("AAA", "Alpha Ltd")
         With cCo.CompanyByCode("AAA")
