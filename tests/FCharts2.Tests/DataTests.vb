@@ -59,6 +59,23 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub KeepListErasesOnlyTheCompaniesItDoesNotName()
+        WritePrices(New clsEODDB, "AAA", 10, 11)
+        WritePrices(New clsEODDB, "BBB", 10, 11)
+        Dim Keep As String = Path.Combine(Folder, "keep.txt")
+        File.WriteAllText(Keep, "# companies to keep" & vbCrLf & "AAA" & vbCrLf)
+
+        Dim List As New clsCodeList
+        List.LoadList(Keep)
+        List.KeepAllInList()
+
+        Assert.False(cCo.CompanyByCode("AAA").Deleted)
+        Assert.True(cCo.CompanyByCode("BBB").Deleted)
+        Assert.True(File.Exists(New clsEODDB().PriceFileWithPath("AAA")))
+        Assert.False(File.Exists(New clsEODDB().PriceFileWithPath("BBB")))
+    End Sub
+
+    <Fact>
     Public Sub CompanyRecordKeepsItsFieldsInFC2CoXml()
         cCo.AddNewCompany("AAA", "Alpha Ltd")
         With cCo.CompanyByCode("AAA")
@@ -84,6 +101,19 @@ Public Class DataTests
             Assert.False(.InIndex(1))
             Assert.True(.InWatchByID(2))
         End With
+    End Sub
+
+    <Fact>
+    Public Sub CleanupDeletesEveryTransactionThenEveryCompany()
+        cCo.AddNewCompany("AAA", "Alpha Ltd")
+        cCo.CompanyByCode("AAA").AddTrans(New clsTran With {.TranType = eTranTypes.eBuy, .TranDate = Today, .Qty = 10, .Ea = 1}, False)
+        CoDB.WriteDatabase(cCo, XML_COMPANY_FILENAME)
+        Assert.Contains("<TRANS>", File.ReadAllText(XML_COMPANY_FILENAME))
+
+        EraseAllTrans()
+        Assert.DoesNotContain("<TRANS>", File.ReadAllText(XML_COMPANY_FILENAME))
+        EraseAllCompanies()
+        Assert.DoesNotContain("<Ticker>", File.ReadAllText(XML_COMPANY_FILENAME))
     End Sub
 
     <Fact>
