@@ -35,6 +35,8 @@ Partial Public Class frmMain
             ' The menu item is ticked when UseMDI is off; the default of True leaves charts inside
             ' the main window.
             AllowChartsOutsideMainProgramWindowToolStripMenuItem.Checked = Not cProgramSettings.sGet("UseMDI", True)
+            ' The chart windows made at start follow the saved choice.
+            UseMDI = cProgramSettings.sGet("UseMDI", True)
             If cProgramSettings.sGet("NOLOGGING", False) Then cLog.NoLogging = True
             cLog.LogEvent("Startup", True)
             Call CheckReg()
