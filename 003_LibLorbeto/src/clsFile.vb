@@ -135,7 +135,7 @@ Namespace SJFile
 #Region "Reading and writing"
         Private Function FileEncoding(Unicode As Boolean) As Encoding
             If Unicode Then Return New UTF8Encoding(True)
-            Return Encoding.Default
+            Return New UTF8Encoding(False)
         End Function
 
         ''' <summary>Reads the whole file into Contents; False when it cannot be read.</summary>
@@ -202,7 +202,7 @@ Namespace SJFile
         End Sub
 
         Public Function CreateOutputAsciiFile(Filename As String) As StreamWriter
-            Return New StreamWriter(Filename, False, Encoding.Default)
+            Return New StreamWriter(Filename, False, New UTF8Encoding(False))
         End Function
 
         Public Function OpenOutputAsciiStream(Filename As String) As StreamWriter
@@ -214,7 +214,7 @@ Namespace SJFile
         End Function
 
         Public Function OpenAppendAsciiFile(Filename As String) As StreamWriter
-            Return New StreamWriter(Filename, True, Encoding.Default)
+            Return New StreamWriter(Filename, True, New UTF8Encoding(False))
         End Function
 #End Region
 
