@@ -134,11 +134,12 @@ Public Class frmDownload
                         Else
                             URLString = URLString & "+" & cHtml.HtmlEncode(CurrentTicker)
                         End If
+                    End If
 
                         ' A batch is sent when 50 tickers are queued, when DoCount reaches
-                        ' TotalCount, or when the joined string passes 500 characters. For
-                        ' example, 120 eligible tickers go out as 50, 50 and 20.
-                        If URLCount >= 50 Or DoCount = TotalCount Or Len(URLString) > 500 Then 'Download in chunks to preserve memory.  50 at a time
+                        ' TotalCount (even if that last ticker is ignored), or when the joined string
+                        ' passes 500 characters. For example, 120 eligible tickers go out as 50, 50 and 20.
+                        If URLCount > 0 And (URLCount >= 50 Or DoCount = TotalCount Or Len(URLString) > 500) Then 'Download in chunks to preserve memory.  50 at a time
                             URL = txtDownloadURL.Text
                             URL = Replace(URL, "@@@", URLString)
                             URLFund = txtDownloadURL.Text
@@ -183,7 +184,6 @@ Public Class frmDownload
                                 BackgroundWorker1.ReportProgress(PercentComplete, "Fundamentals: " & DoCount & "/" & TotalCount & " tickers")
                             End If
                         End If
-                    End If
                 End If
                 If DownloadRunning = False Then Exit For
             Next

@@ -95,7 +95,7 @@ Public Class DownloadTests
 
     <Fact>
     Public Sub DownloaderFetchesTheQuotesAndFundamentalsInABatchAndImportsThem()
-        For Each Ticker As String In {"AAA", "ANZ", "BHP"}
+        For Each Ticker As String In {"ANZ", "BHP", "ZZZ"}
             cCo.AddTicker(Ticker)
         Next
         cSettings.sSet("QUOTESURL", Site & "quotes.csv?s=@@@&f=sd1ohgl1v")
@@ -107,7 +107,7 @@ Public Class DownloadTests
         Using f As New frmDownload
             f.Show()
             f.txtSuffix.Text = ".AX"
-            f.txtIgnoreTickers.Text = "AAA"
+            f.txtIgnoreTickers.Text = "ZZZ"
             f.chkYahooFund.Checked = True
             Dim Refreshed As Boolean
             AddHandler f.ForceRefresh, Sub(Changes As Boolean) Refreshed = True
