@@ -35,6 +35,8 @@ Partial Public Class frmMain
             ' The menu item is ticked when UseMDI is off; the default of True leaves charts inside
             ' the main window.
             AllowChartsOutsideMainProgramWindowToolStripMenuItem.Checked = Not cProgramSettings.sGet("UseMDI", True)
+            ' The chart windows made at start follow the saved choice.
+            UseMDI = cProgramSettings.sGet("UseMDI", True)
             If cProgramSettings.sGet("NOLOGGING", False) Then cLog.NoLogging = True
             cLog.LogEvent("Startup", True)
             Call CheckReg()
@@ -447,9 +449,9 @@ oops:
                 End If
             End If
 
-            ' Unless Repeat is checked, stepping stops when the current ticker matches the one
-            ' stored at the start.
-            If RepeatToolStripMenuItem.Checked = False Then
+            ' Unless Repeat is checked, stepping stops when a move (which sets TimerCount back to
+            ' DelaySeconds) comes back to the ticker stored at the start.
+            If RepeatToolStripMenuItem.Checked = False And TimerCount = DelaySeconds Then
                 If CurrentWindow.CurrentCode = cSettings.sGet("AutoFirstTickerShown", "") Then CancelAutoMove()
             End If
         Catch ex As Exception

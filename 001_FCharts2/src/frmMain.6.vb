@@ -7,7 +7,6 @@ Imports LibLorbetoWin.Globals
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-
     Private Sub ShowHintForm()
         Try
             Dim fDlg As New frmHints
@@ -106,11 +105,7 @@ Partial Public Class frmMain
             Dim FilenameOnly As String
             For i = 1 To n
                 Dim s As String
-                If i = 1 Then
-                    s = "ManualFundURL"
-                Else
-                    s = "ManualFundURL" & i
-                End If
+                s = "ManualFundURL" & i
                 URL = cSettings.sGet(s, "")
                 ' A URL is downloaded only when its setting is non-empty and its box was ticked.
                 If Not (URL = "") Then
@@ -425,7 +420,7 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Only records the path of the downloaded installer; nothing in this handler runs it.
+    ''' Records the path of the downloaded installer, which EndProgram runs once the program has closed.
     ''' </summary>
     Public Sub Updater_InstallFile(SaveToFolder As String, UpdateFilename As String) Handles Updater.InstallFile
         RunOnExit = Path.Combine(SaveToFolder, UpdateFilename)
@@ -466,10 +461,10 @@ Partial Public Class frmMain
         Dim URL As String
         Dim Temp As String
 
-        ' "@@@" in the stored URL template is replaced by the trimmed ticker. If the setting is
-        ' missing, an empty address is visited.
+        ' "@@@" in the stored URL template is replaced by the trimmed ticker and "#" by its first
+        ' letter, as the URL settings say. If the setting is missing, an empty address is visited.
         URL = cSettings.sGet("YHSingleURL", "")
-        Temp = Replace(URL, "@@@", Ticker.Trim)
+        Temp = Replace(Replace(URL, "@@@", Ticker.Trim), "#", Strings.Left(Ticker.Trim, 1))
 
         cWWW.WebSiteVisit(Temp)
 

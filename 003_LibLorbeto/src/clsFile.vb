@@ -135,7 +135,7 @@ Namespace SJFile
 #Region "Reading and writing"
         Private Function FileEncoding(Unicode As Boolean) As Encoding
             If Unicode Then Return New UTF8Encoding(True)
-            Return Encoding.Default
+            Return New UTF8Encoding(False)
         End Function
 
         ''' <summary>Reads the whole file into Contents; False when it cannot be read.</summary>
@@ -202,7 +202,7 @@ Namespace SJFile
         End Sub
 
         Public Function CreateOutputAsciiFile(Filename As String) As StreamWriter
-            Return New StreamWriter(Filename, False, Encoding.Default)
+            Return New StreamWriter(Filename, False, New UTF8Encoding(False))
         End Function
 
         Public Function OpenOutputAsciiStream(Filename As String) As StreamWriter
@@ -214,7 +214,7 @@ Namespace SJFile
         End Function
 
         Public Function OpenAppendAsciiFile(Filename As String) As StreamWriter
-            Return New StreamWriter(Filename, True, Encoding.Default)
+            Return New StreamWriter(Filename, True, New UTF8Encoding(False))
         End Function
 #End Region
 
@@ -262,17 +262,10 @@ Namespace SJFile
             End Try
         End Function
 
-        ''' <summary>Opens a file or folder with the system's handler (xdg-open outside Windows).</summary>
+        ''' <summary>Runs a program, or opens a file or folder with the system's handler (Mono hands these to xdg-open).</summary>
         Public Sub RunFile(Filename As String)
             Try
-                If Environment.OSVersion.Platform = PlatformID.Win32NT Then
-                    Process.Start(Filename)
-                Else
-                    Dim psi As New ProcessStartInfo("xdg-open")
-                    psi.Arguments = """" & Path.GetFullPath(Filename.Replace("\"c, Path.DirectorySeparatorChar)) & """"
-                    psi.UseShellExecute = False
-                    Process.Start(psi)
-                End If
+                Process.Start(Path.GetFullPath(Filename.Replace("\"c, Path.DirectorySeparatorChar)))
             Catch ex As Exception
                 If Log IsNot Nothing Then Log.AddAction("Cannot open " & Filename & ": " & ex.Message, Reflection.MethodBase.GetCurrentMethod)
             End Try
