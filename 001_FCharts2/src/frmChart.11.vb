@@ -393,6 +393,9 @@ Partial Public Class frmChart
         If PD.ShowDialog() = DialogResult.OK Then
             AddHandler p.PrintPage, AddressOf PD_PrintPage
             p.PrinterSettings = PD.PrinterSettings
+            ' Mono's print dialog leaves a controller on the document that sends the preview
+            ' straight to the printer; in place of a standard one the preview puts its own.
+            p.PrintController = New StandardPrintController
             'http://www.pcreview.co.uk/forums/thread-1006287.php
             PPD.ShowDialog()
         End If
