@@ -384,4 +384,26 @@ Public Class ImportTests
         Assert.Equal({"Above", "Below"}, FormulaDB.Cast(Of clsFormula).Where(Function(f) f.ID.StartsWith("FC1_")).Select(Function(f) f.Name))
     End Sub
 
+    <Fact>
+    Public Sub CompanyDetailsImportsAFileForOneCompany()
+        Using f As New frmCompanyDetails, Replies As New DialogReplies(WriteFile(Folder, "WES.txt", "<DATE>,<CLOSE>", "20080310,30.5"))
+            f.tsmImportFiles.PerformClick()
+        End Using
+        Assert.Equal(30.5, Prices("WES")(#3/10/2008#).Close)
+        Assert.Equal(Folder, cSettings.sGet("SINGLEIMPORTPATH", ""))
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineImportFileImportsTheFileAndExits()
+        Dim Home As String = Path.Combine(Folder, "Home")
+        Dim P As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FCharts2.exe") & """ /IMPORTFILE """ &
+                                      WriteFile(Folder, "RIO.csv", "Date,Close", "20080310,80.5") & """")
+        P.UseShellExecute = False
+        P.EnvironmentVariables("XDG_CONFIG_HOME") = Home
+        Using Program As Process = Process.Start(P)
+            Assert.True(Program.WaitForExit(120000))
+        End Using
+        Assert.Contains("80.5", File.ReadAllText(Path.Combine(Home, "FCharts2", "EOD", "R", "Data_RIO.fcp")))
+    End Sub
+
 End Class
