@@ -8,19 +8,7 @@ Imports System.Windows.Forms
 ''' </summary>
 <Collection("Database")>
 Public Class ChartTests
-    Implements IDisposable
-
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath, "FCChart" & Guid.NewGuid.ToString("N"))
-
-    Public Sub New()
-        Directory.CreateDirectory(Folder)
-        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
-        cCo = New clsCompanies
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(Folder, True)
-    End Sub
+    Inherits TempDatabase
 
     ''' <summary>
     ''' One bar a weekday from Monday 1 Jan 2024: open and close as given, high one above, low one

@@ -7,19 +7,10 @@ Imports System.Windows.Forms
 ''' </summary>
 <Collection("Database")>
 Public Class DataTests
-    Implements IDisposable
-
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath, "FCData" & Guid.NewGuid.ToString("N"))
+    Inherits TempDatabase
 
     Public Sub New()
-        Directory.CreateDirectory(Folder)
-        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
-        cCo = New clsCompanies
         cWLs.LoadWatchlists()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(Folder, True)
     End Sub
 
     ''' <summary>

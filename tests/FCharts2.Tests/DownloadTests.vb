@@ -11,9 +11,8 @@ Imports System.Windows.Forms
 ''' </summary>
 <Collection("Database")>
 Public Class DownloadTests
-    Implements IDisposable
+    Inherits TempDatabase
 
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "FCDownload" & Guid.NewGuid.ToString("N"))
     Private ReadOnly Web As New HttpListener
     Private ReadOnly Site As String
     ''' <summary>
@@ -24,19 +23,16 @@ Public Class DownloadTests
     Private ReadOnly OldPath As String = Environment.GetEnvironmentVariable("PATH")
 
     Public Sub New()
-        Directory.CreateDirectory(Folder)
-        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
-        cCo = New clsCompanies
         Site = "http://127.0.0.1:" & FreePort() & "/"
         Web.Prefixes.Add(Site)
         Web.Start()
         Web.BeginGetContext(AddressOf Answer, Nothing)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         Web.Close()
         Environment.SetEnvironmentVariable("PATH", OldPath)
-        Directory.Delete(Folder, True)
+        MyBase.Dispose()
     End Sub
 
     Private Shared Function FreePort() As Integer

@@ -82,14 +82,9 @@ End Class
 ''' </summary>
 <Collection("Database")>
 Public Class ExportTests
-    Implements IDisposable
-
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "FCExport" & Guid.NewGuid.ToString("N"))
+    Inherits TempDatabase
 
     Public Sub New()
-        Directory.CreateDirectory(Folder)
-        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
-        cCo = New clsCompanies
         cWLs = New clsWatchListItems
         cWLs.LoadWatchlists()
         ' AAA and BBB trade on the last three days, AAA also at 10:00 and 11:00 today.
@@ -105,10 +100,6 @@ Public Class ExportTests
         ID.AddPriceToRam(NewPrice("AAA", Today.AddHours(10), 10.5), True)
         ID.AddPriceToRam(NewPrice("AAA", Today.AddHours(11), 10.7), True)
         ID.SavePriceFile("AAA")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(Folder, True)
     End Sub
 
     Private Shared Function NewPrice(Ticker As String, Day As Date, Close As Double) As clsPrice

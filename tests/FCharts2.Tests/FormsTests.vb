@@ -7,19 +7,7 @@ Imports System.Windows.Forms
 ''' </summary>
 <Collection("Database")>
 Public Class FormsTests
-    Implements IDisposable
-
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath, "FCForms" & Guid.NewGuid.ToString("N"))
-
-    Public Sub New()
-        Directory.CreateDirectory(Folder)
-        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
-        cCo = New clsCompanies
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(Folder, True)
-    End Sub
+    Inherits TempDatabase
 
     ''' <summary>
     ''' One daily price a day, the last one today, with open, high, low and close the same.

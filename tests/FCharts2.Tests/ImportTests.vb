@@ -53,19 +53,7 @@ End Class
 ''' </summary>
 <Collection("Database")>
 Public Class ImportTests
-    Implements IDisposable
-
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "FCImport" & Guid.NewGuid.ToString("N"))
-
-    Public Sub New()
-        Directory.CreateDirectory(Folder)
-        modSetupFilenames.SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
-        FCVar.cCo = New clsCompanies
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(Folder, True)
-    End Sub
+    Inherits TempDatabase
 
     Private Function WriteFile(FolderName As String, Name As String, ParamArray Lines() As String) As String
         Directory.CreateDirectory(FolderName)

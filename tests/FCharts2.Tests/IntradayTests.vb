@@ -11,9 +11,8 @@ Imports System.Windows.Forms
 ''' </summary>
 <Collection("Database")>
 Public Class IntradayTests
-    Implements IDisposable
+    Inherits TempDatabase
 
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "FCIntraday" & Guid.NewGuid.ToString("N"))
     Private ReadOnly TradesFile As String = Path.Combine(Folder, "trades.csv")
     ' A Tuesday morning: the trades below are made from here.
     Private ReadOnly Base As Date = #3/5/2024 10:00:00 AM#
@@ -21,9 +20,6 @@ Public Class IntradayTests
     Private ReadOnly Server As QTServer.QuoteServer
 
     Public Sub New()
-        Directory.CreateDirectory(Folder)
-        SetDatabasePaths(Path.Combine(Folder, "Test.FCharts2"))
-        cCo = New clsCompanies
         DB_SETTINGS_FILEWITHPATH = Path.Combine(Folder, "Test.FCharts2")
         For Each Key As String In {"IntradayHourOffset", "IntradayMinuteOffset", "IntradayCutoffActive", "CurrentFeed", "QTUpdateEOD"}
             cSettings.DeleteSettingByName(Key)
@@ -40,10 +36,10 @@ Public Class IntradayTests
         Server.Start()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         Server.Stop()
         Environment.SetEnvironmentVariable("EXCEL_FEED_FILE", Nothing)
-        Directory.Delete(Folder, True)
+        MyBase.Dispose()
     End Sub
 
     Private Function Trade(Ticker As String, Seconds As Integer, Price As Double, Volume As Integer) As String
