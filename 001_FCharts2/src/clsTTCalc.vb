@@ -41,7 +41,7 @@ Public Class clsTTCalc
 
 	Public Sub ApplyTTSettings(ByVal NewSettings As clsTTSettings)
 		Settings = NewSettings
-		Intraday = Settings.Frequency > eFrequency.MaxEod
+		Intraday = IntradayFrequency(Settings.Frequency)
 	End Sub
 
 	Public Sub StopCalc()
@@ -53,11 +53,7 @@ Public Class clsTTCalc
 			ApplyTTSettings(NewSettings)
 			StopRequested = False
 			RaiseEvent Started()
-			If Settings.ScanSpecificTicker Then
-				RaiseEvent ChangeTitle("Trade Tester: " & Settings.SpecificTicker & If(Intraday, "  INTRADAY PRICES", ""))
-			Else
-				RaiseEvent ChangeTitle("Trade Tester: watchlist " & Settings.WatchIDToScan & If(Intraday, "  INTRADAY PRICES", ""))
-			End If
+			RaiseEvent ChangeTitle("Trade Tester: " & If(Settings.ScanSpecificTicker, Settings.SpecificTicker, "watchlist " & Settings.WatchIDToScan) & If(Intraday, "  INTRADAY PRICES", ""))
 
 			TTEvents.Clear()
 		Catch ex As Exception
