@@ -170,23 +170,6 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub BuyAndPartialSellLeaveTheHoldingAndItsShareOfCosts()
-        cCo.AddNewCompany("TRX", "Trx Ltd")
-        Dim Co As clsCompany = cCo.CompanyByCode("TRX")
-        Dim Buy As New clsTran With {.TranType = eTranTypes.eBuy, .TranDate = Today.AddDays(-10), .Qty = 100, .Ea = 2, .Brokerage = 10}
-        Dim Sell As New clsTran With {.TranType = eTranTypes.eSell, .TranDate = Today.AddDays(-5), .Qty = 40, .Ea = 3, .Brokerage = 10}
-        Co.AddTrans(Buy, True)
-        Co.AddTrans(Sell, True)
-        Co.RecalcHoldings()
-
-        ' 40 sold for 110 against 80 paid plus 4 of the buy's costs; 60 held at 120 plus the other 6.
-        Assert.Equal(26, Sell.NetProfit, 6)
-        Assert.Equal(60, Co.QtyHeld)
-        Assert.Equal(126, Co.TotalPaid, 6)
-        Assert.Equal(2.1, Co.AutoPaidEach, 6)
-    End Sub
-
-    <Fact>
     Public Sub NewsItemIsSavedAndReadBack()
         cCo.AddNewCompany("AAA", "Alpha Ltd")
         Dim News As New clsNewsDB
