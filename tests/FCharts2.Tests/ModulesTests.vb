@@ -1,12 +1,68 @@
+Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
+Imports System.Threading
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Layout files, the transaction list and the trendline geometry.
+''' The program's own helpers: number and ticker formatting, the frequency and span combos, layout
+''' files, the transaction list and the trendline geometry.
 ''' </summary>
 <Collection("Database")>
 Public Class ModulesTests
+
+    <Fact>
+    Public Sub MyRoundFollowsThePrecisionAndMoneyFormatTakesPlacesOrAPattern()
+        Dim OldCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
+        Try
+            SetPrecision(0)
+            Assert.Equal("1234.50", MyRound(1234.5))
+            Assert.Equal("2.500", MyRound(2.5))
+            Assert.Equal("0.0125", MyRound(0.0125))
+            SetPrecision(1)
+            Assert.Equal("2.5", MyRound(2.46))
+            SetPrecision(-1)
+            Assert.Equal("2.4567", MyRound(2.4567))
+
+            Assert.Equal("1234.57", MoneyFormat(1234.567))
+            Assert.Equal("1235", MoneyFormat(1234.567, 0))
+            Assert.Equal("2.500", MoneyFormat(2.5, "0.000"))
+        Finally
+            SetPrecision(0)
+            Thread.CurrentThread.CurrentCulture = OldCulture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CleanStockCodeGivesAnUpperCaseFileSafeCode()
+        Assert.Equal("BHP", CleanStockCode(" bhp "))
+        Assert.Equal("XJO_A_B", CleanStockCode("xjo/a:b"))
+    End Sub
+
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub FrequencyAndSpanSurviveTheCombos(ByVal Intraday As Boolean)
+        Dim cmbFrequency As New ComboBox
+        Dim cmbSpan As New ComboBox
+        FillFrequency(cmbFrequency, Intraday)
+        FillSpanCombo(cmbSpan, Intraday)
+
+        Dim Frequencies() As eFrequency = If(Intraday, {eFrequency.pONEMIN, eFrequency.pFIVEMIN, eFrequency.pRAWDATA}, {eFrequency.pDAY, eFrequency.pWEEK, eFrequency.pYEAR})
+        For Each Frequency As eFrequency In Frequencies
+            SelectFrequencyInCombo(cmbFrequency, Frequency)
+            Assert.Equal(Frequency, GetFrequency(Intraday, cmbFrequency))
+        Next
+        cmbFrequency.SelectedIndex = 0
+        Assert.Equal(eFrequency.pSWITCH, GetFrequency(Intraday, cmbFrequency))
+
+        Dim Spans() As eSpan = If(Intraday, {eSpan.OneDay, eSpan.OneWeek, eSpan.AllIntraday}, {eSpan.OneMonth, eSpan.SixMonths, eSpan.AllData})
+        For Each Span As eSpan In Spans
+            SelectSpanInCombo(cmbSpan, Intraday, Span)
+            Assert.Equal(Span, GetSpan(Intraday, cmbSpan))
+        Next
+    End Sub
 
     <Fact>
     Public Sub ALayoutSavedByOneWindowIsLoadedByAnother()
