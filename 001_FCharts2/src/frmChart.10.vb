@@ -694,15 +694,16 @@ Partial Public Class frmChart
     ''' <summary>
     ''' Reads LAYOUT_PATH\&lt;name&gt;.xml, as SaveLayout writes it, into this window's layout and
     ''' hands each chart pane its settings from it, so a later save holds the panes' current
-    ''' settings. With no such file the window gets a price chart with its trendlines and a volume chart, both with axes, at the current
-    ''' frequency and span. The layout is kept in cLayouts under its ID. The caller applies the
-    ''' layout's frequency and span (RedrawExistingChartsUsingLayout).
+    ''' settings. With no such file the window gets a price chart with its trendlines and a
+    ''' volume chart, both with axes, at the current frequency and span. The layout is kept in
+    ''' cLayouts under its ID. The caller applies the layout's frequency and span
+    ''' (RedrawExistingChartsUsingLayout).
     ''' </summary>
     Public Sub LoadLayout(ByVal strLayoutName As String)
         Dim strAllData As String = ""
         Dim strFile As String = System.IO.Path.Combine(LAYOUT_PATH, strLayoutName & ".xml")
         Try
-            If cFile.FileExists(strFile) AndAlso cFile.LoadTextFile(strFile, strAllData, False) Then
+            If cFile.LoadTextFile(strFile, strAllData, False) Then
                 mvarLayout.CreateFromXML(strAllData)
             Else
                 mvarLayout = New clsLayout
