@@ -248,7 +248,7 @@ Public MustInherit Class clsPriceDB
             Exists = PriceExistsInRam(cPrice.Key)
             If Exists Then
                 If ReplaceExisting Then
-                    listP.Remove(cPrice.Key)
+                    DeletePriceFromRam(cPrice.DateOfTrade)
                     Exists = False
                 End If
             End If
@@ -264,7 +264,7 @@ Public MustInherit Class clsPriceDB
     End Function
 
     Public Function UpdatePrice(ByRef cPrice As clsPrice) As Boolean
-        listP.Remove(cPrice.Key)
+        DeletePriceFromRam(cPrice.Key)
         AddPriceToRam(cPrice, False)
     End Function
 
