@@ -55,8 +55,7 @@ Public Class clsImporter
         For Each PriceDB As clsPriceDB In colData
             colPrices = New Collection
             For Each IDPrice As clsPrice In PriceDB
-                ' A price replaced by a later row of the same file is only marked deleted.
-                If Not IDPrice.Deleted Then colPrices.Add(IDPrice)
+                colPrices.Add(IDPrice)
             Next
             PriceDB.AddPricesToDisk(colPrices, oSet.ForceReplaceEarlier)
 
