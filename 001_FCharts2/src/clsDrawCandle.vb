@@ -62,10 +62,6 @@ Public Class clsDrawCandle : Inherits clsCommon
                 LowPrice = Lows(j)
                 HighPrice = Highs(j)
                 OpenPrice = Opens(j)
-                ClosePriceDiff = ClosePrice - cVar.ChartLow
-                HighPriceDiff = HighPrice - cVar.ChartLow
-                LowPriceDiff = LowPrice - cVar.ChartLow
-                OpenPriceDiff = OpenPrice - cVar.ChartLow
 
                 ' With PxPerDate 5, the third visible candle (CurrentRecord 2) lands at LeftSide +
                 ' 10.

@@ -83,7 +83,6 @@ Public Class clsDrawEntryExit
                     If EntrySignal(RecNum) Then
                         'Entry signal
                         LowPrice = LowPrices(RecNum)
-                        PriceDiff = LowPrice - cVar.ChartLow
                         Y1 = chBorders.TopOfChart + cVar.YFromTop(LowPrice, chOpt.isLogscale)
                         ' Y becomes the top of the circle, so entry markers hang LowOffset px
                         ' below the low.
@@ -97,7 +96,6 @@ Public Class clsDrawEntryExit
                     ElseIf ExitSignal(RecNum) Then
                         'Exit signal
                         HighPrice = Prices(RecNum)
-                        PriceDiff = HighPrice - cVar.ChartLow
                         Y1 = chBorders.TopOfChart + cVar.YFromTop(HighPrice, chOpt.isLogscale)
                         ' HighOffset must exceed the circle diameter, because the circle is
                         ' drawn downward from Y1 and would otherwise cover the high.

@@ -56,7 +56,6 @@ Public Class clsDrawLinePlot
             CurrentRecord = 0
             For Index = chOpt.FirstRecord To chOpt.LastRecord
                 Price = Values(Index)
-                PriceDiff = Price - cVar.ChartLow
                 ' Unlike the histogram, X ignores ChartOffsetPixels.
                 X1 = chBorders.LeftSide + cVar.PxPerDate * CurrentRecord
                 X2 = PrevX1

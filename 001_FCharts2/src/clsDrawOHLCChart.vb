@@ -110,10 +110,6 @@ Partial Public Class clsDrawOHLCChart
                 LowPrice = Pricedata.Low(cX)
                 HighPrice = Pricedata.High(cX)
                 OpenPrice = Pricedata.Open(cX)
-                ClosePriceDiff = ClosePrice - cVar.ChartLow
-                HighPriceDiff = HighPrice - cVar.ChartLow
-                LowPriceDiff = LowPrice - cVar.ChartLow
-                OpenPriceDiff = OpenPrice - cVar.ChartLow
 
                 'Work out the X co-ords for the lines
                 X1 = chBorders.LeftSide + (cVar.PxPerDate * CurrentRecord)

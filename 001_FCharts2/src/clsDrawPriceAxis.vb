@@ -57,12 +57,7 @@ Public Class clsDrawPriceAxis
         DrawPriceLine(G, chBorders.TopOfChart, GridLinesColour, chBorders)
 
 
-        Dim ChartRange, ScaleRange As Double
-        If chOpt.isLogscale Then
-            ChartRange = cVar.LogChartRange
-        Else
-            ChartRange = cVar.ChartRange
-        End If
+        Dim ScaleRange As Double
 
         Dim TestFontSize As Double
 
@@ -158,7 +153,6 @@ Public Class clsDrawPriceAxis
 
         If DrawLatestClose Then
             Dim Close As Double = MyRound(PriceData.Close(chOpt.LastRecord))
-            PriceDiff = Close - cVar.ChartLow
 
 
             Dim strMeasureCloseLabel As SizeF = G.MeasureString(Format(Close, ""), LabelFont)
