@@ -33,10 +33,9 @@ Public Class clsDrawCountbackLines
             X1 = chBorders.MinX + chBorders.LeftBorder
             X2 = chBorders.MaxX - chBorders.RightBorder
             CPen.DashStyle = DashDot
-            PriceDiff = V - cVar.ChartLow
             ' Higher prices give smaller Y. With ChartLow 10, ChartRange 5, V 12 and
             ' PxPerDollar 20, Y1 = TopOfChart + (5 - 2) * 20 = TopOfChart + 60.
-            Y1 = chBorders.TopOfChart + (cVar.ChartRange - PriceDiff) * cVar.PxPerDollar
+            Y1 = chBorders.TopOfChart + cVar.YFromTop(V, chOpt.isLogscale)
             Y2 = Y1
 
             ' The bounds are strict, so a line on or beyond MinY/MaxY draws no line and no

@@ -51,10 +51,9 @@ Partial Public Class clsDrawSAR
 
                 If i <= chOpt.LastRecord Then
                     'calc y pos for this day
-                    PriceDiff = cSar.Sar(i) - cVar.ChartLow
                     ' Measured down from the top of the range; e.g. low 10, range 20, SAR 25 gives
-                    ' 5 dollars below the top.
-                    Y1 = CSng(chBorders.TopOfChart + (cVar.ChartRange - PriceDiff) * cVar.PxPerDollar)
+                    ' 5 dollars below the top (on the log scale, as the price bars are).
+                    Y1 = CSng(chBorders.TopOfChart + cVar.YFromTop(cSar.Sar(i), chOpt.isLogscale))
                     'get whether in long or short
                     b1 = cSar.InLong(i)
                 Else
@@ -63,8 +62,7 @@ Partial Public Class clsDrawSAR
                         ' Zero Y1 means no dot, so an unset NextSAR draws nothing.
                         Y1 = 0
                     Else
-                        PriceDiff = cSar.NextSAR - cVar.ChartLow
-                        Y1 = CSng(chBorders.TopOfChart + (cVar.ChartRange - PriceDiff) * cVar.PxPerDollar)
+                        Y1 = CSng(chBorders.TopOfChart + cVar.YFromTop(cSar.NextSAR, chOpt.isLogscale))
                     End If
                     'get whether in long or short
                     b1 = cSar.InLong(i - 1)

@@ -114,10 +114,9 @@ Public Class clsDrawTargetLines
                 G.FillRectangle(New SolidBrush(LineColour), X1, Y1 - 13, chBorders.TotalXPx, 13)
                 G.DrawString(LineDesc & " line off bottom of chart (" & MyRound(LineValue) & ")", F, Brushes.White, chBorders.LeftSide, Y1 - 13)
             Else
-                PriceDiff = LineValue - cVar.ChartLow
                 ' Larger prices give smaller Y. Example: ChartLow 10, ChartRange 5, PxPerDollar
-                ' 40, value 12 gives PriceDiff 2 and Y = TopOfChart + 3 * 40 = TopOfChart + 120.
-                Y1 = chBorders.TopOfChart + (cVar.ChartRange - PriceDiff) * cVar.PxPerDollar
+                ' 40, value 12 gives Y = TopOfChart + 3 * 40 = TopOfChart + 120.
+                Y1 = chBorders.TopOfChart + cVar.YFromTop(LineValue, chOpt.isLogscale)
                 Y2 = Y1
                 G.DrawLine(BlackPen, X1, Y1, X2, Y2)
 
