@@ -4,9 +4,8 @@ Imports System.Text
 Namespace SJFile
     ''' <summary>
     ''' File and path helpers. Paths may use either \ or / as separator; a path that is Nothing
-    ''' counts as "", as in VB's own string functions. In the text routines the
-    ''' Boolean Unicode argument writes UTF-8 with a byte-order mark instead of the system code page;
-    ''' reading always honours a byte-order mark.
+    ''' counts as "", as in VB's own string functions. Text is written as UTF-8; in the text routines
+    ''' the Boolean Unicode argument adds a byte-order mark. Reading always honours a byte-order mark.
     ''' </summary>
     Public Class clsFile
         ''' <summary>Raised for each folder that FillFilesRecursed enters.</summary>
@@ -134,8 +133,7 @@ Namespace SJFile
 
 #Region "Reading and writing"
         Private Function FileEncoding(Unicode As Boolean) As Encoding
-            If Unicode Then Return New UTF8Encoding(True)
-            Return New UTF8Encoding(False)
+            Return New UTF8Encoding(Unicode)
         End Function
 
         ''' <summary>Reads the whole file into Contents; False when it cannot be read.</summary>
@@ -155,13 +153,7 @@ Namespace SJFile
 
         ''' <summary>Reads a file whatever its encoding (a byte-order mark decides, else UTF-8).</summary>
         Public Function ReadTextAuto(Filename As String, ByRef Contents As String, Unicode As Boolean) As Boolean
-            Try
-                Contents = File.ReadAllText(Filename)
-                Return True
-            Catch ex As Exception
-                Contents = ""
-                Return False
-            End Try
+            Return LoadTextFile(Filename, Contents, Unicode)
         End Function
 
         Public Function TextFileIntoArray(Filename As String, Unicode As Boolean) As String()
@@ -202,7 +194,7 @@ Namespace SJFile
         End Sub
 
         Public Function CreateOutputAsciiFile(Filename As String) As StreamWriter
-            Return New StreamWriter(Filename, False, New UTF8Encoding(False))
+            Return New StreamWriter(Filename, False, FileEncoding(False))
         End Function
 
         Public Function OpenOutputAsciiStream(Filename As String) As StreamWriter
@@ -210,11 +202,11 @@ Namespace SJFile
         End Function
 
         Public Function CreateOutputUnicodeFile(Filename As String) As StreamWriter
-            Return New StreamWriter(Filename, False, New UTF8Encoding(True))
+            Return New StreamWriter(Filename, False, FileEncoding(True))
         End Function
 
         Public Function OpenAppendAsciiFile(Filename As String) As StreamWriter
-            Return New StreamWriter(Filename, True, New UTF8Encoding(False))
+            Return New StreamWriter(Filename, True, FileEncoding(False))
         End Function
 #End Region
 
