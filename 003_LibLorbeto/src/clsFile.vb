@@ -315,16 +315,16 @@ Namespace SJFile
             Catch ex As Exception
                 Return Found
             End Try
+            Dim Wanted As New List(Of String)
+            For Each p As String In Patterns.Split(";"c)
+                p = p.Trim.ToLower
+                If p = "*.*" Then p = "*"
+                If p <> "" Then Wanted.Add(p)
+            Next
             Array.Sort(AllFiles, StringComparer.OrdinalIgnoreCase)
             For Each f As String In AllFiles
-                For Each p As String In Patterns.Split(";"c)
-                    p = p.Trim.ToLower
-                    If p = "*.*" Then p = "*"
-                    If p <> "" AndAlso FileOnly(f).ToLower Like p Then
-                        Found.Add(f)
-                        Exit For
-                    End If
-                Next
+                Dim Name As String = FileOnly(f).ToLower
+                If Wanted.Any(Function(p) Name Like p) Then Found.Add(f)
             Next
             Return Found
         End Function
