@@ -32,11 +32,7 @@ Public Class clsDelay
     ''' Waits the given number of seconds while the user interface stays live.
     ''' </summary>
     Public Sub Delay(Seconds As Integer)
-        Dim W As Stopwatch = Stopwatch.StartNew()
-        Do While W.ElapsedMilliseconds < Seconds * 1000L
-            DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+        Sleep(Seconds * 1000)
     End Sub
 
     ''' <summary>
