@@ -47,12 +47,7 @@ Public Class frmUpdater
         cmdDownload.Visible = False
 
         Dim Message As String
-        Dim Latest As String = ""
-        Try
-            Latest = ReadVersion(Internet.DownloadToString(VersionURL))
-        Catch ex As Exception
-            cLog.AddAction("Update check failed: " & ex.Message, Reflection.MethodBase.GetCurrentMethod)
-        End Try
+        Dim Latest As String = ReadVersion(Internet.DownloadToString(VersionURL))
 
         Dim LatestV, CurrentV As Version
         If Latest = "" Then
@@ -83,7 +78,6 @@ Public Class frmUpdater
 
     ' The first non-blank line of the version file.
     Private Function ReadVersion(VersionFile As String) As String
-        If VersionFile Is Nothing Then Return ""
         For Each Line As String In VersionFile.Split(New Char() {ChrW(10), ChrW(13)}, StringSplitOptions.RemoveEmptyEntries)
             If Line.Trim <> "" Then Return Line.Trim
         Next
