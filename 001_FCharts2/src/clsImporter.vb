@@ -59,9 +59,8 @@ Public Class clsImporter
             Next
             PriceDB.AddPricesToDisk(colPrices, oSet.ForceReplaceEarlier)
 
-            If Not cCo.TickerExists(PriceDB.Ticker) And Not NewTickers.InList(PriceDB.Ticker) Then
-                NewTickers.AddToList(PriceDB.Ticker)
-            End If
+            ' AddToList passes over a ticker already on the list.
+            If Not cCo.TickerExists(PriceDB.Ticker) Then NewTickers.AddToList(PriceDB.Ticker)
         Next
 
         cCo.AddNewCompaniesFromcTickers(NewTickers)
