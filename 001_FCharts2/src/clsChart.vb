@@ -585,7 +585,6 @@ L0:
 
     End Sub
     Private Sub Chart_DoubleClick(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles PB.DoubleClick
-        ' ' dummy function to avoid error when doubleclicking on some types of chart
         If Initialising Then Exit Sub
         ' A double click on a line opens it for editing.
         Dim P As Point = PB.PointToClient(Control.MousePosition)
