@@ -9,24 +9,6 @@ Imports System.Windows.Forms
 Public Class FormsTests
     Inherits TempDatabase
 
-    ''' <summary>
-    ''' One daily price a day, the last one today, with open, high, low and close the same.
-    ''' </summary>
-    Private Shared Function WritePrices(Ticker As String, ParamArray Closes() As Double) As Date
-        cCo.AddNewCompany(Ticker, Ticker & " Ltd")
-        Dim DB As New clsEODDB
-        For i As Integer = 0 To Closes.Length - 1
-            Dim P As New clsPrice
-            P.Ticker = Ticker
-            P.DateOfTrade = Today.AddDays(i - Closes.Length + 1)
-            P.Open = Closes(i) : P.High = Closes(i) : P.Low = Closes(i) : P.Close = Closes(i)
-            P.Volume = 100000
-            DB.AddPriceToRam(P, True)
-        Next
-        DB.SavePriceFile(Ticker)
-        Return Today.AddDays(1 - Closes.Length)
-    End Function
-
     <Fact>
     Public Sub FormulaListAddsAndDeletesAFormulaInFormulaeXml()
         Using fList As New frmFormulaList
@@ -55,8 +37,8 @@ Public Class FormsTests
         For i As Integer = 0 To 58
             Falling(i) = 20 - i * 0.1
         Next
-        WritePrices("AAA", Falling.Concat({25.0}).ToArray)
-        WritePrices("BBB", Falling.Concat({14.0}).ToArray)
+        WritePrices(New clsEODDB, "AAA", Falling.Concat({25.0}).ToArray)
+        WritePrices(New clsEODDB, "BBB", Falling.Concat({14.0}).ToArray)
         ' Watchlist 0 is every company.
         cSettings.DeleteASet("ScanWatchID")
         cSettings.AddToSet("ScanWatchID", 0)
@@ -95,7 +77,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub TradeTesterTradesAnEntryAndAnExitFormula()
-        Dim FirstDay As Date = WritePrices("TTT", 10, 10, 12, 14, 11, 10, 13, 15, 16, 16)
+        Dim FirstDay As Date = WritePrices(New clsEODDB, "TTT", 10, 10, 12, 14, 11, 10, 13, 15, 16, 16)
         cSettings.sSet("PositionSize", 1200)
         cSettings.sSet("Brokerage", 10)
 
