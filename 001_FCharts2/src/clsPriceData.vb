@@ -254,11 +254,9 @@ Partial Public Class clsPriceData
             FilterActive = cSettings.sGet("IntradayCutoffActive", False)
             If FilterActive Then
                 ReadFilters(Active1, Active2, Active3, ActiveTimes)
+                ' The filtered-out bars leave the store before the prices are calculated from it.
+                RemoveFilteredIntraday(MyDB, FirstRec, LastRec, Active1, Active2, Active3, ActiveTimes)
             End If
-        End If
-        ' The filtered-out bars leave the store before the prices are calculated from it.
-        If FilterActive Then
-            RemoveFilteredIntraday(MyDB, FirstRec, LastRec, Active1, Active2, Active3, ActiveTimes)
         End If
         ' PricesReady follows the result of Calc; the counts below are still taken from
         ' cPrices.Close either way.
