@@ -168,6 +168,7 @@ L0:
             Dim C2 As Label
             For Each C2 In lblDate
                 C2.Tag = i
+                AddHandler C2.Click, AddressOf lblDate_Click
                 i += 1
             Next C2
             ' DateValue and CDate later parse this text back, so it must parse in the current
@@ -226,7 +227,7 @@ L0:
         End Try
     End Sub
 
-    Private Sub txtPrice_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtPrice_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles txtPrice_0.Click, txtPrice_1.Click
         Dim txt As TextBox = CType(eventSender, TextBox)
         txt.SelectAll()
     End Sub
