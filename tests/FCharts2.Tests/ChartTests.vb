@@ -14,7 +14,7 @@ Public Class ChartTests
     ''' One bar a weekday from Monday 1 Jan 2024: open and close as given, high one above, low one
     ''' below, volume 1000 times the bar number.
     ''' </summary>
-    Private Shared Sub WritePrices(Ticker As String, ParamArray Closes() As Double)
+    Private Shared Overloads Sub WritePrices(Ticker As String, ParamArray Closes() As Double)
         cCo.AddNewCompany(Ticker, Ticker & " Ltd")
         Dim DB As New clsEODDB
         Dim D As Date = #1/1/2024#
