@@ -254,10 +254,16 @@ Namespace SJFile
             End Try
         End Function
 
-        ''' <summary>Runs a program, or opens a file or folder with the system's handler (Mono hands these to xdg-open).</summary>
+        ''' <summary>Runs a program, or opens a file or folder with the system's handler (on Unix, xdg-open).</summary>
         Public Sub RunFile(Filename As String)
             Try
-                Process.Start(Path.GetFullPath(Filename.Replace("\"c, Path.DirectorySeparatorChar)))
+                Dim FullName As String = Path.GetFullPath(Filename.Replace("\"c, Path.DirectorySeparatorChar))
+                Try
+                    Process.Start(FullName)
+                Catch ex As ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+                    ' Mono starts only programs: a file or folder that is not one goes to the desktop's opener.
+                    Process.Start("xdg-open", """" & FullName & """")
+                End Try
             Catch ex As Exception
                 If Log IsNot Nothing Then Log.AddAction("Cannot open " & Filename & ": " & ex.Message, Reflection.MethodBase.GetCurrentMethod)
             End Try
@@ -280,11 +286,11 @@ Namespace SJFile
             Next
         End Sub
 
-        ''' <summary>Adds the matching files in Folder and all folders below it, as paths relative to Folder.</summary>
+        ''' <summary>Adds the matching files in Folder and all folders below it, as their paths below Folder as given (Folder & name is the full path).</summary>
         Public Sub FillFilesRecursed(Folder As String, Patterns As String, ByRef Files As clsCollection(Of String))
             StopFill = False
             If Files Is Nothing Then Files = New clsCollection(Of String)
-            FillFolder(Folder, AddSlashIfMissing(Folder).Length, Patterns, Files)
+            FillFolder(Folder, Len(Folder), Patterns, Files)
         End Sub
 
         Private Sub FillFolder(Folder As String, RootLength As Integer, Patterns As String, Files As clsCollection(Of String))

@@ -37,8 +37,32 @@ Public Class FileTests
         AddHandler f.FillingFolder, Sub(Folder) Folders.Add(Folder)
         Dim All As clsCollection(Of String) = Nothing
         f.FillFilesRecursed(Root, "*.txt", All)
-        Assert.Equal({"a.TXT", Path.Combine("Sub", "d.txt")}, All.ToArray)
+        ' Root & name is the file's full path, as the callers build it.
+        Dim S As String = Path.DirectorySeparatorChar
+        Assert.Equal({S & "a.TXT", S & Path.Combine("Sub", "d.txt")}, All.ToArray)
         Assert.Equal(2, Folders.Count)
+        Directory.Delete(Root, True)
+    End Sub
+
+    <Fact>
+    Public Sub RunFileHandsAFileOrFolderToTheDesktopOpener()
+        Dim Root As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)
+        Directory.CreateDirectory(Root)
+        Dim Opener As String = Path.Combine(Root, "xdg-open")
+        File.WriteAllText(Opener, "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & Opener & ".txt'" & vbLf)
+        Process.Start("chmod", "+x " & Opener).WaitForExit()
+        File.WriteAllText(Path.Combine(Root, "log.txt"), "")
+        Dim OldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Root & ":" & OldPath)
+        Dim f As New clsFile
+        f.RunFile(Path.Combine(Root, "log.txt"))
+        f.RunFile(Root)
+        Environment.SetEnvironmentVariable("PATH", OldPath)
+        Dim Deadline As Date = Now.AddSeconds(10)
+        Do Until (File.Exists(Opener & ".txt") AndAlso File.ReadAllLines(Opener & ".txt").Length = 2) OrElse Now > Deadline
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.Equal({Path.Combine(Root, "log.txt"), Root}, File.ReadAllLines(Opener & ".txt").OrderByDescending(Function(l) l.Length).ToArray)
         Directory.Delete(Root, True)
     End Sub
 End Class
