@@ -87,7 +87,7 @@ Public Class frmDiagnose
 			End If
 			FileString = Files.Item(i)
 
-			For sindex = 1 To Buflen
+			For sindex = 0 To Buflen
 				KeyWord = FilesArray(sindex)
 				' Case-insensitive substring test, so the first keyword found anywhere in the path
 				' adds it once.
