@@ -12,7 +12,7 @@ Public Class frmDiagnose
 	''' file name at the start of a path segment.
 	''' </summary>
 	Private ValidFiles As String = cSubs.SepChar & "FCharts2.ini " & cSubs.SepChar & "FCharts2.exe " & cSubs.SepChar & "FC2Co.xml " & cSubs.SepChar & "dll"
-	Const ValidExtensions As String = "*.fcharts2;*.xml"
+	Const ValidExtensions As String = "*.fcharts2;*.xml;*.ini"
 	Private Report As frmDiagnoseReport
 	Private StopFilling As Boolean
 	Private FilesArray() As String

@@ -204,10 +204,12 @@ Public Class StartTests
 
     <Fact>
     Public Sub DiagnosticReportListsTheCompanyFileItFound()
-        ' A copy of a database in a folder below the data folder.
+        ' A copy of a database and of the settings in a folder below the data folder.
         Dim Copy As String = Path.Combine(DATAPATH, "Copy", "FC2Co.xml")
         Directory.CreateDirectory(Path.GetDirectoryName(Copy))
         CoDB.WriteDatabase(cCo, Copy)
+        Dim Ini As String = Path.Combine(DATAPATH, "Copy", "FCharts2.ini")
+        File.WriteAllText(Ini, "")
         Dim Found As String() = Nothing
         OnDialog(Of frmDiagnose)(Sub(d)
                                      OnDialog(Of frmDiagnoseReport)(Sub(r)
@@ -220,6 +222,7 @@ Public Class StartTests
                                  End Sub)
         S.Main.mnuDiagnose.PerformClick()
         Assert.Contains(Copy, Found)
+        Assert.Contains(Ini, Found)
     End Sub
 
     <Fact>
