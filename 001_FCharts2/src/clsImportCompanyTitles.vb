@@ -44,7 +44,7 @@ Public Class clsImportCompanyTitles
 
       cFile.LoadTextFile(Filename, Entry, False)
       Entry = Filter.FilterData(Entry)
-      Lines = Split(Entry, vbCr)
+      Lines = Split(Entry.TrimEnd(Chr(13)), vbCr)
       ' The total line count is the denominator for every progress event.
       Dim j As Integer = Lines.Length
       Dim i As Integer

@@ -285,15 +285,18 @@ Public Class ImportTests
             Using New DialogReplies(WriteFile(Folder, "tickers.csv", "TICKER,NAME", "ANZ,ANZ Bank"))
                 f.cmdImportTickers.PerformClick()
             End Using
+            ' A good titles file (ending with a line break) runs the auto-exclude list afterwards.
+            File.WriteAllText(Path.Combine(FCVar.DATAPATH, "autoexclude.txt"), "ANZ")
             Using New DialogReplies(WriteFile(Folder, "titles.sym", "BHP Billiton,BHP,ASX", "Westpac,WBC,ASX"))
                 f.cmdImportTitles.PerformClick()
             End Using
+            Assert.False(FCVar.cCo.TickerExists("ANZ"))
             Using New DialogReplies(WriteFile(Folder, "fund.csv", "<TICKER>,<PE>,<Sector>", "NAB,9.5,Banks"))
                 f.cmdImportCoData.PerformClick()
             End Using
         End Using
 
-        For Each T As String In {"BHP", "CBA", "NAB", "ANZ", "WBC"}
+        For Each T As String In {"BHP", "CBA", "NAB", "WBC"}
             Assert.True(FCVar.cCo.TickerExists(T), T)
         Next
         Assert.Equal("BHP Billiton", FCVar.cCo.CompanyByCode("BHP").Title)
