@@ -12,7 +12,7 @@ Public Class frmDiagnose
 	''' file name at the start of a path segment.
 	''' </summary>
 	Private ValidFiles As String = cSubs.SepChar & "FCharts2.ini " & cSubs.SepChar & "FCharts2.exe " & cSubs.SepChar & "FC2Co.xml " & cSubs.SepChar & "dll"
-	Const ValidExtensions As String = "*.fcharts2;*.xml"
+	Const ValidExtensions As String = "*.fcharts2;*.xml;*.ini"
 	Private Report As frmDiagnoseReport
 	Private StopFilling As Boolean
 	Private FilesArray() As String
@@ -87,7 +87,7 @@ Public Class frmDiagnose
 			End If
 			FileString = Files.Item(i)
 
-			For sindex = 1 To Buflen
+			For sindex = 0 To Buflen
 				KeyWord = FilesArray(sindex)
 				' Case-insensitive substring test, so the first keyword found anywhere in the path
 				' adds it once.
