@@ -68,7 +68,7 @@ Public Class clsImportFC1Prices
             ' Counts every file, including skipped ones, so progress stays relative to
             ' Files.Count.
             Cnt += 1
-            PriceFile = IO.Path.Combine(PricePath, PriceFile)
+            PriceFile = PricePath & PriceFile
 
             ' We only want to deal with files without an extension or .idy files
             If cFile.ExtOnly(PriceFile) = "" Or cFile.ExtOnly(PriceFile).ToLower = "idy" Then

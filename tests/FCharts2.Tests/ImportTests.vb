@@ -360,8 +360,7 @@ Public Class ImportTests
         cNews = New clsNews
 
         Assert.True(New clsImportFC1Companies().ConvertFC1Companies(Path.Combine(FC1Prices, "Company2.dat")))
-        ' With the final separator, as the folder dialog (cFileSel.GetPath) gives the folder.
-        Assert.True(New clsImportFC1Prices().ImportAllPriceData(FC1Prices & Path.DirectorySeparatorChar))
+        Assert.True(New clsImportFC1Prices().ImportAllPriceData(FC1Prices))
         Assert.True(New clsImportFC1UDI().ImportUDI(Ini))
         Assert.True(New clsImportFC1Formulae().ImportFormulae(Ini))
 
