@@ -125,7 +125,7 @@ Namespace XMLClasses
         End Function
 
         ''' <summary>
-        ''' Cuts the section between OpenTag and CloseTag after each ItemCloseTag. Each piece keeps its
+        ''' Cuts the section between OpenTag and CloseTag after each ItemCloseTag, whatever its letter case. Each piece keeps its
         ''' own tags; the text after the last item is the final piece. False, with an empty array,
         ''' when the section is missing.
         ''' </summary>
@@ -135,10 +135,7 @@ Namespace XMLClasses
                 Items = New String() {}
                 Return False
             End If
-            Items = Section.Split(New String() {ItemCloseTag}, StringSplitOptions.None)
-            For i As Integer = 0 To Items.Length - 2
-                Items(i) &= ItemCloseTag
-            Next
+            Items = Text.RegularExpressions.Regex.Split(Section, "(?<=" & Text.RegularExpressions.Regex.Escape(ItemCloseTag) & ")", Text.RegularExpressions.RegexOptions.IgnoreCase)
             Return True
         End Function
 #End Region

@@ -40,6 +40,9 @@ Public Class XmlTests
         Assert.True(x.ExtractXMLArray(s, "<W>", "</W>", "</ID>", Items))
         Assert.Equal(3, Items.Length)
         Assert.Equal(2, x.ExtractInt(Items(1), "<ID>", "</ID>"))
+        ' The item tag matches in any letter case, and each piece keeps its own.
+        Assert.True(x.ExtractXMLArray("<L><Line>1</Line><Line>2</Line></L>", "<L>", "</L>", "</LINE>", Items))
+        Assert.Equal({"<Line>1</Line>", "<Line>2</Line>", ""}, Items)
         Assert.False(x.ExtractXMLArray(s, "<X>", "</X>", "</ID>", Items))
         Assert.Empty(Items)
     End Sub
