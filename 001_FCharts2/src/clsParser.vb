@@ -2045,7 +2045,7 @@ ErrorTrap:
                         If Left(DateString, 3) = "UDI" Then
                             DateString = Trim(DateString)
                             Spot = Val(Right(DateString, 1))
-                            Value = Val(CStr(PriceData.UDI(Spot, PriceIndex)))
+                            Value = Val(CStr(PriceData.UDI("UDI" & Spot, PriceIndex)))
                         ElseIf Left(DateString, 1) = "@" Then 'e.g. Value = [@5]
                             DateString = Trim(DateString)
                             ' [@n] names an absolute record. Value = CurrentRecord - n, so

@@ -511,7 +511,7 @@ CalcDarvasError:
 				Dim lID As Integer = Val(sNumber)
 				'Ignore if this is not a valid identifier
 				If lID > 0 And lID < MAX_UDI() Then
-					UDI = Me.UDI(CStr(lID), PriceIndex)
+					UDI = Me.UDI("UDI" & lID, PriceIndex)
 				End If
 			End If
 		End If

@@ -614,10 +614,10 @@ Partial Public Class frmChart
                 ' Columns are UDI 1 to MAX_UDI. The last one is written with WriteLine, so there
                 ' is no trailing comma. With MAX_UDI = 4 a row is date,u1,u2,u3,u4.
                 For J = 1 To MAX_UDI() - 1
-                    myOutput.Write(MyRound(PriceData.UDI(J, I)) & ",")
+                    myOutput.Write(MyRound(PriceData.UDI("UDI" & J, I)) & ",")
                 Next J
 
-                myOutput.WriteLine(MyRound(PriceData.UDI(MAX_UDI(), I)))
+                myOutput.WriteLine(MyRound(PriceData.UDI("UDI" & MAX_UDI(), I)))
 
             Next
 

@@ -147,10 +147,14 @@ Public Class ChartTests
         Assert.True(UDIDB("UDI1").DrawHist)
         Assert.Equal(Color.Orange.ToArgb, UDIDB("UDI1").LineColour.ToArgb)
 
-        WritePrices("AAA", 10, 12, 11)
+        WritePrices("AAA", 10, 12, 11, 13)
         Dim PD As New clsPriceData
         PD.LoadPrices("AAA", eFrequency.pDAY, eSpan.AllData)
-        Assert.Equal({2.0, 2, 2}, PD.UDI("UDI1"))
+        Assert.Equal({2.0, 2, 2, 2}, PD.UDI("UDI1"))
+        ' A formula reads UDI1 by name and as a bar offset: 2 + the close two bars back.
+        Dim P As New clsParser("test")
+        P.SetFormula("udi1 + close[udi1]")
+        Assert.Equal(14.0, CDbl(P.Evaluate(PD, 3)))
     End Sub
 
     <Fact>

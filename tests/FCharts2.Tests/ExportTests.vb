@@ -206,10 +206,14 @@ Public Class ExportTests
             Assert.Equal({Row("AAA", Today.AddDays(-2), 8), Row("AAA", Today.AddDays(-1), 9), Row("AAA", Today, 10)}, File.ReadAllLines(Path.Combine(DATAPATH, "AAA.txt")))
             ClickMenu(Chart, "AllDataToEODIntradayFileToolStripMenuItem")
             Assert.Equal(3, Output("AAA.txt").Length)
+            UDIDB = New clsUDIs
+            UDIDB.AddUDI(New clsUDI With {.ID = "UDI1", .Text = "(high + low) / 2"})
+            UDIDB.AddUDI(New clsUDI With {.ID = "UDI2", .Text = "5"})
             ClickMenu(Chart, "mnuExportUDI", DialogResult.OK)
             Dim UDIRows() As String = File.ReadAllLines(Path.Combine(DATAPATH, "AAA_UDI.txt"))
             Assert.Equal(3, UDIRows.Length)
             Assert.Equal(MAX_UDI() + 1, UDIRows(2).Split(","c).Length)
+            Assert.Equal({"10.000", "5.000", "0.0000"}, UDIRows(2).Split(","c).Skip(1).Take(3))
         End Using
     End Sub
 
