@@ -543,7 +543,7 @@ ErrorHandler:
 
                                 Dim DateStr As String
                                 ' The month parameters are zero-based, so March is sent as "02".
-                                DateStr = "&d=" & Format(EndDay.Month - 1, "00") & "&e=" & Date.FromOADate(yahooEndOA).Day & "&f=" & EndDay.Year
+                                DateStr = "&d=" & Format(EndDay.Month - 1, "00") & "&e=" & EndDay.Day & "&f=" & EndDay.Year
                                 DateStr = DateStr & "&g=d"
                                 DateStr = DateStr & "&a=" & Format(StartDay.Month - 1, "00") & "&b=" & StartDay.Day & "&c=" & StartDay.Year
 

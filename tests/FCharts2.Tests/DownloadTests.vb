@@ -119,7 +119,7 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
-    Public Sub BackfillFetchesOneTickersHistoryOrNothingForAnUnknownOne()
+    Public Sub BackfillFetchesOneTickersHistoryInDatedSegmentsOrNothingForAnUnknownOne()
         For Each Ticker As String In {"BHP", "XYZ"}
             cCo.AddTicker(Ticker)
         Next
@@ -137,12 +137,18 @@ Public Class DownloadTests
             WaitFor(Function() Done = 1)
             f.SingleBackFill("XYZ")
             WaitFor(Function() Done = 2)
+            ' %%% splits the 365 days into two segments, each sent with its own dates.
+            f.txtBackfillURL.Text = Site & "seg.csv?s=@@@%%%"
+            f.SingleBackFill("BHP")
+            WaitFor(Function() Done = 3)
         End Using
 
         Assert.Equal(44.2, Bar("BHP", #3/4/2024#).Close)
         Assert.Equal(45.2, Bar("BHP", #3/5/2024#).Close)
         Assert.Contains("/table.csv?s=XYZ", Asked)
         Assert.Equal(0, New clsEODDB().LatestPrice("XYZ").Close)
+        Dim Seg As Func(Of Date, Date, String) = Function(S, E) $"/seg.csv?s=BHP&d={E.Month - 1:00}&e={E.Day}&f={E.Year}&g=d&a={S.Month - 1:00}&b={S.Day}&c={S.Year}"
+        Assert.Equal({Seg(Today.AddDays(-365), Today.AddDays(-140)), Seg(Today.AddDays(-140), Today)}, Asked.Skip(2))
     End Sub
 
     <Fact>
