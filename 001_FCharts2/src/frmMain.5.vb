@@ -452,6 +452,11 @@ vbError:
 
             fBackfill.SuppressWarnings = True
             fBackfill.ClickBackfill()
+            ' The worker stays busy until its completion, which imports the files on this thread,
+            ' has run; a backfill that never started (a bad URL or suffix) is not waited for.
+            Do While fBackfill.BackgroundWorker1.IsBusy
+                cDelay.Sleep(100)
+            Loop
             UserExit()
         End If
 

@@ -152,6 +152,26 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
+    Public Sub CommandLineDownloadBackfillsEveryCompanyAndExits()
+        Dim Settings As String = Path.Combine(Folder, "Home", "FCharts2")
+        Directory.CreateDirectory(Settings)
+        File.WriteAllLines(Path.Combine(Settings, "Default.FCharts2"), {"NewBackfillURL=" & Site & "table.csv?s=@@@", "BackfillDelay=0"})
+        File.WriteAllText(Path.Combine(Settings, "FC2Co.xml"), "<FCHARTS2><COMPANIES><COMPANY><Ticker>ANZ</Ticker></COMPANY><COMPANY><Ticker>BHP</Ticker></COMPANY></COMPANIES></FCHARTS2>")
+        Pages("/table.csv?s=ANZ") = "Date,Open,High,Low,Close,Volume" & vbLf & "2024-03-05,27.1,27.6,27.0,27.5,500" & vbLf
+        Pages("/table.csv?s=BHP") = "Date,Open,High,Low,Close,Volume" & vbLf & "2024-03-05,45.1,45.5,45.0,45.2,1000" & vbLf
+
+        ' /DOWNLOAD backfills the first watchlist ("All") and ends once the prices are imported.
+        Dim P As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FCharts2.exe") & """ /DOWNLOAD")
+        P.UseShellExecute = False
+        P.EnvironmentVariables("XDG_CONFIG_HOME") = Path.Combine(Folder, "Home")
+        Using Program As Process = Process.Start(P)
+            Assert.True(Program.WaitForExit(120000))
+        End Using
+        Assert.Contains("<C>27.5</C>", File.ReadAllText(Path.Combine(Settings, "EOD", "A", "Data_ANZ.fcp")))
+        Assert.Contains("<C>45.2</C>", File.ReadAllText(Path.Combine(Settings, "EOD", "B", "Data_BHP.fcp")))
+    End Sub
+
+    <Fact>
     Public Sub DirectDownloaderIsRefusedInSEAndItsBackfillImportsOneTicker()
         Using Main As New frmMain
             GetType(frmMain).GetMethod("SetupForSE", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, Nothing)
