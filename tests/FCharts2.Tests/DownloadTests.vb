@@ -119,7 +119,7 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
-    Public Sub BackfillFetchesOneTickersHistoryOrNothingForAnUnknownOne()
+    Public Sub BackfillFetchesOneTickersHistoryInDatedSegmentsOrNothingForAnUnknownOne()
         For Each Ticker As String In {"BHP", "XYZ"}
             cCo.AddTicker(Ticker)
         Next
@@ -137,12 +137,38 @@ Public Class DownloadTests
             WaitFor(Function() Done = 1)
             f.SingleBackFill("XYZ")
             WaitFor(Function() Done = 2)
+            ' %%% splits the 365 days into two segments, each sent with its own dates.
+            f.txtBackfillURL.Text = Site & "seg.csv?s=@@@%%%"
+            f.SingleBackFill("BHP")
+            WaitFor(Function() Done = 3)
         End Using
 
         Assert.Equal(44.2, Bar("BHP", #3/4/2024#).Close)
         Assert.Equal(45.2, Bar("BHP", #3/5/2024#).Close)
         Assert.Contains("/table.csv?s=XYZ", Asked)
         Assert.Equal(0, New clsEODDB().LatestPrice("XYZ").Close)
+        Dim Seg As Func(Of Date, Date, String) = Function(S, E) $"/seg.csv?s=BHP&d={E.Month - 1:00}&e={E.Day}&f={E.Year}&g=d&a={S.Month - 1:00}&b={S.Day}&c={S.Year}"
+        Assert.Equal({Seg(Today.AddDays(-365), Today.AddDays(-140)), Seg(Today.AddDays(-140), Today)}, Asked.Skip(2))
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineDownloadBackfillsEveryCompanyAndExits()
+        Dim Settings As String = Path.Combine(Folder, "Home", "FCharts2")
+        Directory.CreateDirectory(Settings)
+        File.WriteAllLines(Path.Combine(Settings, "Default.FCharts2"), {"NewBackfillURL=" & Site & "table.csv?s=@@@", "BackfillDelay=0"})
+        File.WriteAllText(Path.Combine(Settings, "FC2Co.xml"), "<FCHARTS2><COMPANIES><COMPANY><Ticker>ANZ</Ticker></COMPANY><COMPANY><Ticker>BHP</Ticker></COMPANY></COMPANIES></FCHARTS2>")
+        Pages("/table.csv?s=ANZ") = "Date,Open,High,Low,Close,Volume" & vbLf & "2024-03-05,27.1,27.6,27.0,27.5,500" & vbLf
+        Pages("/table.csv?s=BHP") = "Date,Open,High,Low,Close,Volume" & vbLf & "2024-03-05,45.1,45.5,45.0,45.2,1000" & vbLf
+
+        ' /DOWNLOAD backfills the first watchlist ("All") and ends once the prices are imported.
+        Dim P As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FCharts2.exe") & """ /DOWNLOAD")
+        P.UseShellExecute = False
+        P.EnvironmentVariables("XDG_CONFIG_HOME") = Path.Combine(Folder, "Home")
+        Using Program As Process = Process.Start(P)
+            Assert.True(Program.WaitForExit(120000))
+        End Using
+        Assert.Contains("<C>27.5</C>", File.ReadAllText(Path.Combine(Settings, "EOD", "A", "Data_ANZ.fcp")))
+        Assert.Contains("<C>45.2</C>", File.ReadAllText(Path.Combine(Settings, "EOD", "B", "Data_BHP.fcp")))
     End Sub
 
     <Fact>
