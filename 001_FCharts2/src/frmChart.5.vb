@@ -338,6 +338,7 @@ Partial Public Class frmChart
         If e.Control And Not e.Shift Then
             If Key = Keys.Q Then
                 Key = 0
+                e.Handled = True
                 RaiseEvent QuickQuote(CurrentCode)
                 Exit Sub
             End If

@@ -703,6 +703,10 @@ err_Renamed:
         Resume Next
     End Sub
 
+    Private Sub mnuQuickQuote_Click(eventSender As Object, eventArgs As EventArgs) Handles mnuQuickQuote.Click
+        RaiseEvent QuickQuote(CurrentCode)
+    End Sub
+
 
 #End Region
 

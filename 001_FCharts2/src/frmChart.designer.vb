@@ -2638,7 +2638,7 @@ Partial Class frmChart
     'mnuQuickQuote
     '
     Me.mnuQuickQuote.Name = "mnuQuickQuote"
-    Me.mnuQuickQuote.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+    Me.mnuQuickQuote.ShortcutKeyDisplayString = "Ctrl+Q"
     Me.mnuQuickQuote.Size = New System.Drawing.Size(313, 26)
     Me.mnuQuickQuote.Text = "Quick Quote (In browser)"
     '

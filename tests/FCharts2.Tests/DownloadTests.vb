@@ -216,9 +216,12 @@ Public Class DownloadTests
             GetType(frmChart).GetMethod("InitChartWindows", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart, Nothing)
             Chart.DrawAllCharts("BHP")
             GetType(frmChart).GetMethod("mnuFundamentals_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart, {Nothing, EventArgs.Empty})
+            ' The chart's Quick Quote item (Ctrl+Q) goes to the main window's QuickQuote, as frmMain hooks it.
+            AddHandler Chart.QuickQuote, DirectCast(GetType(frmMain).GetMethod("QuickQuote", BindingFlags.NonPublic Or BindingFlags.Instance).CreateDelegate(GetType(frmChart.QuickQuoteEventHandler), Main), frmChart.QuickQuoteEventHandler)
+            DirectCast(GetType(frmChart).GetProperty("mnuQuickQuote", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Chart), ToolStripMenuItem).PerformClick()
         End Using
-        WaitFor(Function() File.Exists(Opened) AndAlso File.ReadAllLines(Opened).Length = 2)
-        Assert.Equal({Site & "q?s=BHP", Site & "fund/B/BHP"}, File.ReadAllLines(Opened))
+        WaitFor(Function() File.Exists(Opened) AndAlso File.ReadAllLines(Opened).Length = 3)
+        Assert.Equal({Site & "q?s=BHP", Site & "fund/B/BHP", Site & "q?s=BHP"}, File.ReadAllLines(Opened))
     End Sub
 
     <Fact>
