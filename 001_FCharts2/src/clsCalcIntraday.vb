@@ -49,10 +49,9 @@ Public Class clsCalcIntraday
             For Price = FirstPrice To LastPrice
                 DateOfTrade = Dates(Price)
                 If Price > FirstPrice Then
-                    ' The gap is measured from the previous input, not from the start of the bar.
-                    ' With 5-minute bars and one input every minute, no new bar starts until a gap
-                    ' of 5 minutes or more appears.
-                    If NewBar(DateOfTrade, LastDate, Freq) Then
+                    ' The gap is measured from the start of the bar. With 5-minute bars and one
+                    ' input every minute, each bar takes five inputs.
+                    If NewBar(DateOfTrade, Dates(firstPriceOfBar), Freq) Then
                         ' Open is taken from the first input of the bar, so the local Open is
                         ' never used.
                         cPrice.Open = Opens(firstPriceOfBar)
@@ -79,15 +78,18 @@ Public Class clsCalcIntraday
                 Close = Closes(Price)
                 LastDate = DateOfTrade
             Next
-            ' The bar still open when the loop ends is never added. Its close and date overwrite
-            ' the last finished bar instead. If every input falls in one bar, N is 0 and all
-            ' arrays end up empty.
-            N = colIntrday.Count
-            If N > 0 Then
-                cPrice = colIntrday.Item(N)
+            ' The bar still open when the loop ends is added last. With no inputs, all arrays
+            ' end up empty.
+            If LastPrice >= FirstPrice Then
+                cPrice.Open = Opens(firstPriceOfBar)
+                cPrice.High = High
+                cPrice.Low = Low
                 cPrice.Close = Close
                 cPrice.DateOfTrade = LastDate
+                cPrice.Volume = Volume
+                colIntrday.Add(cPrice)
             End If
+            N = colIntrday.Count
             'Stuff the collection into the array
             ReDim mvarOpen(N - 1)
             ReDim mvarHigh(N - 1)

@@ -200,6 +200,21 @@ Public Class IntradayTests
     End Sub
 
     <Fact>
+    Public Sub CoarserBarsTakeTheRowsFromTheStartOfEachBarAndKeepTheLastOpenOne()
+        ' One row a minute from 10:00 to 12:29 (close 1 to 150, volume 1000 each): two whole hours
+        ' and half of the third.
+        WritePrices(New clsIntradayDB, "INT", Enumerable.Range(1, 150).Select(Function(i) CDbl(i)).ToArray)
+        Dim Chart As New clsPriceData
+        Chart.LoadNPrices("INT", -1, eFrequency.pONEHOUR, eSpan.AllIntraday)
+        Assert.Equal({1.0, 61, 121}, Chart.Open)
+        Assert.Equal({60.0, 120, 150}, Chart.High)
+        Assert.Equal({1.0, 61, 121}, Chart.Low)
+        Assert.Equal({60.0, 120, 150}, Chart.Close)
+        Assert.Equal({60000.0, 60000, 30000}, Chart.Volume)
+        Assert.Equal(Today.AddHours(12).AddMinutes(29), Chart.DateOfTrade(2))
+    End Sub
+
+    <Fact>
     Public Sub OpenIntradayChartRedrawsWithTheNewPriceAndItsAlertRunsItsProgram()
         cCo.AddTicker("BHP")
         Dim DB As New clsIntradayDB
