@@ -200,7 +200,7 @@ Partial Public Class frmChart
                         cCharts(0).PB.Font = New Font(cCharts(0).PB.Font, FontStyle.Regular)
 
                     End If
-                    For x = 1 To ChartCount
+                    For x = 1 To ChartCount - 1
                         cCharts(x).Wipe()
                     Next
                     PriceData.ClearAll()

@@ -62,6 +62,19 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub TickerWithNoPricesWipesBothPanesWithoutAnError()
+        WritePrices("AAA", Rising(10, 39))
+        cCo.AddNewCompany("NEW", "NEW Ltd")
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            cLog.Add("Showing NEW")
+            f.DrawAllCharts("NEW")
+            Dim Logged As String = cLog.GetLatest
+            Assert.DoesNotContain("Index was outside", Logged.Substring(Logged.LastIndexOf("Showing NEW")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NextAndPreviousStepThroughTheTickersAndWrapAround()
         WritePrices("AAA", 1, 2)
         WritePrices("BBB", 3, 4)
