@@ -762,8 +762,8 @@ L0:
 
         Dim g As Graphics
 
-        ' Clears only the on-screen surfaces. Images held by the picture boxes are untouched, so a
-        ' repaint shows them again.
+        ' Clears the on-screen surfaces and the images the picture boxes hold, so a repaint keeps
+        ' them clear.
         g = picFloat.CreateGraphics()
         g.Clear(BackgroundColour)
         g.Dispose()
@@ -771,6 +771,8 @@ L0:
         g = Me.PB.CreateGraphics()
         g.Clear(BackgroundColour)
         g.Dispose()
+        If PB.Image IsNot Nothing Then Graphics.FromImage(PB.Image).Clear(BackgroundColour)
+        If picFloat.Image IsNot Nothing Then Graphics.FromImage(picFloat.Image).Clear(BackgroundColour)
 
     End Sub
 

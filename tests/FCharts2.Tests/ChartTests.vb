@@ -62,7 +62,8 @@ Public Class ChartTests
     End Sub
 
     <Fact>
-    Public Sub TickerWithNoPricesWipesBothPanesWithoutAnError()
+    Public Sub TickerWithNoPricesWipesBothPanesAndShowsTheMessage()
+        LoadColours()
         WritePrices("AAA", Rising(10, 39))
         cCo.AddNewCompany("NEW", "NEW Ltd")
         Using f As New frmChart("1", "AAA")
@@ -71,6 +72,12 @@ Public Class ChartTests
             f.DrawAllCharts("NEW")
             Dim Logged As String = cLog.GetLatest
             Assert.DoesNotContain("Index was outside", Logged.Substring(Logged.LastIndexOf("Showing NEW")))
+            ' The pictures themselves are wiped: only the message is left, across the upper pane's middle.
+            Dim Marks = Function(C As clsChart, Y As Integer) Enumerable.Range(0, C.PB.Image.Width).Count(
+                            Function(x) CType(C.PB.Image, Bitmap).GetPixel(x, Y).ToArgb <> BackgroundColour.ToArgb)
+            Assert.Equal(0, Marks(f.cCharts(0), f.cCharts(0).PB.Image.Height \ 4))
+            Assert.True(Marks(f.cCharts(0), f.cCharts(0).PB.ClientSize.Height \ 2) > 0)
+            Assert.Equal(0, Marks(f.cCharts(1), f.cCharts(1).PB.Image.Height \ 2))
         End Using
     End Sub
 
