@@ -4,7 +4,8 @@ Imports System.IO
 ''' <summary>
 ''' Named settings kept in a plain text file, one "Key=Value" a line. Keys ignore case. Line breaks
 ''' and ampersands in values are written as &#13; &#10; &amp;. Lines starting with [ or ; are skipped,
-''' so an old INI file reads too. sGet returns a value of the same type as its default.
+''' so an old INI file reads too. A control is stored as its text. sGet returns a value of the
+''' same type as its default.
 ''' </summary>
 Public Class clsSettings
     Private Values As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
@@ -107,6 +108,7 @@ Public Class clsSettings
     '-----------------------------------------------------------------
     Private Function ToText(Value As Object) As String
         If Value Is Nothing Then Return ""
+        If TypeOf Value Is Control Then Return CType(Value, Control).Text
         If TypeOf Value Is Color Then Return CType(Value, Color).ToArgb.ToString(CultureInfo.InvariantCulture)
         If TypeOf Value Is Date Then Return CDate(Value).ToString(DATE_FORMAT, CultureInfo.InvariantCulture)
         If TypeOf Value Is [Enum] Then Return Convert.ToInt64(Value).ToString(CultureInfo.InvariantCulture)

@@ -11,6 +11,7 @@ Public Class SettingsTests
         s.sSet("Ratio", 0.125)
         s.sSet("Colour", Color.FromArgb(255, 10, 20, 30))
         s.sSet("When", New Date(2024, 2, 29, 13, 45, 10))
+        s.sSet("Column", New TextBox With {.Text = "A"})   ' a box passed itself stands for its text
         s.AddToSet("Watch", 7)
         s.AddToSet("Watch", 9)
         s.AddToRecentFileList("Main", "/a.db")
@@ -27,6 +28,7 @@ Public Class SettingsTests
         Assert.Equal(0.125, r.sGet("Ratio", 0.0))
         Assert.Equal(Color.FromArgb(255, 10, 20, 30).ToArgb, r.sGet("Colour", Color.Black).ToArgb)
         Assert.Equal(New Date(2024, 2, 29, 13, 45, 10), r.sGet("When", Date.MinValue))
+        Assert.Equal("A", r.sGet("Column", ""))
         Assert.Equal(5, r.sGet("Missing", 5))
         Assert.Equal(3, r.sGet("Text", 3))            ' unreadable as the default's type gives the default
         Assert.Equal(2, r.SetCount("Watch"))
