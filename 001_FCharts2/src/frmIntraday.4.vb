@@ -445,8 +445,6 @@ ErrorTrap:
         ' Select current feed
         If CurrentFeed <= 0 Then
             CurrentFeed = 1
-        ElseIf (CurrentFeed >= cmbFeed.Items.Count) Then
-            CurrentFeed = 1
         End If
 
         ' The match is on FeedIndex because list positions differ from feed numbers. If nothing

@@ -166,6 +166,12 @@ Public Class IntradayTests
             File.WriteAllLines(Path.Combine(FeedFolder, "b.csv"), {Header, "CBA," & Day & ",10:01,100.5,102,100,101.5,800"})
             WaitFor(Function() Bars("CBA").Count = 2)
             f.cmdStop.PerformClick()
+            f.CloseToolStripMenuItem.PerformClick()
+        End Using
+        ' The feed chosen is the one selected at the next opening.
+        Using f As New frmIntraday
+            f.Show()
+            Assert.Equal("Ascii Files", f.cmbFeed.Text)
         End Using
         Assert.Equal(101.5, Bars("CBA")(Base.Date.AddMinutes(601)).Close)
     End Sub
