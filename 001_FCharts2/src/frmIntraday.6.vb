@@ -556,5 +556,6 @@ L0:
     Private Sub TimeAndDayFiltersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimeAndDayFiltersToolStripMenuItem.Click
         Dim NSU As New frmIntradayTimeFilters
         NSU.ShowDialog()
+        NSU.Close()
     End Sub
 End Class

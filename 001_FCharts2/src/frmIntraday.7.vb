@@ -28,6 +28,7 @@ Partial Public Class frmIntraday
     Private Sub IntradaySettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IntradaySettingsToolStripMenuItem.Click
         Dim fSetting As New frmIntradaySettings
         fSetting.ShowDialog()
+        fSetting.Close()
     End Sub
 
     Private Class clsFeedItem

@@ -206,6 +206,27 @@ Public Class IntradayTests
     End Sub
 
     <Fact>
+    Public Sub SettingsMenuDialogsAreClosedAfterOK()
+        ' Left open, Mono's finalizer disposes them at exit, and the program ends in a GDI+ crash.
+        Dim Shown As New List(Of Form)
+        Dim Tick As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Tick.Tick, Sub()
+                                  For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList
+                                      Shown.Add(d)
+                                      CType(d.Controls.Find("cmdOk", True)(0), Button).PerformClick()
+                                  Next
+                              End Sub
+        Tick.Start()
+        Using f As frmIntraday = Collector(0)
+            f.TimeAndDayFiltersToolStripMenuItem.PerformClick()
+            f.IntradaySettingsToolStripMenuItem.PerformClick()
+        End Using
+        Tick.Dispose()
+        Assert.Equal(2, Shown.Distinct.Count)
+        Assert.All(Shown, Sub(d) Assert.True(d.IsDisposed, d.Name))
+    End Sub
+
+    <Fact>
     Public Sub OpenIntradayChartRedrawsWithTheNewPriceAndItsAlertRunsItsProgram()
         cCo.AddTicker("BHP")
         Dim DB As New clsIntradayDB
