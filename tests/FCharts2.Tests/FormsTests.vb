@@ -60,6 +60,29 @@ Public Class FormsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DialogHiddenOverADialogLeavesTheOneUnderItWorking()
+        ' Under Mono a dialog ended by Hide leaves what it disabled disabled; the program's Idle
+        ' handler enables it again.
+        Dim App As Object = Activator.CreateInstance(GetType(frmMain).Assembly.GetType("FCharts2.My.MyApplication"), True)
+        Dim EnableForms As Action = Sub() App.GetType.GetMethod("EnableFormsAfterHiddenDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App, {Nothing, EventArgs.Empty})
+        Using Main As New Form, Picker As New Form, Entry As New Form
+            Dim PickerEnabled As Boolean
+            AddHandler Entry.Shown, Sub() Entry.Hide()
+            AddHandler Picker.Shown, Sub()
+                                         Entry.ShowDialog()
+                                         EnableForms()
+                                         PickerEnabled = Picker.Enabled
+                                         Picker.Hide()
+                                     End Sub
+            Main.Show()
+            Picker.ShowDialog()
+            EnableForms()
+            Assert.True(PickerEnabled)
+            Assert.True(Main.Enabled)
+        End Using
+    End Sub
+
     Private Class TesterResults
         Public Rows As New List(Of String)
         Public Entries, Exits, Buys, Sells As Integer

@@ -4,7 +4,8 @@ Namespace My
     ''' Most dialogs here end ShowDialog with Me.Hide(). Under Mono, the windows that ShowDialog
     ''' disabled are enabled again only when the dialog closes, not when it is hidden as on .NET,
     ''' so the main window would stay disabled. Once no modal dialog is showing, they are enabled
-    ''' again.
+    ''' again; while dialogs are showing but all disabled, the last one is, as the hidden dialog
+    ''' on top of it disabled it.
     ''' </summary>
     Partial Friend Class MyApplication
 
@@ -14,7 +15,9 @@ Namespace My
 
         Private Sub EnableFormsAfterHiddenDialog(sender As Object, e As EventArgs)
             Dim Forms As List(Of Form) = System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList
-            If Forms.Any(Function(f) f.Modal AndAlso f.Visible) Then Exit Sub
+            Dim Modals As List(Of Form) = Forms.Where(Function(f) f.Modal AndAlso f.Visible).ToList
+            If Modals.Any(Function(f) f.Enabled) Then Exit Sub
+            If Modals.Count > 0 Then Forms = {Modals.Last}.ToList
             For Each f As Form In Forms
                 If Not f.Enabled Then f.Enabled = True
             Next
