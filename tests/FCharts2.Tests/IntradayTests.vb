@@ -166,6 +166,12 @@ Public Class IntradayTests
             File.WriteAllLines(Path.Combine(FeedFolder, "b.csv"), {Header, "CBA," & Day & ",10:01,100.5,102,100,101.5,800"})
             WaitFor(Function() Bars("CBA").Count = 2)
             f.cmdStop.PerformClick()
+            f.CloseToolStripMenuItem.PerformClick()
+        End Using
+        ' The feed chosen is the one selected at the next opening.
+        Using f As New frmIntraday
+            f.Show()
+            Assert.Equal("Ascii Files", f.cmbFeed.Text)
         End Using
         Assert.Equal(101.5, Bars("CBA")(Base.Date.AddMinutes(601)).Close)
     End Sub
@@ -212,6 +218,27 @@ Public Class IntradayTests
         Assert.Equal({60.0, 120, 150}, Chart.Close)
         Assert.Equal({60000.0, 60000, 30000}, Chart.Volume)
         Assert.Equal(Today.AddHours(12).AddMinutes(29), Chart.DateOfTrade(2))
+    End Sub
+
+    <Fact>
+    Public Sub SettingsMenuDialogsAreClosedAfterOK()
+        ' Left open, Mono's finalizer disposes them at exit, and the program ends in a GDI+ crash.
+        Dim Shown As New List(Of Form)
+        Dim Tick As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Tick.Tick, Sub()
+                                  For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList
+                                      Shown.Add(d)
+                                      CType(d.Controls.Find("cmdOk", True)(0), Button).PerformClick()
+                                  Next
+                              End Sub
+        Tick.Start()
+        Using f As frmIntraday = Collector(0)
+            f.TimeAndDayFiltersToolStripMenuItem.PerformClick()
+            f.IntradaySettingsToolStripMenuItem.PerformClick()
+        End Using
+        Tick.Dispose()
+        Assert.Equal(2, Shown.Distinct.Count)
+        Assert.All(Shown, Sub(d) Assert.True(d.IsDisposed, d.Name))
     End Sub
 
     <Fact>
