@@ -42,7 +42,7 @@ Public Class frmDiagnose
 			DirectoryString = My.Computer.FileSystem.SpecialDirectories.ProgramFiles
 			cLog.AddAction("Starting scan of " & DirectoryString)
 		ElseIf optDataFolder.Checked Then
-			DirectoryString = cFile.AddSlashIfMissing(FCVar.DATAPATH)
+			DirectoryString = FCVar.DATAPATH
 			cLog.AddAction("Starting scan of " & FCVar.DATAPATH)
 		ElseIf optMyDocs.Checked Then
 			DirectoryString = My.Computer.FileSystem.SpecialDirectories.MyDocuments

@@ -204,7 +204,9 @@ Public Class StartTests
 
     <Fact>
     Public Sub DiagnosticReportListsTheCompanyFileItFound()
-        ' A copy of a database and of the settings in a folder below the data folder.
+        ' The database in the data folder, and a copy of it and of the settings in a folder below.
+        Dim Top As String = Path.Combine(DATAPATH, "FC2Co.xml")
+        CoDB.WriteDatabase(cCo, Top)
         Dim Copy As String = Path.Combine(DATAPATH, "Copy", "FC2Co.xml")
         Directory.CreateDirectory(Path.GetDirectoryName(Copy))
         CoDB.WriteDatabase(cCo, Copy)
@@ -221,6 +223,7 @@ Public Class StartTests
                                      d.Close()
                                  End Sub)
         S.Main.mnuDiagnose.PerformClick()
+        Assert.Contains(Top, Found)
         Assert.Contains(Copy, Found)
         Assert.Contains(Ini, Found)
     End Sub
