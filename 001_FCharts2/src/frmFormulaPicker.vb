@@ -177,7 +177,7 @@ ErrorHandler:
 		On Error GoTo ErrorHandler
 
 		For cnt = 0 To 3
-			cSettings.sSet("FormulaDesc" & CStr(cnt), lblFormula(cnt).Tag)
+			cSettings.sSet("FormulaDesc" & CStr(cnt), Frame1(cnt).Text)
 			cSettings.sSet("FormulaName" & CStr(cnt), cmbPicker(cnt).Text)
 			cSettings.sSet("FormulaText" & CStr(cnt), lblFormula(cnt).Text)
 		Next cnt

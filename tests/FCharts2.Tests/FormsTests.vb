@@ -10,6 +10,25 @@ Public Class FormsTests
     Inherits TempDatabase
 
     <Fact>
+    Public Sub FormulaPickerOKKeepsTheDescriptionOfEachBox()
+        SaveFormula("Rising", "Close above yesterday", "close > close[1]", 0, False)
+        Using Picker As New frmFormulaPicker
+            AddHandler Picker.Shown, Sub()
+                                         Picker._cmbPicker_0.SelectedItem = "Rising"
+                                         Picker.cmdOK.PerformClick()
+                                     End Sub
+            Picker.Pick1and2()
+        End Using
+        Assert.Equal("Close above yesterday", cSettings.sGet("FormulaDesc0", ""))
+
+        Using Picker As New frmFormulaPicker
+            AddHandler Picker.Shown, Sub() Picker.cmdOK.PerformClick()
+            Picker.Pick1and2()
+            Assert.Equal("Close above yesterday", Picker._Frame1_0.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FormulaListAddsAndDeletesAFormulaInFormulaeXml()
         Using fList As New frmFormulaList
             Dim Saved As Integer
