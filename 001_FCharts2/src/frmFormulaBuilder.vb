@@ -175,9 +175,9 @@ ErrorHandler:
 			Dim lBuf As String = ""
 			
 			If (cFile.ReadTextFile(builderPath, lBuf)) Then
-				' Empty lines, including the one after the final line break, are kept as blank
-				' entries.
-				Dim LinesArray() As String = Split(lBuf, vbCrLf, False)
+				' Lines end in LF or CRLF. Empty lines, including the one after the final line
+				' break, are kept as blank entries.
+				Dim LinesArray() As String = Split(Replace(lBuf, vbCr, ""), vbLf)
 				Dim i As Integer
 				Dim myline As String
 				For i = 0 To LinesArray.Length - 1

@@ -155,4 +155,27 @@ Public Class FormsTests
         Assert.Equal(200 + 250, Got.Net, 6)
     End Sub
 
+    <Fact>
+    Public Sub FormulaBuilderListsTheTermsOfBuilderTxt()
+        ' The first Load writes Builder.txt; a CRLF one, as an older data folder may hold, reads the same.
+        Dim Terms() As String = {"Open", "High", "Low", "Close", "Vol", "MAVOL", "MA1", "MA2", "MA3", "SMA1", "SMA2", "SMA3", "RSI", "MARSI", "MACDLine", "MACDSignal", ""}
+        Dim BuilderFile As String = Path.Combine(DATAPATH, "Builder.txt")
+        For Each CrLf As Boolean In {False, True}
+            If CrLf Then File.WriteAllText(BuilderFile, File.ReadAllText(BuilderFile).Replace(vbLf, vbCrLf))
+            Using fBuilder As New frmFormulaBuilder
+                fBuilder.Show()
+                Assert.Equal(Terms, fBuilder.cmbTerm1.Items.Cast(Of String).ToArray)
+                Assert.Equal(Terms.Length * 2, fBuilder.cmbTerm2.Items.Count)
+                Assert.Equal("MA2", fBuilder.cmbTerm2.Text)
+                Assert.Equal("greater than or equal to", fBuilder.cmbComparison1.Text)
+                fBuilder.cmbTerm1.SelectedItem = "Close"
+                fBuilder.cmbComparison1.SelectedItem = "greater than"
+                fBuilder.cmbTerm2.SelectedItem = "Previous Close"
+                fBuilder.cmdAdd.PerformClick()
+                fBuilder.cmdOK.PerformClick()
+                Assert.Equal("Close greater than Previous Close", fBuilder.EnteredFormula)
+            End Using
+        Next
+    End Sub
+
 End Class
