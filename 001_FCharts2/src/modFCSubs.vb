@@ -40,6 +40,8 @@ Partial Module FCSubs
       cFile.RunFile(RunOnExit)
     End If
 
+    ' Under Mono, forms left undisposed at End crash its finalizers at shutdown (exit code 255).
+    For Each f As Form In My.Application.OpenForms.Cast(Of Form).ToArray : f.Dispose() : Next
     End
     Exit Sub
 errorhandler:

@@ -166,6 +166,8 @@ Public Class DownloadTests
         P.EnvironmentVariables("XDG_CONFIG_HOME") = Path.Combine(Folder, "Home")
         Using Program As Process = Process.Start(P)
             Assert.True(Program.WaitForExit(120000))
+            ' Forms left undisposed at End crashed Mono's finalizers: exit code 255.
+            Assert.Equal(0, Program.ExitCode)
         End Using
         Assert.Contains("<C>27.5</C>", File.ReadAllText(Path.Combine(Settings, "EOD", "A", "Data_ANZ.fcp")))
         Assert.Contains("<C>45.2</C>", File.ReadAllText(Path.Combine(Settings, "EOD", "B", "Data_BHP.fcp")))
