@@ -26,6 +26,7 @@ Public Class clsCXML
             End If
         Catch ex As Exception
             cLog.AddAction(ex, Reflection.MethodInfo.GetCurrentMethod)
+            Return False
         End Try
 
         Try
