@@ -79,15 +79,15 @@ Public Class clsCalcCCI
 					If CCIPeriodCnt >= CCIPeriod Then CCIPeriodCnt = 0
 					If CCI2PeriodCnt >= CCI2Period Then CCI2PeriodCnt = 0
 
-					' CCI starts once the ring is full. CCI2 below waits until CountCount reaches
-					' CCI2Period, one bar later.
-					If CountCount >= CCIPeriod - 1 Then
+					' CCI starts once the ring is full and its SMA has a value. CCI2 below waits until
+					' CountCount reaches CCI2Period, one bar after its ring is full, and for its SMA.
+					If CountCount >= CCIPeriod - 1 AndAlso CountCount >= CCISMA1Period Then
 						mvarCCI(x) = cCCI(CCITempArr, Typicals(x), mvarSMA1(x), CCIPeriod)
 					Else
 						If CountCount >= 1 Then mvarCCI(x) = 0
 					End If
 
-					If CountCount >= CCI2Period Then
+					If CountCount >= CCI2Period AndAlso CountCount >= CCISMA2Period Then
 						mvarCCI2(x) = cCCI(CCI2TempArr, Typicals(x), mvarSMA2(x), CCI2Period)
 					Else
 						If CountCount >= 1 Then mvarCCI2(x) = 0
