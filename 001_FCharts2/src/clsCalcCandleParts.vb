@@ -219,6 +219,8 @@ Public Class clsCalcCandleParts
 			mvarBodyBase(x) = vBodyBase
 		Next x
 
+		Return True
+
 	End Function
 	''' <summary>
 	''' The Indicator value is the candle range, the same array as CandleRange.
