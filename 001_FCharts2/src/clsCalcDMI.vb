@@ -97,7 +97,7 @@ Public Class clsCalcDMI
                         End If
 
                         '///-------------Step Two------------------
-                        If SmoothTR(i) <> 0 And SmoothP(i) <> 0 And SmoothN(i) <> 0 Then
+                        If SmoothTR(i) <> 0 And (SmoothP(i) + SmoothN(i)) <> 0 Then
                             PDISUM(i) = SmoothP(i) * 100 / SmoothTR(i)  '/// Positive directional index = PPRMsm/TRsm * 100
                             MDISUM(i) = SmoothN(i) * 100 / SmoothTR(i)     '/// Negative directional index = NPRMsm/TRsm * 100
                             Val(i) = (Math.Abs(PDISUM(i) - MDISUM(i)) / (Math.Abs((PDISUM(i) + MDISUM(i))))) + 0.00001 '/// Convert DIs to %
