@@ -60,7 +60,8 @@ Public Class clsCalcCVol
                 mvarCVolMA = MyEMA.EMA
                 Calc = True
             End If
-        Catch
+        Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
     End Function
 

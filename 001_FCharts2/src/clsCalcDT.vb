@@ -54,7 +54,7 @@ Public Class clsCalcDT
             End If
 
         Catch ex As Exception
-
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
 
     End Function
