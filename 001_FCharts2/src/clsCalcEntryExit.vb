@@ -112,6 +112,7 @@ Public Class clsCalcEntryExit
                 mvarEntries(LastPrice) = True
                 colEntries.Add(LastPrice)
             End If
+            Calc = True
             Exit Function
         End If
 
@@ -226,6 +227,7 @@ Public Class clsCalcEntryExit
             End If
             BarIndex = BarIndex + 1
         Next Price
+        RetVal = True
         Calc = RetVal
         Exit Function
 
