@@ -49,11 +49,11 @@ Public Class clsCalcGann
 			' After TurnUp the mode is 1 (up swing), and after TurnDown it is 0.
 			Dim RetraceMode As Double = 0
 			
-			' Both anchors start at bar 1, not FirstPrice. CandleHigh indexes the bar whose low is
+			' Both anchors start at FirstPrice. CandleHigh indexes the bar whose low is
 			' recorded by the next TurnUp, and CandleLow the bar whose high is recorded by the
 			' next TurnDown.
-			Dim CandleLow As Double = 1
-			Dim CandleHigh As Double = 1
+			Dim CandleLow As Double = FirstPrice
+			Dim CandleHigh As Double = FirstPrice
 			' Holds the pending outside bar. Indices are whole numbers, so CInt converts them
 			' exactly.
 			Dim CandleIndex As Double = 0
