@@ -158,7 +158,7 @@ Public Class clsCalcLSQR
 
         ' This is zero when every price in the window is equal, and the correlation is then
         ' reported as 0.
-        Numerator = Math.Sqrt(T * sum_x2 - sum_x * sum_x) * Math.Sqrt(T * sum_d2 - sum_d * sum_d)
+        Numerator = Math.Sqrt(T * sum_x2 - sum_x * sum_x) * Math.Sqrt(Math.Max(0.0, T * sum_d2 - sum_d * sum_d))
 
         If (Numerator <> 0) Then
             Linear_Corr = Divisor / Numerator
@@ -170,7 +170,7 @@ Public Class clsCalcLSQR
         If (T <> 2) Then
             ' The sum of squared errors is taken as SUM(Y**2) - A*SUM(Y) - B*SUM(IY), so the
             ' window is not read a second time.
-            StdDev = Math.Sqrt((sum_d2 - Intercept * sum_d - Slope * sum_xd) / (T - 2))
+            StdDev = Math.Sqrt(Math.Max(0.0, (sum_d2 - Intercept * sum_d - Slope * sum_xd) / (T - 2)))
         Else
             StdDev = 0
         End If
