@@ -44,14 +44,16 @@ Public Class clsCalcMFI
                 TypicalDiff = Math.Round(Typical - TypicalPrime, 3)
                 If TypicalDiff > 0 Then
                     posTotal = posTotal + Typical * Volumes(I)
-                    ' Once more than Period steps have run, the flow from Period bars back is
-                    ' taken off the same total the current bar went into.
-                    If period_count > Period Then
-                        posTotal = posTotal - Typicals(I - Period) * Volumes(I - Period)
-                    End If
                 ElseIf TypicalDiff < 0 Then
                     negTotal = negTotal + Typical * Volumes(I)
-                    If period_count > Period Then
+                End If
+                ' Once more than Period steps have run, the flow from Period bars back is
+                ' taken off the total that bar went into when it was added.
+                If period_count > Period Then
+                    TypicalDiff = Math.Round(Typicals(I - Period) - Typicals(I - Period - 1), 3)
+                    If TypicalDiff > 0 Then
+                        posTotal = posTotal - Typicals(I - Period) * Volumes(I - Period)
+                    ElseIf TypicalDiff < 0 Then
                         negTotal = negTotal - Typicals(I - Period) * Volumes(I - Period)
                     End If
                 End If
@@ -61,10 +63,10 @@ Public Class clsCalcMFI
                 MFIPrime = (posTotal / (negTotal + 0.0001))
                 mvarMFI(I) = Math.Round(100 - (100 / (1 + MFIPrime)), 3)
             Next I
-            ' Exceptions are dropped without logging, and the function then returns False.
             CalcMFI = True
 
         Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
 
     End Function
