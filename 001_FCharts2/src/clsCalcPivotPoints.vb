@@ -43,7 +43,7 @@ Public Class clsCalcPivotPoints
                     mvarRes2(lRecord) = dPrevTypical - mvarSupp1(lRecord) + mvarRes1(lRecord)
                     mvarSupp2(lRecord) = dPrevTypical - (mvarRes2(lRecord) - mvarSupp1(lRecord))
                     mvarRes3(lRecord) = mvarRes1(lRecord) + dPrevHigh - dPrevLow
-                    mvarSupp3(lRecord) = dPrevTypical - (mvarRes2(lRecord) - mvarSupp1(lRecord))
+                    mvarSupp3(lRecord) = mvarSupp1(lRecord) - (dPrevHigh - dPrevLow)
                 End If
                 ' These are saved only after the levels are written, so the next record sees this
                 ' record's values.
