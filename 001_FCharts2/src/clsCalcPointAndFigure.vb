@@ -75,6 +75,7 @@ Public Class clsCalcPointAndFigure
             cLog.AddAction("Unable to determine high & low", System.Reflection.MethodBase.GetCurrentMethod())
             Exit Function
         End If
+        If NewBoxSize <> 0 Then mvarBoxSize = NewBoxSize Else mvarBoxSize = DetermineBoxSize(cHighLow.HighestHigh)
         mvarLowestLow = BoxPrice(cHighLow.LowestLow, True)
         mvarHighestHigh = BoxPrice(cHighLow.HighestHigh, False)
         mvarChartRange = HighestHigh - LowestLow
@@ -97,7 +98,7 @@ Public Class clsCalcPointAndFigure
 
             Dim bColChanged As Boolean
 
-            ' First holds the highest high used to pick the box size. From the first record on, it
+            ' First holds the highest high. From the first record on, it
             ' tracks the highest up-column top.
             dBoxSize = mvarHighestHigh
 
@@ -105,7 +106,7 @@ Public Class clsCalcPointAndFigure
                 mvarBoxSize = NewBoxSize
             Else
                 ' For example, a highest high of 75 gives a 0.5 box.
-                mvarBoxSize = DetermineBoxSize(dBoxSize)
+                mvarBoxSize = DetermineBoxSize(cHighLow.HighestHigh)
             End If
             objPFCol = New clsPFCol
             dNewPrice = 0
@@ -196,6 +197,7 @@ Public Class clsCalcPointAndFigure
                     ' A column with no boxes is not stored.
                     If objPFCol.BoxCount > 0 Then colPointAndFigure.Add(objPFCol)
                 Else
+                    If objPFCol.BoxCount = 0 AndAlso ((bNewTrend AndAlso lBoxesMovedUp > 0) OrElse (Not bNewTrend AndAlso lBoxesMovedDn > 0)) Then colPointAndFigure.Add(objPFCol)
                     If bNewTrend Then
                         ' objPFCol is the same object that was added to the collection, so boxes
                         ' added here show in the stored column.
