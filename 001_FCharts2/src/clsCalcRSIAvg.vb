@@ -22,7 +22,7 @@ Public Class clsCalcRSIAvg
             Dim PrevAvgUp As Double = 0
             Dim PrevAvgDn As Double = 0
             Dim Diff As Double
-            Dim BufferSize As Integer = RSIPeriod
+            Dim BufferSize As Integer = RSIPeriod + 1
             Dim Buffer(BufferSize) As Double
             Dim NewTail As Integer = 0
             Dim PrevUp(Pcount), PrevDn(Pcount) As Double
@@ -33,7 +33,7 @@ Public Class clsCalcRSIAvg
             Dim c As Integer = 0
             For pc = FirstPrice To LastPrice
                 Buffer(BufferHead) = DataArray(pc)
-                If BufferHead = (RSIPeriod - 1) Then BufferHead = 0 Else BufferHead = BufferHead + 1
+                If BufferHead = (BufferSize - 1) Then BufferHead = 0 Else BufferHead = BufferHead + 1
                 If c >= RSIPeriod Then
                     NewTail = NextIndex(BufferSize, BufferHead)
                     ' The first full window seeds the up and down sums from RSIPeriod consecutive
@@ -56,7 +56,7 @@ Public Class clsCalcRSIAvg
                         ' average is 2, and an up move of 1 gives 2*13+1 = 27.
                         PrevAvgUp = PrevUp(pc - 1) / RSIPeriod
                         PrevAvgDn = PrevDn(pc - 1) / RSIPeriod
-                        Diff = Buffer(NewTail) - Buffer(PrevIndex(BufferSize, NewTail))
+                        Diff = DataArray(pc) - DataArray(pc - 1)
                         If Diff > 0 Then
                             AvgUp = (PrevAvgUp * (RSIPeriod - 1)) + Diff
                             AvgDn = (PrevAvgDn * (RSIPeriod - 1))

@@ -136,6 +136,27 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub SmoothedRsiMoneyFlowAndAdxFollowTheNewestBars()
+        ' Wilder's RSI over 2 changes: each new change is smoothed into the averages.
+        Dim RSI As New clsCalcRSIAvg
+        RSI.CalcRSI({10, 11, 10.5, 12, 11, 13}, 2, 2, 0, 5)
+        Assert.Equal(81.63, RSI.RSI(5), 2)
+
+        ' Money flow over 2 bars: at bar 3 the rise to 12 against the fall to 11, at bar 4 two falls.
+        Dim MFI As New clsCalcMFI
+        MFI.CalcMFI({10, 11, 12, 11, 10}, {1, 1, 1, 1, 1}, 2, 0, 4)
+        Assert.Equal(52.174, MFI.Value1(3), 3)
+        Assert.Equal(0.0, MFI.Value1(4), 3)
+
+        ' A steady rise has no down movement: +DI 50 and ADX 100.
+        Dim Lows() As Double = Rising(10, 19)
+        Dim DMI As New clsCalcDMI
+        DMI.Calc(Lows.Select(Function(l) l + 2).ToArray, Lows, Lows.Select(Function(l) l + 1).ToArray, 3, 3, 0, 9)
+        Assert.Equal(50.0, DMI.PDISUM(9), 3)
+        Assert.Equal(100.0, DMI.ADX(9), 2)
+    End Sub
+
+    <Fact>
     Public Sub FormulaBoxesMarkTheirBarsAndTheParserReportsASyntaxError()
         WritePrices("AAA", 10, 10, 13, 11, 14, 9)
         Using f As New frmChart("1", "AAA")
