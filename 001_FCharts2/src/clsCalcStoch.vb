@@ -83,7 +83,9 @@ Public Class clsCalcStoch
 						PCDCount = PCDCount + 1
 					End If
 
-					mvarPercentD(i) = CalcPercentD(PCDSmoothArray, PercentDSmoothing)
+					If PCKNumberProcessed >= Period + PercentDSmoothing - 1 Then
+						mvarPercentD(i) = CalcPercentD(PCDSmoothArray, PercentDSmoothing)
+					End If
 
 					' duplicate the RB idea for the 3, 5, 10 etc MAs
 					PCDSmoothSlowArray(SlowPCDCount) = mvarPercentD(i)
@@ -93,7 +95,7 @@ Public Class clsCalcStoch
 						SlowPCDCount = SlowPCDCount + 1
 					End If
 					' and for the slow...
-					If PCKNumberProcessed >= PercentDSlowSmoothing Then
+					If PCKNumberProcessed >= Period + PercentDSmoothing + PercentDSlowSmoothing - 2 Then
 						mvarPercentDSlow(i) = CalcPercentDSlow(PCDSmoothSlowArray, PercentDSlowSmoothing)
 					End If
 
