@@ -59,9 +59,9 @@ Public Class clsCalcWMA
         If Registered = False Then Exit Function
 
         Try
-            ' Period is clipped to the index, so index 0 gives 0, and index 2 with Period 5
-            ' averages only indices 2 and 1.
-            If CurrentPriceIndex < Period Then Period = CurrentPriceIndex ' Get around not having enough prices
+            ' Period is clipped to the prices available, so index 0 averages only index 0, and
+            ' index 2 with Period 5 averages indices 2, 1 and 0.
+            If CurrentPriceIndex + 1 < Period Then Period = CurrentPriceIndex + 1 ' Get around not having enough prices
 
             If Period > 0 Then
                 For i = 0 To Period - 1
