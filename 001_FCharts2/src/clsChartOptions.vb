@@ -185,6 +185,7 @@ Public Class clsChartOptions
         UseOldOHLCStyle = False
         ZeroCentre = False
         DrawLinesToCentre = False
+        DistinguishRisingBars = False
         NoTextLabels = False
         BWCandles = False
     End Sub
