@@ -39,8 +39,8 @@ Public Class clsChartSettings
     Private mvarPFReversalBoxes As Integer
 
     ''' <summary>
-    ''' CreateFromXML does not read the CTM tag back, so a loaded chart holds the time this object
-    ''' was constructed, not the saved time.
+    ''' CreateFromXML reads the CTM tag back when it parses as a date; otherwise a loaded chart
+    ''' holds the time this object was constructed.
     ''' </summary>
     Public CreateTime As Date = Now
 
@@ -278,7 +278,7 @@ Public Class clsChartSettings
     End Sub
 
     ''' <summary>
-    ''' Reads every written field except CTM. UDIID is neither written nor read. Returns True
+    ''' Reads every written field. UDIID is neither written nor read. Returns True
     ''' whenever it finishes, and extraction errors are not caught here. clsCharts.CreateFromXML
     ''' catches and logs them.
     ''' </summary>
@@ -288,6 +288,8 @@ Public Class clsChartSettings
         clear()
         Dim s As String
         mvarID = LibLorbetoWin.Globals.modGlobals.cXML.ExtractBetweenTags(XMLData, "<ID>", "</ID>")
+        Dim ctm As Date = LibLorbetoWin.Globals.modGlobals.cXML.ExtractDate(XMLData, "<CTM>", "</CTM>")
+        If ctm > Date.MinValue Then CreateTime = ctm
 
         ' Chart type is stored as its integer value. Renumbering eChartTypes members changes what
         ' saved files mean.
