@@ -161,15 +161,17 @@ Public Class clsChartVariables
         HighMod = CSng(ChartHigh Mod Step0)
         If HighMod > Step0 / 2 Then HighMod = Step0 Else HighMod = 0
         ChartHigh += HighMod
-        ChartHigh = Math.Round(ChartHigh, DecPlaces)
+        If DecPlaces = 0 Then ChartHigh = Math.Ceiling(ChartHigh) Else ChartHigh = Math.Round(ChartHigh, DecPlaces)
 
 
+        Dim RawLow As Double = ChartLow
         LowMod = CSng(ChartLow Mod Step0)
         ' The low moves down by one step only when its remainder exceeds half a step. Otherwise it
-        ' is just rounded.
+        ' is just rounded, though a whole-number low never ends above its starting value.
         If LowMod > Step0 / 2 Then LowMod = Step0 Else LowMod = 0
         ChartLow -= LowMod
         ChartLow = Math.Round(ChartLow, DecPlaces)
+        If DecPlaces = 0 AndAlso ChartLow > RawLow Then ChartLow = Math.Floor(RawLow)
 
     End Sub
 

@@ -62,6 +62,18 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub PriceScaleKeepsTheHighestHighInside()
+        ' Highs 6 and 30.1 over lows from 4: whole-number steps, and the top must not be rounded down to 30.
+        WritePrices("AAA", 5, 29.1)
+        Using f As New frmChart("1", "")
+            f.cmbCode.Text = "AAA"
+            f.ClickedShow()
+            Assert.True(f.cCharts(0).cVar.ChartHigh >= 30.1)
+            Assert.True(f.cCharts(0).cVar.ChartLow <= 4)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TickerWithNoPricesWipesBothPanesAndShowsTheMessage()
         LoadColours()
         WritePrices("AAA", Rising(10, 39))
