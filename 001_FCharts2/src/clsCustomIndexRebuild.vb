@@ -47,7 +47,7 @@ Public Class clsCustomIndexRebuild
             ' adding onto earlier totals.
             dbIndex.DeleteDB((IndexCode(I)))
             dbIndex.LoadPriceFile(IndexCode(I), True)
-            RaiseEvent Progress("Initialising: " & co.Title, 10, I)
+            RaiseEvent Progress("Initialising: " & co.Title, I, 10)
             intPriceCount = 0
             For Each S As clsCompany In FCVar.cCo
                 intTotalPrices += 1
@@ -81,7 +81,7 @@ Public Class clsCustomIndexRebuild
 
                             ' Lets the UI process messages after each member company.
                             cDelay.DoEvents()
-                            RaiseEvent Progress("Added: " & Trim(S.Ticker) & " to " & co.Title, 10, I)
+                            RaiseEvent Progress("Added: " & Trim(S.Ticker) & " to " & co.Title, I, 10)
 
                         End If
                     End If
@@ -89,7 +89,7 @@ Public Class clsCustomIndexRebuild
             Next
             ' An index with no members is deleted instead of being saved.
             If intPriceCount > 0 Then
-                RaiseEvent Progress("Saving figures for " & co.Title, 10, I)
+                RaiseEvent Progress("Saving figures for " & co.Title, I, 10)
                 dbIndex.SavePriceFile(IndexCode(I))
             Else
                 dbIndex.DeleteDB((IndexCode(I)))
@@ -100,7 +100,7 @@ Public Class clsCustomIndexRebuild
         RaiseEvent Progress("Index rebuild complete", 10, 10)
         cSubs.NormalMouse()
 
-        RaiseEvent Finished(True)
+        RaiseEvent Finished(False)
 
 
     End Sub
