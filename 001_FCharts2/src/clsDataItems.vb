@@ -122,7 +122,13 @@ Friend Class clsDataItems
     End Sub
 
     Private Sub SortArraybyValue()
+        Dim i As Integer
+
         Try
+            For i = 0 To ArraySize - 1
+                ValueArray(i) = DataItemArray(i).dValue
+            Next
+
             Array.Sort(ValueArray, DataItemArray)
         Catch ex As Exception
             cLog.AddAction(ex, Reflection.MethodInfo.GetCurrentMethod)
