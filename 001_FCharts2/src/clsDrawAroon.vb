@@ -35,5 +35,6 @@ Public Class clsDrawAroon
         s = "Aroon D (" & MyRound(PriceData.AroonD(PriceData.AroonD.Length - 1)) & ") "
         CD.Add(s, modLinesColours.AroonDColour)
         CD.DrawOnChart(G, DrawX, DrawY)
+        Return True
     End Function
 End Class
