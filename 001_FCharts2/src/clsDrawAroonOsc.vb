@@ -38,5 +38,6 @@ Public Class clsDrawAroonOsc : Inherits clsCommon
         chDetail.Add(s, AroonOColour)
         chDetail.DrawOnChart(G, X, Y)
 
+        Return True
     End Function
 End Class
