@@ -28,14 +28,16 @@ Public Class clsDrawCandle : Inherits clsCommon
     ''' </summary>
     Public Function Draw(ByRef G As Graphics, ByRef chBorders As clsChartBorders, ByRef chOpt As clsChartOptions, ByVal Opens() As Double, ByVal Highs() As Double, ByVal Lows() As Double, ByVal Closes() As Double) As Boolean
         Dim b As Boolean = False
+        Dim PenDown As Pen = Nothing, PenUp As Pen = Nothing, PenGrid As Pen = Nothing
+        Dim BrushDown As SolidBrush = Nothing, BrushUp As SolidBrush = Nothing, BrushGrid As SolidBrush = Nothing, BrushBack As SolidBrush = Nothing
         Try
-            Dim PenDown As New Pen(Drawing.Color.Red)
-            Dim PenUp As New Pen(Drawing.Color.Green)
-            Dim PenGrid As New Pen(ForegroundColour)
-            Dim BrushDown As New SolidBrush(Drawing.Color.Red)
-            Dim BrushUp As New SolidBrush(Drawing.Color.Green)
-            Dim BrushGrid As New SolidBrush(ForegroundColour)
-            Dim BrushBack As New SolidBrush(BackgroundColour)
+            PenDown = New Pen(Drawing.Color.Red)
+            PenUp = New Pen(Drawing.Color.Green)
+            PenGrid = New Pen(ForegroundColour)
+            BrushDown = New SolidBrush(Drawing.Color.Red)
+            BrushUp = New SolidBrush(Drawing.Color.Green)
+            BrushGrid = New SolidBrush(ForegroundColour)
+            BrushBack = New SolidBrush(BackgroundColour)
             Dim j As Integer
             Dim CPen As Pen
             Dim CBrush As SolidBrush
@@ -137,6 +139,14 @@ Public Class clsDrawCandle : Inherits clsCommon
 
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodInfo.GetCurrentMethod)
+        Finally
+            If PenDown IsNot Nothing Then PenDown.Dispose()
+            If PenUp IsNot Nothing Then PenUp.Dispose()
+            If PenGrid IsNot Nothing Then PenGrid.Dispose()
+            If BrushDown IsNot Nothing Then BrushDown.Dispose()
+            If BrushUp IsNot Nothing Then BrushUp.Dispose()
+            If BrushGrid IsNot Nothing Then BrushGrid.Dispose()
+            If BrushBack IsNot Nothing Then BrushBack.Dispose()
         End Try
 ExitHere:
         Draw = b
