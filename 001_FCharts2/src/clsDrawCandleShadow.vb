@@ -45,7 +45,7 @@ Public Class clsDrawCandleShadow : Inherits clsCommon
 
                 chOpt.LineColour = BrownInk
                 chOpt.LineStyle = Drawing2D.DashStyle.Dash
-                Draw = cLine.Draw(G, chBorders, chOpt, PriceData.MABottomShadow)
+                Draw = cLine.Draw(G, chBorders, chOpt, PriceData.MABottomShadow) And Draw
 
                 ' chOpt is shared with later panels, so the dash style is set back to solid.
                 chOpt.LineStyle = Drawing2D.DashStyle.Solid
@@ -61,7 +61,6 @@ Public Class clsDrawCandleShadow : Inherits clsCommon
                     chDetail.Add(" " & CandleShadowMAPeriod & "p", ForegroundColour)
                     chDetail.DrawOnChart(G, X, Y)
                 End If
-                Draw = True
             Catch ex As Exception
                 cLog.AddAction(ex, System.Reflection.MethodInfo.GetCurrentMethod)
             End Try
