@@ -53,6 +53,7 @@ Public Class clsDrawChartDetails
                 ce.strText = Replace(ce.strText, vbCrLf, "")
             End If
             G.DrawString(ce.strText, Font, SBrush, Xpos, Ypos)
+            SBrush.Dispose()
             ' Each piece starts where the previous one ended, measured in the same font.
             Xpos += G.MeasureString(ce.strText, Font).Width
 
@@ -63,6 +64,7 @@ Public Class clsDrawChartDetails
                 Ypos += G.MeasureString(ce.strText, Font).Height * 1.2
             End If
         Next
+        Font.Dispose()
     End Sub
 End Class
 
