@@ -53,6 +53,7 @@ Public Class clsDrawCountbackLines
                 G.FillRectangle(TransBrush, New Rectangle(chBorders.RightSide - (Size.Width + 10), Y1 + 1, Size.Width + 10, Size.Height + 4))
                 G.DrawString(S, F, B, chBorders.RightSide - (Size.Width + 5), Y1 + 2)
             End If
+            Return True
         End If
     End Function
 
