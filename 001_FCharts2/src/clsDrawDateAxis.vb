@@ -92,6 +92,9 @@ Public Class clsDrawDateAxis
         Catch e As Exception
             'Just exits the Sub
         End Try
+        LinePen.Dispose()
+        LabelFont.Dispose()
+        LabelBrush.Dispose()
     End Sub
 
 
