@@ -66,7 +66,6 @@ Public Class clsDrawEntryExit
                 cLog.AddAction("FixedHigh and FixedLow are equal. Cannot draw overlay", System.Reflection.MethodBase.GetCurrentMethod())
                 Exit Function
             End If
-            Dim pen As New Pen(chOpt.LineColour)
             ChartFont = New Font("Arial", FontSize, FontStyle.Bold)
             ' The circle is sized from the width of "0" in bold 8pt plus 3px, so one digit
             ' fits inside.
@@ -114,6 +113,7 @@ Public Class clsDrawEntryExit
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
         End Try
+        If ChartFont IsNot Nothing Then ChartFont.Dispose()
     End Function
 
     Private Sub DrawMarker(ByRef G As Graphics, ByVal x As Single, ByVal y As Single, Numeral As Integer, CircleBrush As SolidBrush)
