@@ -125,11 +125,12 @@ Public Class clsDrawGannChart
                 If PreviousInner < chOpt.LastRecord Then
                     X1 = PrevX1
                     Dim LastRecord As Integer = chOpt.LastRecord
+                    PrevPrice = TurnPrice
                     TurnPrice = PriceData.Close(chOpt.LastRecord)
 
                     Swing = TurnPrice - PrevPrice
                     Dim dPen As Pen, LabelBrush As SolidBrush
-                    If TurnPrice < PrevPrice Then
+                    If TurnPrice > PrevPrice Then
                         dPen = UpPen
                         LabelBrush = b1
                         Y1 = chBorders.TopOfChart + (cVar.ChartHigh - TurnPrice) * cVar.PxPerDollar
@@ -145,8 +146,14 @@ Public Class clsDrawGannChart
                     G.DrawLine(dPen, X1, PrevY1, X1, Y1)
                     If Not chOpt.NoTextLabels Then Call PrintGannLabel(G, LabelBrush, PreviousInner, LastRecord, DaysDiff, Y1, X1, YOffset, SwingPXWidth, HalfSpan, DateOfTrade, TurnPrice, PrevPrice, PrevRange, Swing)
                 End If
+                blackBar.Dispose()
+                UpPen.Dispose()
+                DownPen.Dispose()
+                b1.Dispose()
+                b2.Dispose()
                 Draw = True
             End If
+            LabelFont.Dispose()
         End If
     End Function
 
