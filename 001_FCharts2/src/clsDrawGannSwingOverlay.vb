@@ -88,6 +88,8 @@ Public Class clsDrawGannSwingOverlay
         Catch Ex As Exception
             cLog.AddAction(Ex, System.Reflection.MethodInfo.GetCurrentMethod)
         End Try
+        If DownPen IsNot Nothing Then DownPen.Dispose()
+        If UpPen IsNot Nothing Then UpPen.Dispose()
 
         Return Result
     End Function
