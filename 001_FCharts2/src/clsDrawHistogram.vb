@@ -73,7 +73,9 @@ Public Class clsDrawHistogram
             Call cVar.Recalc(chBorders, chOpt, G)
 
             If chOpt.ZeroCentre Then
-                G.DrawLine(New Pen(GridLinesColour), chBorders.LeftSide, chBorders.MidLine, chBorders.RightSide, chBorders.MidLine)
+                Using GridPen As New Pen(GridLinesColour)
+                    G.DrawLine(GridPen, chBorders.LeftSide, chBorders.MidLine, chBorders.RightSide, chBorders.MidLine)
+                End Using
             End If
 
             CurrentRecord = 0
@@ -112,7 +114,6 @@ Public Class clsDrawHistogram
                     If BarHeight < 0 Then
                         Y2 = Y1
                         BarHeight = Math.Abs(BarHeight)
-                        Y1 -= BarHeight
                     End If
                     ' Bar is centred on X1: left edge at X1 - HalfBarWidth.
                     BarRect = New Rectangle(CInt(X1 - cVar.HalfBarWidth), CInt(Y2), CInt(cVar.BarWidth), BarHeight)
@@ -148,6 +149,11 @@ Public Class clsDrawHistogram
             Result = True
         Catch Ex As Exception
             cLog.AddAction(Ex, System.Reflection.MethodInfo.GetCurrentMethod)
+        Finally
+            BarBrush.Dispose()
+            BarPen.Dispose()
+            UpBrush.Dispose()
+            DownBrush.Dispose()
         End Try
 
         Return Result

@@ -89,15 +89,17 @@ Public Class clsDrawPF
 
         ColWidth = chBorders.TotalXPx / Cols
 
+        Dim GridPen As New Pen(GridLinesColour)
         For x = 0 To Cols - 1
             Dim CurX As Integer = chBorders.LeftSide + x * ColWidth
-            G.DrawLine(New Pen(GridLinesColour), CInt(CurX), CInt(chBorders.TopOfChart), CInt(CurX), CInt(chBorders.BotOfChart))
+            G.DrawLine(GridPen, CInt(CurX), CInt(chBorders.TopOfChart), CInt(CurX), CInt(chBorders.BotOfChart))
         Next
 
         For y = 0 To Rows - 1
             Dim CurY As Integer = chBorders.TopOfChart + y * RowHeight
-            G.DrawLine(New Pen(GridLinesColour), CInt(chBorders.LeftSide), CInt(CurY), CInt(chBorders.RightSide), CInt(CurY))
+            G.DrawLine(GridPen, CInt(chBorders.LeftSide), CInt(CurY), CInt(chBorders.RightSide), CInt(CurY))
         Next
+        GridPen.Dispose()
 
         ' Column index i sets the x position, so data column i always lands in grid column i.
         For i = 0 To cPF.PointAndFigure.Length - 1
@@ -140,8 +142,10 @@ Public Class clsDrawPF
             If Month <> PrevMonth Then
                 Call DrawMonthLetterInstead(X, Y, cCol.DateOfTrade)
             Else
-                LocalG.DrawLine(New Pen(PFUpColour), cPOINT1, cPoint2)
-                LocalG.DrawLine(New Pen(PFUpColour), cPoint3, cPoint4)
+                Using UpPen As New Pen(PFUpColour)
+                    LocalG.DrawLine(UpPen, cPOINT1, cPoint2)
+                    LocalG.DrawLine(UpPen, cPoint3, cPoint4)
+                End Using
             End If
             Y -= RowHeight
             PrevMonth = Month
@@ -158,7 +162,9 @@ Public Class clsDrawPF
             If Month <> PrevMonth Then
                 Call DrawMonthLetterInstead(X, Y, cCol.DateOfTrade)
             Else
-                LocalG.DrawEllipse(New Pen(PFDownColour), CInt(X + ColWidth * 0.05), CInt(Y + RowHeight * 0.05), CInt(ColWidth * 0.9), CInt(RowHeight * 0.9))
+                Using DownPen As New Pen(PFDownColour)
+                    LocalG.DrawEllipse(DownPen, CInt(X + ColWidth * 0.05), CInt(Y + RowHeight * 0.05), CInt(ColWidth * 0.9), CInt(RowHeight * 0.9))
+                End Using
 
             End If
             Y += RowHeight
