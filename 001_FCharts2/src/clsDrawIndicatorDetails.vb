@@ -21,7 +21,9 @@ Public Class clsDrawIndicatorDetails
                 ' PicFloatMultiplier.
                 picFloat.Height = CInt(FontSize * PicFloatMultiplier)
                 ' Each call replaces the image with a new bitmap cleared to the background colour.
+                Dim OldImage As Image = picFloat.Image
                 picFloat.Image = New Bitmap(picFloat.Width, picFloat.Height)
+                If OldImage IsNot Nothing Then OldImage.Dispose()
 
                 Dim GFloat As Graphics = Graphics.FromImage(picFloat.Image)
                 GFloat.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
@@ -29,6 +31,8 @@ Public Class clsDrawIndicatorDetails
                 GFloat.Clear(BackgroundColour)
                 GFloat.DrawString(strText, AxisFont, TextBrush, 0, 0)
                 GFloat.Dispose()
+                AxisFont.Dispose()
+                TextBrush.Dispose()
             Catch Ex As Exception
                 cLog.AddAction(Ex, System.Reflection.MethodInfo.GetCurrentMethod)
             End Try
