@@ -30,7 +30,7 @@ Public Class clsDrawLineChart
         Call cVar.Recalc(chBorders, chOpt, G)
 
         Dim cDraw As New clsDrawLinePlot(cVar)
-        cDraw.Draw(G, chBorders, chOpt, Pricedata.Close)
+        Result = cDraw.Draw(G, chBorders, chOpt, Pricedata.Close)
 
         Return Result
     End Function
