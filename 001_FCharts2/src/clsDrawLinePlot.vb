@@ -14,6 +14,7 @@ Public Class clsDrawLinePlot
 
     Public Function Draw(ByRef G As Graphics, ByRef chBorders As clsChartBorders, ByRef chOpt As clsChartOptions, ByVal Values() As Double) As Boolean
         Dim Result As Boolean
+        Dim LinePen As Pen = Nothing, UpPen As Pen = Nothing, DownPen As Pen = Nothing, SolidPen As Pen = Nothing
 
         Try
             G.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
@@ -24,7 +25,6 @@ Public Class clsDrawLinePlot
         Try
             Result = False
             Dim Index As Integer
-            Dim LinePen As Pen, UpPen As Pen, DownPen As Pen
 
             ' Rescales only when no range is fixed; otherwise the scale from the caller's last
             ' Recalc is kept.
@@ -44,6 +44,7 @@ Public Class clsDrawLinePlot
             PrevX1 = 0
             PrevY1 = 0
             LinePen = New Pen(chOpt.LineColour)
+            SolidPen = LinePen
             UpPen = Nothing
             DownPen = Nothing
             If chOpt.DistinguishPosNeg Then
@@ -82,6 +83,10 @@ Public Class clsDrawLinePlot
             Result = True
         Catch Ex As Exception
             cLog.AddAction(Ex, System.Reflection.MethodInfo.GetCurrentMethod)
+        Finally
+            If SolidPen IsNot Nothing Then SolidPen.Dispose()
+            If UpPen IsNot Nothing Then UpPen.Dispose()
+            If DownPen IsNot Nothing Then DownPen.Dispose()
         End Try
 
         Return Result
