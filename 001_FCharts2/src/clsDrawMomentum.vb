@@ -33,6 +33,7 @@ Friend Class clsDrawMomentum
 
         Call DrawChartDetails(G, chBorders, chOpt, PriceData, False)
 
+        Result = True
         Return Result
     End Function
 
@@ -73,6 +74,7 @@ Friend Class clsDrawMomentum
 
         Call DrawChartDetails(G, chBorders, chOpt, PriceData, True)
 
+        Result = True
         Return Result
     End Function
 
