@@ -46,6 +46,12 @@ Partial Public Class clsDrawOHLCChart
 
         Draw = False
 
+        Dim RedPen As New Pen(cColours.modColours.RedInk)
+        Dim GreenPen As New Pen(cColours.modColours.DarkGreenInk)
+        Dim BluePen As New Pen(cColours.modColours.BlueInk)
+        Dim DarkRedPen As New Pen(cColours.modColours.DarkRedInk)
+        Dim ChartPen As Pen = Nothing
+
         Try
 
             'Stock or index?
@@ -57,11 +63,6 @@ Partial Public Class clsDrawOHLCChart
             If useTrendArray Then BlackBars = False
 
             Dim cX As Integer
-
-            Dim RedPen As New Pen(cColours.modColours.RedInk)
-            Dim GreenPen As New Pen(cColours.modColours.DarkGreenInk)
-            Dim BluePen As New Pen(cColours.modColours.BlueInk)
-            Dim DarkRedPen As New Pen(cColours.modColours.DarkRedInk)
 
             'Method using dash marks for open and close
             'Use lines and dash for "open", "High and low" and "close"
@@ -75,7 +76,6 @@ Partial Public Class clsDrawOHLCChart
 
             'OK - declare the pen colour, red for a down day, green for an up day
             'and BLACK for the stock price charts only and false is passed
-            Dim ChartPen As Pen
             If BlackBars Then
                 ChartPen = New Pen(Drawing.Color.Black)
             Else
@@ -139,7 +139,7 @@ Partial Public Class clsDrawOHLCChart
                         If useOldOHLCStyle Then
                             ' Old style compares the close with the previous close rather than
                             ' with the same bar's open.
-                            If cX > 1 Then
+                            If cX > 0 Then
                                 If ClosePrice >= Pricedata.Close(cX - 1) Then
                                     ChartPen = GreenPen
                                 Else
@@ -191,6 +191,12 @@ Partial Public Class clsDrawOHLCChart
 
         Catch Ex As Exception
 
+        Finally
+            RedPen.Dispose()
+            GreenPen.Dispose()
+            BluePen.Dispose()
+            DarkRedPen.Dispose()
+            If BlackBars AndAlso ChartPen IsNot Nothing Then ChartPen.Dispose()
         End Try
 
     End Function
