@@ -240,6 +240,7 @@ Public Class clsDrawOverlays
                     tChOpts.LineStyle = modLinesColours.Solid
                     tChOpts.LineThickness = modLinesColours.DefaultThickness
                     LC.Draw(G, chBorders, tChOpts, PriceData.RedVsGreen)
+                    tChOpts.DistinguishPosNeg = False
 
                 Case eOverlays.SWINGOVERLAY
                     Dim cSwing As New clsDrawGannSwingOverlay(cVar)

@@ -69,6 +69,7 @@ Public Class clsDrawUDI
             chOpt.LineColour = cUDI.LineColour
             chOpt.DistinguishPosNeg = cUDI.ColourPosNeg
             DL.Draw(G, chBorders, chOpt, UDIArray)
+            chOpt.DistinguishPosNeg = False
         End If
 
         If Not chOpt.isOverlay Then

@@ -211,6 +211,44 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub OverlayLineAfterALineColouredBySignKeepsItsOwnColour()
+        WritePrices("AAA", Rising(10, 39))
+        UDIDB = New clsUDIs
+        UDIDB.AddUDI(New clsUDI With {.ID = "UDI1", .Name = "Sign", .Text = "close - 25", .ColourPosNeg = True,
+                                      .UpColour = Color.Green, .DownColour = Color.Red, .LineColour = Color.Blue})
+        Dim OldColour As Color = SMA1Colour
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            Dim C As clsChart = f.cCharts(0)
+            SMA1Colour = Color.Orange
+            ' Orange where the SMA1 line crosses the last bar's X, which nothing else reaches.
+            Dim SMAIsOrange = Function() As Boolean
+                                  Dim B As Bitmap = CType(C.PB.Image, Bitmap)
+                                  Dim Rec As Integer = C.chOpt.LastRecord
+                                  Dim X As Integer = CInt(C.chBorders.LeftSide + C.cVar.PxPerDate * (Rec - C.chOpt.FirstRecord))
+                                  Dim Y As Integer = CInt(C.chBorders.TopOfChart + C.cVar.YFromTop(f.PriceData.SMA1(Rec), False))
+                                  Return Enumerable.Range(X - 2, 3).Any(Function(px) Enumerable.Range(Y - 2, 5).Any(
+                                      Function(py) Math.Abs(B.GetPixel(px, py).GetHue - Color.Orange.GetHue) < 10 And B.GetPixel(px, py).GetSaturation > 0.5))
+                              End Function
+            Try
+                C.ChartSettings.Overlays.ActivateOverlay(eOverlays.REDVSGREEN)
+                C.ChartSettings.Overlays.ActivateOverlay(eOverlays.SMA1OVERLAY)
+                C.Redraw()
+                Assert.True(SMAIsOrange())
+
+                C.ChartSettings.Overlays.DeactivateOverlay(eOverlays.REDVSGREEN)
+                C.ChartSettings.Overlays.DeactivateOverlay(eOverlays.SMA1OVERLAY)
+                C.ChartSettings.Overlays.ActivateUDI("UDI1")
+                C.ChartSettings.Overlays.ActivateOverlay(eOverlays.SMA1OVERLAY)
+                C.Redraw()
+                Assert.True(SMAIsOrange())
+            Finally
+                SMA1Colour = OldColour
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LogScalePlacesPricesByTheirLogAndAPaneCanBeRemoved()
         WritePrices("AAA", Rising(10, 100))
         Using f As New frmChart("1", "AAA")
