@@ -164,7 +164,9 @@ Public Class clsDrawPriceAxis
 
 
             ' The outline is drawn first, then the fill one pixel inside it, then the text on top.
-            G.DrawRectangle(New Pen(Color.Gray, 2), New Rectangle(chBorders.RightSide + 2, LabelYPosition, strMeasureCloseLabel.Width + 12, strMeasureCloseLabel.Height + 4))
+            Using BorderPen As New Pen(Color.Gray, 2)
+                G.DrawRectangle(BorderPen, New Rectangle(chBorders.RightSide + 2, LabelYPosition, strMeasureCloseLabel.Width + 12, strMeasureCloseLabel.Height + 4))
+            End Using
             G.FillRectangle(Brushes.WhiteSmoke, New Rectangle(chBorders.RightSide + 3, LabelYPosition + 1, strMeasureCloseLabel.Width + 10, strMeasureCloseLabel.Height + 2))
             G.DrawString(CStr(Close), LabelFont, Brushes.Blue, chBorders.RightSide + 9, LabelYPosition + 2)
         End If
@@ -174,6 +176,8 @@ Public Class clsDrawPriceAxis
 
 
         LinePen.Dispose()
+        LabelFont.Dispose()
+        LabelBrush.Dispose()
     End Sub
 
 
