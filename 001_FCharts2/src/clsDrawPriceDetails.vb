@@ -209,7 +209,7 @@ Public Class clsDrawPriceDetails
                     ' count, and later dates show the date itself. A date already past shows
                     ' nothing.
                     If mEx > Now.Date Then
-                        If mEx.ToOADate - Now.Date.ToOADate < 1 Then
+                        If mEx.ToOADate - Now.Date.ToOADate <= 1 Then
                             cPic.ForeColor = RedInk
                             cPic.Print(" ** EX-DIV TOMORROW **", True)
                         ElseIf mEx.ToOADate - Now.Date.ToOADate <= 60 Then
