@@ -50,10 +50,14 @@ Public Class clsDrawRSI
             Dim LineYPosition As Single
             ' Example: at 2 px per point, a low of 30 sits (100 - 30) * 2 = 140px below the top.
             LineYPosition = chBorders.TopOfChart + (100 - RSILow) * cVar.PxPerDollar
-            G.DrawLine(New Pen(RedInk), CInt(chBorders.LeftSide), LineYPosition, CInt(chBorders.RightSide), LineYPosition)
+            Using RedPen As New Pen(RedInk)
+                G.DrawLine(RedPen, CInt(chBorders.LeftSide), LineYPosition, CInt(chBorders.RightSide), LineYPosition)
+            End Using
 
             LineYPosition = chBorders.TopOfChart + (100 - RSIHigh) * cVar.PxPerDollar
-            G.DrawLine(New Pen(GreenInk), CInt(chBorders.LeftSide), LineYPosition, CInt(chBorders.RightSide), LineYPosition)
+            Using GreenPen As New Pen(GreenInk)
+                G.DrawLine(GreenPen, CInt(chBorders.LeftSide), LineYPosition, CInt(chBorders.RightSide), LineYPosition)
+            End Using
 
 
             If Not chOpt.isOverlay Then
