@@ -82,6 +82,9 @@ Partial Public Class clsDrawSAR
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
             ' The legend is still added after a drawing failure; the False result reports it.
             AllOK = False
+        Finally
+            If GreenBrush IsNot Nothing Then GreenBrush.Dispose()
+            If RedPen IsNot Nothing Then RedPen.Dispose()
         End Try
 
         If chOpt.isOverlay = False Then
@@ -90,11 +93,7 @@ Partial Public Class clsDrawSAR
                 Dim dcd As New clsDrawChartDetails
 
                 'draw SAR legend
-                If chOpt.ZeroCentre Then
-                    Caption = "Zero Centreline"
-                Else
-                    Caption = "Avg Centreline"
-                End If
+                Caption = "SAR"
                 dcd.Add(Caption, ForegroundColour)
             End If
         End If
