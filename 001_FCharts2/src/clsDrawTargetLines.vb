@@ -80,6 +80,7 @@ Public Class clsDrawTargetLines
                     DrawLine(G, cCo.TargetSell, DarkGreenInk, ChartSettings, chOpt, chBorders, Description)
                 End If
             End If
+            Draw = True
         End If
     End Function
 
@@ -106,12 +107,12 @@ Public Class clsDrawTargetLines
             If LineValue > cVar.ChartHigh Then
                 Y1 = chBorders.TopOfChart + 15
                 Y2 = Y1
-                G.FillRectangle(New SolidBrush(LineColour), X1, Y1 - 13, chBorders.TotalXPx, 13)
+                G.FillRectangle(SolidBrush1, X1, Y1 - 13, chBorders.TotalXPx, 13)
                 G.DrawString(LineDesc & " line off top of chart (" & MyRound(LineValue) & ")", F, Brushes.White, chBorders.LeftSide, Y1 - 13)
             ElseIf LineValue < cVar.ChartLow Then
                 Y1 = chBorders.BotOfChart
                 Y2 = Y1
-                G.FillRectangle(New SolidBrush(LineColour), X1, Y1 - 13, chBorders.TotalXPx, 13)
+                G.FillRectangle(SolidBrush1, X1, Y1 - 13, chBorders.TotalXPx, 13)
                 G.DrawString(LineDesc & " line off bottom of chart (" & MyRound(LineValue) & ")", F, Brushes.White, chBorders.LeftSide, Y1 - 13)
             Else
                 ' Larger prices give smaller Y. Example: ChartLow 10, ChartRange 5, PxPerDollar
@@ -129,6 +130,8 @@ Public Class clsDrawTargetLines
                 G.DrawString(LineStr, F, SolidBrush1, chBorders.LeftSide + 5, Y1 - textSize.Height / 2)
             End If
         End If
+        BlackPen.Dispose()
+        SolidBrush1.Dispose()
     End Sub
 
 End Class
