@@ -42,6 +42,7 @@ Partial Public Class clsDrawTrendlines
                     End If
                 End If
             Next cLine
+            DrawAll = True
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
@@ -192,6 +193,9 @@ Partial Public Class clsDrawTrendlines
                 End If
             Catch ex As Exception
                 cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
+            Finally
+                If lBrush IsNot Nothing Then lBrush.Dispose()
+                If lPen IsNot Nothing Then lPen.Dispose()
             End Try
         End If
     End Sub
