@@ -9,6 +9,7 @@ Friend Class clsExcelReport
     Private m_objExcel As Object
     Private m_objWorkbook As Object
     Private RowNumber As Integer
+    Private m_fCreatedExcel As Boolean
 
     Public Sub CreateWorkbook(ByRef strName As String, ByRef fSave As Boolean)
         On Error GoTo ErrorHandler
@@ -39,9 +40,12 @@ ErrorHandler:
     Public Sub CloseExcel()
         On Error GoTo ErrorHandler
 
-        ' Quit closes the whole instance, including one that was already running when StartExcel
-        ' attached to it.
-        m_objExcel.Quit()
+        ' Quit closes the whole instance, so it is only called when StartExcel created it; an
+        ' instance that was already running is left open.
+        If m_fCreatedExcel Then
+            m_objExcel.Quit()
+        End If
+        m_fCreatedExcel = False
         m_objExcel = Nothing
 
 ExitProcedure:
@@ -104,6 +108,7 @@ ErrorHandler:
         ' if it doesn't exist, create it
         If fNoEntryLoop Then
             m_objExcel = CreateObject("Excel.Application")
+            m_fCreatedExcel = True
         End If
 
         m_objExcel.Visible = fVisible
