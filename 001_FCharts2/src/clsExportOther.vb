@@ -142,12 +142,13 @@ PROC_ERR:
 
     NormalMouse()
     Exit Sub
-' Error 449 raised while writing a row writes "0," in place of that value, and Resume Next carries
-' on after the failing write, so the row keeps one field per header column.
+' Error 449 raised while writing a row writes "0," in place of that value ("0" and the line break for
+' the last column), and Resume Next carries on after the failing write, so the row keeps one field per
+' header column.
 PROC_ERR:
     ' ADDED 20070130
     If Err.Number = 449 Then
-        sw.Write("0,")
+        If j = col.Count Then sw.WriteLine("0") Else sw.Write("0,")
         Resume Next
     End If
     If sw IsNot Nothing Then sw.Close()
@@ -186,11 +187,12 @@ PROC_ERR:
     End If
     NormalMouse()
     Exit Sub
-' After the error is shown, Resume Next continues with the statement after the one that failed.
+' After the error is shown, the export stops.
 PROC_ERR:
     If sw IsNot Nothing Then sw.Close()
     cShowError.ShowErrObj(Err(), System.Reflection.MethodInfo.GetCurrentMethod(), "index.htm")
-    Resume Next
+    NormalMouse()
+    Exit Sub
 End Sub
     Public Sub ExportTitles(ByVal CurrentBourse As String)
 
@@ -226,7 +228,8 @@ End Sub
 PROC_ERR:
     If sw IsNot Nothing Then sw.Close()
     cShowError.ShowErrObj(Err(), System.Reflection.MethodInfo.GetCurrentMethod(), "index.htm")
-    Resume Next
+    NormalMouse()
+    Exit Sub
 End Sub
     Public Sub ExportTickers()
 
@@ -259,6 +262,7 @@ End Sub
 PROC_ERR:
     If sw IsNot Nothing Then sw.Close()
     cShowError.ShowErrObj(Err(), System.Reflection.MethodInfo.GetCurrentMethod(), "index.htm")
-    Resume Next
+    NormalMouse()
+    Exit Sub
     End Sub
 End Class
