@@ -161,7 +161,7 @@ Public Class clsFindHighLow
 	End Function
 
 	''' <summary>
-	''' Zeroes both amounts so the following scan starts fresh instead of merging with earlier
+	''' Clears both amounts so the following scan starts fresh instead of merging with earlier
 	''' results.
 	''' </summary>
 	Public Function FindHighLowBetween(ByVal DataArray1() As Double, _
@@ -169,9 +169,10 @@ Public Class clsFindHighLow
 	 ByVal FirstRecord As Integer, ByVal LastRecord As Integer) _
 	 As Boolean
 		mvarLowestAmt = 0
-		mvarHighestAmt = 0
+		mvarHighestAmt = Double.NegativeInfinity
 		FindHighLowBetween = FindHighLowBetweenNoReset(DataArray1, DataArray2, _
 			DataArray3, FirstRecord, LastRecord)
+		If Double.IsNegativeInfinity(mvarHighestAmt) Then mvarHighestAmt = 0
 	End Function
 
 	''' <summary>
