@@ -40,14 +40,15 @@ Public Class clsImportASXCompanyFile
       Parts = Split(Entries(i), ",") 'Sections will be delimited by a comma
       If UBound(Parts) = 2 Then
         Ticker = cText.RemoveQuotes(Parts(0))
-        Title = Parts(1)
-        Market = Parts(2)
-        If LCase$(Title) = "company name" Then Title = ""
+        Title = cText.RemoveQuotes(Parts(1))
+        Market = cText.RemoveQuotes(Parts(2))
+        If LCase$(Ticker) = "company name" Then Title = ""
 
       ElseIf UBound(Parts) = 4 Then ' it is a long format file
         Ticker = cText.RemoveQuotes(Parts(1)) : Ticker = Replace(Ticker, ",", " ")
         Title = Replace(Parts(2), ",", "")
         Market = cText.RemoveQuotes(Parts(3)) ' get current market name
+      End If
 
         If Trim$(Title) <> "" Then
           ' With DoNotAddNewCompanies set, unknown keys are not added, so the check below skips
@@ -80,7 +81,6 @@ Public Class clsImportASXCompanyFile
             End If
           End If
         End If
-      End If
     Next i
     ' Returns True whenever the loop ends. Errors are only logged.
     ImportASXListedCompanies = True

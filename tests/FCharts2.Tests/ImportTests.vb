@@ -306,6 +306,16 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub ASXCompanyListAddsItsCompanies()
+        Dim Listed As String = WriteFile(Folder, "ASXListedCompanies.csv", "ASX listed companies as at Mon Mar 10 18:00:00 EST 2008", "",
+            "Company name,ASX code,GICS industry group", """BHP BILLITON LIMITED"",""BHP"",""Materials""", "WESTPAC BANKING CORPORATION,WBC,Banks")
+        Assert.True(New clsImportASXCompanyFile().ImportASXListedCompanies(Listed))
+        Assert.Equal("BHP BILLITON LIMITED", FCVar.cCo.CompanyByCode("BHP").Title)
+        Assert.Equal("WESTPAC BANKING CORPORATION", FCVar.cCo.CompanyByCode("WBC").Title)
+        Assert.False(FCVar.cCo.TickerExists("ASX CODE"))
+    End Sub
+
+    <Fact>
     Public Sub ComsecContractNotesBecomeTransactionsOfKnownCompanies()
         FCVar.cCo.AddTicker("BHP")
         Dim Notes As String = WriteFile(Folder, "comsec.csv", "Confirmation Contract Notes Summary",
