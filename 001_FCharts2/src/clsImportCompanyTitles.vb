@@ -65,9 +65,9 @@ Public Class clsImportCompanyTitles
               End If
             End If
           End If
-        Else
+        ElseIf Trim$(Replace(Lines(i), vbLf, "")) <> "" Then
           Parts = Split(Lines(i), ",")
-          ' Any line without exactly three fields aborts the import. Earlier lines stay applied,
+          ' Any non-blank line without exactly three fields aborts the import. Earlier lines stay applied,
           ' and ClearExcluded and KeepRequiredOnly are skipped.
           If UBound(Parts) <> 2 Then
             cSubs.NormalMouse()
