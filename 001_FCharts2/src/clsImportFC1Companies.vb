@@ -213,7 +213,7 @@ Public Class clsImportFC1Companies
       FileOpen(FileNum, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 
       ' Example: a 3534-byte file gives 3 records.
-      NumRecs = CInt(LOF(FileNum) / 1178)
+      NumRecs = CInt(LOF(FileNum) \ 1178)
 
       cLog.AddAction("Importing " & NumRecs & "FC1 company records")
 
