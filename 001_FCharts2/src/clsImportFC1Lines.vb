@@ -53,13 +53,15 @@ Public Class clsImportFC1Lines
             Dim dotPos As Integer
             cFile.FillFiles(LinesPath, "*.txt", Files)
             ' Walks backwards because Remove shifts the later items of this 1-based collection.
-            ' Only names containing the ticker followed by an underscore are kept, compared
-            ' without regard to case, so CMT_ABC.txt is dropped and ABC_2.txt is kept.
+            ' Only names starting with the ticker (or CMT_ and the ticker) followed by an underscore
+            ' are kept, compared without regard to case, so CMT_ABC.txt and XABC_2.txt are dropped
+            ' and ABC_2.txt is kept.
             For i = Files.Count To 1 Step -1
                 Filename = Files(i)
                 If Filename.ToLower.Contains(LineFilename.ToLower) = False Then
                     Files.Remove(i)
-                ElseIf Filename.ToLower.Contains(LineFilename.ToLower & "_") = False Then
+                ElseIf cFile.FileOnly(Filename).ToLower.StartsWith(LineFilename.ToLower & "_") = False AndAlso
+                       cFile.FileOnly(Filename).ToLower.StartsWith("cmt_" & LineFilename.ToLower & "_") = False Then
                     Files.Remove(i)
                 End If
             Next
@@ -91,7 +93,7 @@ Public Class clsImportFC1Lines
     ''' <summary>
     ''' Each record is comma separated: two OLE Automation date numbers, a start and an end price,
     ''' then either type and ARGB colour (lines) or colour and text (comments). Records must be
-    ''' separated by CR LF, and records with fewer than 5 fields are skipped.
+    ''' separated by CR LF, and records with fewer than 6 fields are skipped.
     ''' </summary>
     Private Sub LoadLinesOrComments(ByRef cCompany As clsCompany, ByVal LinesFile As String, ByVal ChartType As eChartTypes)
 
@@ -122,14 +124,14 @@ Public Class clsImportFC1Lines
                     Fields = Split(Line, ",")
                 End If
 
-                If Fields.Length >= 5 Then
+                If Fields.Length >= 6 Then
                     If bApf = False Then
                         ThisLine = New clsLine
                         ThisLine.Tickercode = cCompany.Ticker
                         ThisLine.ChartType = ChartType
                     End If
-                    DateOfTrade1 = Date.FromOADate(CDbl(Fields(0)))
-                    DateOfTrade2 = Date.FromOADate(CDbl(Fields(1)))
+                    DateOfTrade1 = Date.FromOADate(Double.Parse(Fields(0), Globalization.CultureInfo.InvariantCulture))
+                    DateOfTrade2 = Date.FromOADate(Double.Parse(Fields(1), Globalization.CultureInfo.InvariantCulture))
                     ' Val gives 0 for text that is not a number instead of throwing, and always
                     ' reads a dot as the decimal point.
                     CStartPrice = Val(Fields(2))
@@ -184,6 +186,7 @@ Public Class clsImportFC1Lines
                         ThisLine.cX(3) = DateOfTrade2
                         ThisLine.cY(2) = CStartPrice
                         ThisLine.cY(3) = CEndPrice
+                        ThisLine.Mode = eLineModes.eAPF
                         bApf = False
                         cCompany.AddLine(ThisLine)
                     End If
