@@ -29,11 +29,12 @@ Public Class clsImportFC1News
                 ' Only the first three fields are used, so any details after a further comma are
                 ' dropped.
                 NewsLine = Split(NewsTextLine, ",")
-                If NewsLine.Length >= 3 Then
+                Dim NewsDate As Date
+                If NewsLine.Length >= 3 AndAlso Date.TryParse(NewsLine(1), NewsDate) Then
                     NewsItem = New clsNewsItem
                     NewsItem.NewsTicker = NewsLine(0)
-                    ' CDate parses the date with the current culture.
-                    NewsItem.NewsDate = CDate(NewsLine(1))
+                    ' The date is parsed with the current culture; lines with an unreadable date are skipped.
+                    NewsItem.NewsDate = NewsDate
                     NewsItem.NewsDetails = NewsLine(2)
                     News.AddNews(NewsItem, False)
                 End If
