@@ -112,7 +112,7 @@ Public Class clsImportFC1Prices
             FileOpen(ImportNo, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 
             ' E.g. a 600 byte file holds 10 records.
-            Dim DataNumber As Integer = CInt(LOF(ImportNo) / 60)
+            Dim DataNumber As Integer = CInt(LOF(ImportNo) \ 60)
             For Index = 1 To DataNumber
 
                 Dim Price As New clsPrice

@@ -576,7 +576,7 @@ L0:
             FileOpen(f, Path.Combine(BodhiDBPath, StockCode & " D.BOT"), OpenMode.Random, OpenAccess.Default, OpenShare.Shared, Len(gBodhiData))
             ' The number of whole records comes from the file length divided by the record length.
             ' An empty file is closed and skipped.
-            Prices = LOF(f) / Len(gBodhiData)
+            Prices = LOF(f) \ Len(gBodhiData)
             If Prices = 0 Then
                 FileClose(f)
                 Exit Sub
@@ -766,7 +766,7 @@ L0:
             If Len(File) >= MinCodeLen And Len(File) <= MaxCodeLen Then
                 f2 = FreeFile()
                 FileOpen(f2, Path.Combine(DataPath, F), OpenMode.Random, , , Len(bEvent))
-                Cnt = LOF(f2) / Len(bEvent)
+                Cnt = LOF(f2) \ Len(bEvent)
                 For i = 1 To Cnt
                     FileGet(f2, bEvent, i)
                     ' A factor of 1 changes nothing, so such events are never listed.
@@ -914,7 +914,7 @@ L0:
         FileOpen(f, Filename, OpenMode.Random, , , Len(bEvent))
         ' Record count times one appends after the last record. For example, a 3-record file gets
         ' the new event as record 4.
-        NextPush = LOF(f) / Len(bEvent)
+        NextPush = LOF(f) \ Len(bEvent)
         FilePut(f, bEvent, NextPush + 1)
         FileClose(f)
 
@@ -934,7 +934,7 @@ L0:
         Filename = Path.Combine(BODHI_EVENTS, "evt" & Ticker & ".dat")
         f = FreeFile()
         FileOpen(f, Filename, OpenMode.Random, , , Len(bEvent))
-        Cnt = LOF(f) / Len(bEvent)
+        Cnt = LOF(f) \ Len(bEvent)
         ' With Cnt = 0 this declares an empty array, and both loops are skipped.
         Dim bEvents(Cnt - 1) As BodhiEventType
         For i = 0 To Cnt - 1
@@ -976,7 +976,7 @@ L0:
         ' Random mode creates the file when it is missing. DeleteIfEmpty below removes that empty
         ' file again, so listing events leaves no stray files behind.
         FileOpen(f, Filename, OpenMode.Random, , , Len(bEvent))
-        Cnt = LOF(f) / Len(bEvent)
+        Cnt = LOF(f) \ Len(bEvent)
         Dim bEvents(Cnt - 1) As BodhiEventType
         EventExists = False
         For i = 0 To Cnt - 1
