@@ -73,7 +73,9 @@ Public Class clsImportFC1Trans
                     iCmp.RecalcHoldings()
                 Next
                 RaiseEvent Finished(False)
+                ImportFC1Trans = True
             Catch ex As Exception
+                cLog.AddAction(ex.Message, System.Reflection.MethodBase.GetCurrentMethod())
                 RaiseEvent Finished(True)
             End Try
         End If
@@ -129,9 +131,9 @@ Public Class clsImportFC1Trans
         mvarTicker = Replace(mvarTicker, "TRAN_", "", 1, -1, CompareMethod.Text)
         Dim iFile As Integer = FreeFile()
         FileOpen(iFile, Filename, OpenMode.Binary, OpenAccess.Read)
-        ' CInt rounds to the nearest whole number. For example, 700 bytes (2.5) gives 2 records,
-        ' and 720 bytes (2.57) gives 3.
-        NoOfTrans = CInt(LOF(iFile) / 280)
+        ' Only whole records are counted. For example, 700 bytes (2.5) gives 2 records,
+        ' and 720 bytes (2.57) gives 2.
+        NoOfTrans = CInt(LOF(iFile) \ 280)
         For i = 1 To NoOfTrans
             t = New clsTran()
             ' Seek positions are 1-based, so record 2 starts at byte 281.
