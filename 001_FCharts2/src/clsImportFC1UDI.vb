@@ -64,6 +64,7 @@ Public Class clsImportFC1UDI
             For i = 1 To 100
                 s = oSet.sget("UV" & i & "Formula", "")
                 If s <> "" Then
+                    col = Drawing.Color.Empty
                     ic = oSet.sget("UDI" & i & "Colour", -1)
                     If ic <> -1 Then
                         ' FromArgb reads the integer as 32-bit ARGB, with alpha in the top byte.
