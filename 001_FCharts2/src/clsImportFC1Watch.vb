@@ -29,7 +29,7 @@ Public Class clsImportFC1Watch
         Try
             cLog.AddAction("Saving imported watchlists")
             ' Watchlists are saved once, after all the slots are updated.
-            cWLs.SaveWatchlists()
+            ok = cWLs.SaveWatchlists()
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
         End Try
