@@ -41,9 +41,9 @@ Public Class clsImportSectors
 			
 			SectorFileNameParts = Split(FileContents, vbCr)
 			
-			LinesInFile = UBound(SectorFileNameParts)
+			LinesInFile = UBound(SectorFileNameParts) + 1
 			
-			For i = 0 To UBound(SectorFileNameParts) - 1
+			For i = 0 To UBound(SectorFileNameParts)
 				
 				RecordColumns = Split(SectorFileNameParts(i), ",")
 				' Three or more columns on any line abandons the whole import. Lines already
