@@ -118,7 +118,7 @@ bye:
 				' A ticker already in TList is not added again. Without ForceAdd, its length
 				' must lie between MinCodeLen and MaxCodeLen (defaults 1 and 40).
 				If (ForceAdd Or ((Len(Ticker) >= MinTickerSize) And (Len(Ticker) <= MaxTickerSize))) _
-				   And Not (TList.InList(Ticker)) Then
+				   And Ticker <> "" And Not (TList.InList(Ticker)) Then
 					TList.AddToList(Ticker)
 					cLog.AddAction("Adding ticker " & Ticker)
 					TickersAdded = TickersAdded + 1
