@@ -252,8 +252,7 @@ Public Class clsIndexItems
 		
 		Try
 			If colIDXByTitle.Contains(Title) Then
-				DeleteIDXByID(CInt(colIDXByTitle.Item(Title)))
-				bDeleted = True
+				bDeleted = DeleteIDXByID(CInt(colIDXByTitle.Item(Title)))
 				ReindexTitles()
 				
 			End If
