@@ -289,8 +289,11 @@ Public Class clsLine
 
             End If
 
+            Return True
+
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
+            Return False
         End Try
 
     End Function
