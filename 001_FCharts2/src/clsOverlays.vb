@@ -40,10 +40,12 @@ Public Class clsOverlays
     ''' </summary>
     Public Property Overlay(Index As Integer) As clsOverlaySettings
         Set(value As clsOverlaySettings)
-            ' The index is 1-based. Inserting before Index pushes the old item to Index + 1, which
-            ' is then removed, so the net effect is a replacement.
-            Overlays.Add(value, Nothing, Index)
-            Overlays.Remove(Index + 1)
+            ' The index is 1-based. The old item is removed and the new one is inserted at the same
+            ' place under the key ToggleOverlay would build, so the net effect is a replacement.
+            Dim OverlayKey As String = CStr(CInt(value.OverlayType))
+            If Len(value.ID) > 0 Then OverlayKey = OverlayKey & "_" & value.ID
+            Overlays.Remove(Index)
+            If Index > Overlays.Count Then Overlays.Add(value, OverlayKey) Else Overlays.Add(value, OverlayKey, Index)
         End Set
         Get
             Return Overlays.Item(Index)
