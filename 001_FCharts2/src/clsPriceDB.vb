@@ -255,6 +255,7 @@ Public MustInherit Class clsPriceDB
 
             If Not Exists Then
                 listP.Add(cPrice.Key, cPrice)
+                AddPriceToRam = True
             Else
                 Return False
             End If
@@ -370,9 +371,8 @@ Public MustInherit Class clsPriceDB
         Dim FileContents As String = ""
         Dim counter As Integer
         LoadFromDisk2 = False
-        ' The list is always emptied here, whatever Clearfirst was. If the file cannot be read,
-        ' the result is False and the list stays empty.
-        listP.Clear()
+        ' The list is emptied only by the caller when Clearfirst is set. If the file cannot be
+        ' read, the result is False.
 
         Dim ReplaceExisting As Boolean
         ReplaceExisting = cSettings.sGet("ReplaceExisting", True)
@@ -431,8 +431,6 @@ Public MustInherit Class clsPriceDB
         Try
             strFile = PriceFileWithPath(mvarTicker)
 
-            cFile.EraseFile(strFile)
-
             'save to the file
             astring = New StringBuilder
             astring.AppendLine(HeaderLine(mvarTicker, listP.Count))
@@ -456,12 +454,14 @@ Public MustInherit Class clsPriceDB
             ' AddPricesToDisk append rows after it, and the stream readers treat everything past
             ' it as unsorted.
             astring.AppendLine("<Sorted to here />")
+            cFile.EraseFile(strFile)
             cFile.WriteTextFile(strFile, astring.ToString)
             SavePriceFile = True
             mvarDirty = False
         Catch ex As Exception
-            ' On failure mvarDirty is left as it was and the result is False. The file may already
-            ' have been erased above.
+            ' On failure mvarDirty is left as it was and the result is False. The file is erased
+            ' only once the new text has been built.
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
             SavePriceFile = False
         End Try
     End Function
@@ -670,10 +670,10 @@ Public MustInherit Class clsPriceDB
     'make a header appropriate to the database/ticker/prices to be stored
     Private Function HeaderLine(ByVal Ticker As String, ByVal PriceCount As Integer) As String
         Dim strArhh As String
-        ' The header has the form <FCharts2>ticker;count;oldest;newest</FCharts2>. Count and dates
-        ' come from the prices currently in listP.
+        ' The header has the form <FCharts2>ticker;count;oldest;newest</FCharts2>. The count is
+        ' the one passed in; the dates come from the prices currently in listP.
         strArhh = "<FCharts2>" & Ticker
-        strArhh = strArhh & ";" & Count
+        strArhh = strArhh & ";" & PriceCount
         If listP.Count >= 1 Then
             Dim cFirstPrice As clsPrice = listP.GetByIndex(0)
             strArhh = strArhh & ";" & Format(cFirstPrice.DateOfTrade, "yyyy-MM-dd")
@@ -946,7 +946,7 @@ oh_dear:
             fs.Close()
 
             For Each cUnSortedPrice In newcoll
-                If cUnSortedPrice.DateOfTrade < DateOfTrade Then
+                If cUnSortedPrice.DateOfTrade <= DateOfTrade Then
                     ' Ignore those later then the search date
                     If cUnSortedPrice.ForceReplaceEarlier Then
                         ' An unsorted price replaces the candidate always (if true)
