@@ -376,6 +376,7 @@ Partial Public Class clsPriceData
             If objCalcRSI.CalcRSI(cPrices.Volume, RSIVolPeriod, MARSIVolPeriod, FirstRecordInSpan, LastRecordInSpan) Then
                 mvarRSIVOL = objCalcRSI.RSI
                 mvarMARSIVOL = objCalcRSI.MARSI
+                CalcRSIVol = True
             End If
 
         Catch ex As Exception
@@ -410,7 +411,7 @@ Partial Public Class clsPriceData
             If cCci.CalcCCI(Typical, lngPeriod, _
                 lngCCIMAPeriod, _
                 lngFirstCCIMAPeriod, _
-                lngCCIMAPeriod, _
+                lngSecondCCIMAPeriod, _
                 FirstRecordInSpan, LastRecordInSpan) Then
                 CalcCCI = True
             End If
@@ -503,10 +504,12 @@ Partial Public Class clsPriceData
             ' This function is dependent upon the AD function being called first.
             ' Check AD array first.
             If Not cReady.ADReady Then
-                ' The flag is set before CalcAD runs, so it stays True whatever CalcAD returns,
-                ' and CalcAD is not run again on the next call.
-                cReady.ADReady = True
-                CalcAD()
+                ' The flag follows what CalcAD returns, so a failed AD is run again on the next
+                ' call and CHO is not built from it.
+                cReady.ADReady = CalcAD()
+                If Not cReady.ADReady Then
+                    Exit Function
+                End If
             End If
 
             objEMA = New clsCalcEMA
