@@ -47,19 +47,19 @@ Partial Public Class clsPriceData
                         Case "NBAND"
                             ReturnVal = nBand(PriceIndex)
                         Case "CBAND"
-                            ReturnVal = cBand2(PriceIndex)
+                            ReturnVal = cBand(PriceIndex)
                         Case "PBAND2"
                             ReturnVal = pBand2(PriceIndex)
                         Case "NBAND2"
                             ReturnVal = nBand2(PriceIndex)
                         Case "CBAND2"
-                            ReturnVal = cBand(PriceIndex)
+                            ReturnVal = cBand2(PriceIndex)
                         Case "PBAND3"
                             ReturnVal = pBand3(PriceIndex)
                         Case "NBAND3"
                             ReturnVal = nBand3(PriceIndex)
                         Case "CBAND3"
-                            ReturnVal = cBand(PriceIndex)
+                            ReturnVal = cBand3(PriceIndex)
                         Case "MMA1"
                             ReturnVal = MMA(1)(PriceIndex)
                         Case "MMA2"
