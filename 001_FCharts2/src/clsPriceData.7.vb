@@ -94,9 +94,9 @@ Partial Public Class clsPriceData
 				Case "M_MACDHISTBELOWZERO"
 					Result = M_MACDHistBelowZero(PriceIndex)
 				Case "M_MACDHISTRISEDAYS"
-					Result = M_MACDHistFallDays(PriceIndex)
-				Case "M_MACDHISTFALLDAYS"
 					Result = M_MACDHistRiseDays(PriceIndex)
+				Case "M_MACDHISTFALLDAYS"
+					Result = M_MACDHistFallDays(PriceIndex)
 
 			End Select
 
