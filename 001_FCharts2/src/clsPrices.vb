@@ -153,9 +153,9 @@ Public Class clsPrices
                 mvarTimeOfTrade(a) = thisdate.TimeOfDay
 
                 'set flat close values
-                If p > pc Then
+                If a > 0 AndAlso p > pc Then
                     mvarCloseDOWN(a) = -1
-                ElseIf p < pc Then
+                ElseIf a > 0 AndAlso p < pc Then
                     mvarCloseUP(a) = -1
                 Else
                     mvarCloseUP(a) = 0
@@ -164,11 +164,11 @@ Public Class clsPrices
 
                 'calculate rising & falling prices
                 If a > 0 Then
-                    If p > pc Then
+                    If p < pc Then
                         rise += 1
                         fall = 0
                         M_PriceRises(a) = rise
-                    ElseIf p < pc Then
+                    ElseIf p > pc Then
                         rise = 0
                         fall += 1
                         M_PriceFalls(a) = fall
