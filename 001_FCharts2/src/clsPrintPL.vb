@@ -130,6 +130,7 @@ Public Class clsPrintPL
                 ' A subtotal is written only when the company has more than one transaction in the
                 ' range.
                 If lngTransCount > 1 Then
+                    rptReport.OpenRow()
                     rptReport.AddCell()
                     rptReport.AddCell()
                     rptReport.AddCell()
@@ -138,6 +139,7 @@ Public Class clsPrintPL
                     rptReport.AddCell(rptReport.Bold(MoneyFormat(dblThisShortTotal, 0)), "align=right")
                     rptReport.AddCell(rptReport.Bold(MoneyFormat(dblThisValue, 0)), "align=right")
                     rptReport.AddCell()
+                    rptReport.CloseRow()
                 End If
 
             Next 'co
