@@ -33,14 +33,19 @@ Public Class clsRebuildStopLoss
 
                 RaiseEvent Progress("Recalculating stoploss: " & Key, i, TotalCount)
 
-                cLoad.LoadPrices(Key, eFrequency.pDAY, eSpan.OneMonth)
-                Parser.SetFormula(C.StopLossFormula)
-                Res = CDbl(Parser.Evaluate(cLoad, cLoad.AbsoluteLastRecord))
-                ' The stop-loss only ratchets upward; a lower formula result never replaces the
-                ' stored level.
-                If Res > C.StopLoss Then
-                    C.StopLoss = Res
-                End If
+                Try
+                    cLoad.LoadPrices(Key, eFrequency.pDAY, eSpan.OneMonth)
+                    Parser.SetFormula(C.StopLossFormula)
+                    Res = CDbl(Parser.Evaluate(cLoad, cLoad.AbsoluteLastRecord))
+                    ' The stop-loss only ratchets upward; a lower formula result never replaces the
+                    ' stored level.
+                    If Res > C.StopLoss Then
+                        C.StopLoss = Res
+                    End If
+                Catch exCompany As Exception
+                    Call cLog.AddAction(exCompany, Reflection.MethodBase.GetCurrentMethod())
+                    RaiseEvent Progress("Failed to recalculate stoploss: " & Key, i, TotalCount)
+                End Try
                 cDelay.RegularDoEvents()
             Next C
             RaiseEvent Progress("Recalculated stoploss", 1, 1)
