@@ -37,7 +37,7 @@ Public Class clsRebuildYield
                     End If
                 End If
             Catch ex As Exception
-
+                cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
             End Try
         Next
 
