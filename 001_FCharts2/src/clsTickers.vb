@@ -314,7 +314,7 @@ ErrorHandler:
             ' if the stocks are not in alphabetical order
             ' then sort them, otherwise we just use the array
             If AllAdded = True Then
-                Array.Sort(Of String)(Unsorted)
+                Array.Sort(Of String)(Unsorted, System.StringComparer.Ordinal)
                 ' we can't reorder a collection, so we just
                 ' clear the collection and add in the sorted values
                 ' from the array.
