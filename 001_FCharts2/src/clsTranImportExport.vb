@@ -48,11 +48,12 @@ Public Class clsTranImportExport
         End If
 
         Exit Sub
-' Resume Next logs the error and carries on with the following statement, so one failing step does
-' not stop the export.
+' Any error is logged and reported to the user, the output file is closed and the export stops.
 tErr:
         cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod())
-        Resume Next
+        MsgBox("Export failed: " & Err.Description)
+        If Not SW Is Nothing Then SW.Close()
+        Exit Sub
     End Sub
 
     Public Sub ImportTransactions()
@@ -87,7 +88,9 @@ tErr:
                     cTran.BrokerCode = Parts(5).Trim
                     cTran.TranType = Parts(6)
                     cTran.Qty = Parts(2)
-                    cTran.desc = Parts(8).Trim
+                    Parts(8) = Parts(8).Trim
+                    If Parts(8).Length >= 2 AndAlso Parts(8).StartsWith("""") AndAlso Parts(8).EndsWith("""") Then Parts(8) = Parts(8).Substring(1, Parts(8).Length - 2)
+                    cTran.desc = Parts(8)
                     ' The file carries no portfolio code, so every imported row goes to portfolio
                     ' 1.
                     cTran.PortfolioCode = 1
@@ -99,7 +102,8 @@ tErr:
         Exit Sub
 tErr:
         cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod())
-        Resume Next
+        MsgBox("Import stopped: " & Err.Description)
+        Exit Sub
 
     End Sub
 
