@@ -185,8 +185,7 @@ Public Class clsWatchListItems
 
         Try
             If colWLByTitle.Contains(Title) = True Then
-                DeleteWLByID(CType(colWLByTitle.Item(Title), Integer))
-                DeleteWLByTitle = True
+                DeleteWLByTitle = DeleteWLByID(CType(colWLByTitle.Item(Title), Integer))
                 ReindexTitles()
             End If
         Catch ex As Exception
@@ -214,6 +213,11 @@ Public Class clsWatchListItems
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
+
+        If colWLByTitle.Contains(WL.Title) AndAlso CType(colWLByTitle.Item(WL.Title), Integer) = 0 Then
+            cLog.AddAction("User attemped to replace watchlist 0. Denied.", System.Reflection.MethodBase.GetCurrentMethod)
+            Exit Function
+        End If
 
         Try
             ' Replacing means removing and re-adding, so an edited list moves to the end of the
