@@ -97,10 +97,11 @@ Friend Class frmAddTrendLine
         On Error GoTo L0
         Date1 = DateValue(lblDate(0).Text)
         Date2 = DateValue(lblDate(1).Text)
-        ' Val reads only a leading number, with a period as the decimal point: "12.5x" gives 12.5,
-        ' and blank or text gives 0.
-        Price1 = CDec(Val(txtPrice_0.Text))
-        Price2 = CDec(Val(txtPrice_1.Text))
+        ' The text is read in the current culture first, as Load wrote it; failing that, Val reads
+        ' only a leading number, with a period as the decimal point: "12.5x" gives 12.5, and blank
+        ' or text gives 0.
+        If Not Decimal.TryParse(txtPrice_0.Text, Globalization.NumberStyles.Float, Nothing, Price1) Then Price1 = CDec(Val(txtPrice_0.Text))
+        If Not Decimal.TryParse(txtPrice_1.Text, Globalization.NumberStyles.Float, Nothing, Price2) Then Price2 = CDec(Val(txtPrice_1.Text))
         Saved = True
         Me.Hide()
         cDelay.DoEvents()

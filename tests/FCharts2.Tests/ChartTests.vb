@@ -297,4 +297,21 @@ Public Class ChartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TrendLineDialogKeepsItsPricesWhereTheDecimalPointIsAComma()
+        Dim OldCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Using f As New frmAddTrendLine With {.Date1 = #1/2/2024#, .Date2 = #1/9/2024#, .Price1 = 12.5D, .Price2 = 13.25D}
+                f.Show()
+                ' The first price stays as the dialog wrote it; the second is typed with a period.
+                f.txtPrice_1.Text = "14.75"
+                f.cmdOK.PerformClick()
+                Assert.Equal({12.5D, 14.75D}, {f.Price1, f.Price2})
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = OldCulture
+        End Try
+    End Sub
+
 End Class
