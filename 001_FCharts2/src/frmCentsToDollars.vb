@@ -40,6 +40,7 @@ Public Class frmCentsToDollars
 
         Dim ThisTicker = optOneTicker.Checked
 
+        If Not IsDate(lblMulDivDate.Text) Then Exit Sub
         d = DateValue(lblMulDivDate.Text)
 
         If ThisTicker = False Then
@@ -94,6 +95,7 @@ Public Class frmCentsToDollars
                     End If
                 End If
                 ctr += 1
+                tssProgress.Maximum = cCo.Count
                 tssProgress.Value = ctr
             Next
 
@@ -124,7 +126,8 @@ ErrHandler:
 
         Dim d As Date
 
-        d = cGetDate.GetDate("Enter date", DateValue(lblMulDivDate.Text))
+        If IsDate(lblMulDivDate.Text) Then d = DateValue(lblMulDivDate.Text) Else d = Date.Today
+        d = cGetDate.GetDate("Enter date", d)
 
         ' A zero OA date is taken as no date chosen, and the label keeps its old value.
         If CLng(d.ToOADate) <> 0 Then
