@@ -48,10 +48,14 @@ Partial Public Class frmChart
             With cCharts(ChartIndex)
                 ' Images that have not been created yet are skipped.
                 If .PB.Image IsNot Nothing Then
-                    Graphics.FromImage(.PB.Image).Clear(BackgroundColour)
+                    Using g As Graphics = Graphics.FromImage(.PB.Image)
+                        g.Clear(BackgroundColour)
+                    End Using
                 End If
                 If .picFloat.Image IsNot Nothing Then
-                    Graphics.FromImage(.picFloat.Image).Clear(BackgroundColour)
+                    Using g As Graphics = Graphics.FromImage(.picFloat.Image)
+                        g.Clear(BackgroundColour)
+                    End Using
                 End If
             End With
         Next
@@ -580,8 +584,12 @@ Partial Public Class frmChart
         strOldName = LayoutName
 
         If SaveLayoutAs(strOldName) Then
+            Dim strNewName As String = LayoutName
             ' No prompt is shown here, because the user already chose to rename.
             DeleteLayout(strOldName, True)
+            LayoutName = strNewName
+            LoadLayout(strNewName)
+            RedrawExistingChartsUsingLayout()
         End If
 
     End Sub
@@ -591,6 +599,7 @@ Partial Public Class frmChart
     ''' </summary>
     Private Sub DeleteLayout(ByVal strLayoutName As String, ByVal SuppressWarning As Boolean)
         Dim enAns As MsgBoxResult
+        Dim strDeletedName As String = strLayoutName
 
         If strLayoutName = FCSubs.DefaultLayoutName() Then
             MsgBox("You can't delete the Default layout")
@@ -616,7 +625,7 @@ Partial Public Class frmChart
 
         RedrawExistingChartsUsingLayout()
 
-        RaiseEvent DeletedLayout(strLayoutName)
+        RaiseEvent DeletedLayout(strDeletedName)
 
     End Sub
 
@@ -787,7 +796,7 @@ Partial Public Class frmChart
 
             cSettingsW.StoreWindowSettings("Window_" & ID, Me)
         Catch ex As Exception
-
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
     End Sub
     Private Sub cmdShowTrans_Click(sender As Object, e As EventArgs) Handles cmdShowTrans.Click
