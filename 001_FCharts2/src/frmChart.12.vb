@@ -190,6 +190,7 @@ Partial Public Class frmChart
                 If FCVar.Registered Then
                     If Me.cmbTitles.Items.Count > 20 Then
                         MsgBox("There are over 20 tickers in the current watchlist. View All cancelled")
+                        RaiseEvent StartRefreshTimer()
                         Exit Sub
                     End If
 
@@ -225,6 +226,7 @@ Partial Public Class frmChart
 
         Catch ex As Exception
             cLog.AddAction(ex, MethodBase.GetCurrentMethod)
+            RaiseEvent StartRefreshTimer()
         End Try
     End Sub
 
@@ -561,7 +563,6 @@ Partial Public Class frmChart
     Private Sub chkZoomed_CheckedChanged(sender As Object, e As EventArgs) Handles chkZoomed.CheckedChanged
 
         If SuppressWLClick Then
-            chkZoomed.Checked = Not chkZoomed.Checked 'Go back to current checked value
             Exit Sub
         End If
 
