@@ -463,10 +463,13 @@ Partial Public Class frmChart
 
         If cCh.ChartSettings.ChartType = eChartTypes.PFType Then
             Boxes = cCh.ChartSettings.PFReversalBoxes
+            ' An unset count draws as 2 (SetReversalBoxes), so the keys step from 2.
+            If Boxes <= 0 Then Boxes = 2
 
             If Key = Keys.F3 Then
                 If Boxes > 1 Then
                     Boxes -= 1
+                    cCh.ChartSettings.PFReversalBoxes = Boxes
                     RedrawCharts(CurrentCode)
                 End If
                 Key = 0
@@ -475,6 +478,7 @@ Partial Public Class frmChart
             If Key = Keys.F4 Then
                 If Boxes < 10 Then
                     Boxes += 1
+                    cCh.ChartSettings.PFReversalBoxes = Boxes
                     RedrawCharts(CurrentCode)
                 End If
                 Key = 0
