@@ -42,11 +42,12 @@ Partial Public Class frmChart
             ' leaves the colour black.
             If s.EndsWith(",") Then
                 picStatus.ForeColor = BlueInk
-                s = s.Substring(0, s.Length - 2)
+                s = s.Substring(0, s.Length - 1)
             Else
                 picStatus.ForeColor = DarkRedInk
                 s = "None"
             End If
+            picStatus.Text = s
 
         End With
 
@@ -657,11 +658,14 @@ L0:     cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod)
         Try
 
             Dim i As Integer
-            ' Val reads the leading number and gives 0 for a cancelled box or non-numeric text.
+            ' A cancelled or empty box changes nothing. Val reads the leading number and gives 0
+            ' for non-numeric text.
             ' CInt then rounds to the nearest integer, with halves going to the even one: "2.6"
             ' becomes 3 and "2.5" becomes 2. A value too large for Integer throws, and the
             ' exception is logged with nothing changed.
-            i = CInt(Val(InputBox("Enter EMA offset:", , cCh.ChartSettings.EMAOffsetAmt)))
+            Dim reply As String = InputBox("Enter EMA offset:", , cCh.ChartSettings.EMAOffsetAmt)
+            If reply = "" Then Exit Sub
+            i = CInt(Val(reply))
             cCh.ChartSettings.EMAOffsetAmt = i
             ' Defining an offset also turns offset plotting on, even when the new amount is 0.
             If cCh.ChartSettings.OffsetEMA = False Then cCh.ChartSettings.OffsetEMA = True
@@ -680,9 +684,11 @@ L0:     cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod)
         Try
 
             Dim i As Integer
-            ' Same parsing as the EMA offset: blank or non-numeric input gives 0, and fractions
+            ' Same parsing as the EMA offset: blank input changes nothing, non-numeric gives 0, and fractions
             ' round to the nearest integer.
-            i = CInt(Val(InputBox("Enter SMA offset:", , cCh.ChartSettings.SMAOffsetAmt)))
+            Dim reply As String = InputBox("Enter SMA offset:", , cCh.ChartSettings.SMAOffsetAmt)
+            If reply = "" Then Exit Sub
+            i = CInt(Val(reply))
             cCh.ChartSettings.SMAOffsetAmt = i
             If cCh.ChartSettings.OffsetSMA = False Then cCh.ChartSettings.OffsetSMA = True
             cCh.Redraw("")
