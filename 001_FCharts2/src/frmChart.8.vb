@@ -792,13 +792,15 @@ err_Renamed:
         End If
         Exit Sub
 ' Only error numbers 3021 and 23000 resume at the statement after the failing one. Any other error
-' drops out of the Select and ends the sub without a log entry.
+' is logged and ends the sub.
 err_Renamed:
         Select Case Err.Number
             Case 3021
                 Resume Next
             Case 23000
                 Resume Next
+            Case Else
+                cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
         End Select
 
     End Sub
