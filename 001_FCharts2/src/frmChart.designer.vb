@@ -1605,7 +1605,8 @@ Partial Class frmChart
     'tsmOHLCOld
     '
     Me.tsmOHLCOld.Name = "tsmOHLCOld"
-    Me.tsmOHLCOld.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+    Me.tsmOHLCOld.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+        Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
     Me.tsmOHLCOld.Size = New System.Drawing.Size(317, 26)
     Me.tsmOHLCOld.Text = "OHLC (Up/Down days)"
     Me.tsmOHLCOld.ToolTipText = "Shows green bars if close is higher than previous day"
