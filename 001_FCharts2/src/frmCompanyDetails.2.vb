@@ -89,6 +89,7 @@ Partial Friend Class frmCompanyDetails
         Catch ex As Exception
             ' Error 23500 shows only its description; any other error goes to the full error
             ' dialog.
+            NormalMouse()
             If Err.Number = 23500 Then
                 MsgBox(Err.Description)
             Else
@@ -309,7 +310,7 @@ Partial Friend Class frmCompanyDetails
             ' result, a stop above cost, is shown as N/A.
             lblPotentialLoss.Text = Math.Round(cMath.fCur(txtTotalPaid.Text) - (cMath.fCur(txtStopLoss.Text) * cMath.fCur(txtTotalHolding.Text)), 2)
             ' Issued shares in millions times price: 50,000,000 shares at 2.00 gives "100m".
-            lblMarketCap.Text = Math.Round(CDbl(txtIssuedShares.Text) / 1000000 * tCurrentValue, 3) & "m"
+            lblMarketCap.Text = Math.Round(cMath.fCur(txtIssuedShares.Text) / 1000000 * tCurrentValue, 3) & "m"
 
             If cMath.fCur(lblPotentialLoss.Text) < 0 Then lblPotentialLoss.Text = "N/A"
 
@@ -322,7 +323,7 @@ Partial Friend Class frmCompanyDetails
                 End If
                 ' Profit if sold at the sell line: 2.00 * 1000 - 1500 = 500; a negative result is
                 ' shown as N/A.
-                lblPotentialProfit.Text = Math.Round(cMath.fCur(CStr(CDbl(txtSellLine.Text) * cMath.fCur(txtTotalHolding.Text))) - cMath.fCur(txtTotalPaid.Text), 2)
+                lblPotentialProfit.Text = Math.Round(cMath.fCur(CStr(cMath.fCur(txtSellLine.Text) * cMath.fCur(txtTotalHolding.Text))) - cMath.fCur(txtTotalPaid.Text), 2)
                 If cMath.fCur(lblPotentialProfit.Text) < 0 Then lblPotentialProfit.Text = "N/A"
             Else
                 lblPercentage.Text = Math.Round(CDbl("0"), 2)
