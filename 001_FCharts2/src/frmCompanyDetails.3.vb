@@ -49,7 +49,7 @@ Partial Friend Class frmCompanyDetails
         Do
             If MoveNext Then
                 CurIndex = CurIndex + 1
-                If CurIndex > cHeldTickers.TickerCount Then
+                If CurIndex > cHeldTickers.TickerCount Or CurIndex < 1 Then
                     CurIndex = 1
                 End If
             Else
@@ -113,7 +113,7 @@ style_errors:
         Do
             If MoveNext Then
                 CurIndex = CurIndex + 1
-                If CurIndex > cAllTickers.TickerCount Then
+                If CurIndex > cAllTickers.TickerCount Or CurIndex < 1 Then
                     CurIndex = 1
                 End If
             Else
@@ -198,6 +198,7 @@ style_errors:
             If Registered Then
                 Dim frmX As frmSectors = New frmSectors()
                 frmX.ShowDialog()
+                frmX.Dispose()
             End If
         Catch ex As Exception
             cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod)
