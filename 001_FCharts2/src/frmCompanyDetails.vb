@@ -154,7 +154,7 @@ Partial Friend Class frmCompanyDetails
             ' CurrentCode is updated even when the ticker is unknown, in which case the form is
             ' neither refilled nor shown.
             CurrentCode = Trim(StockCode)
-			If FCVar.cCo.TickerExists(StockCode) Then
+			If FCVar.cCo.TickerExists(CurrentCode) Then
 				CompanyRecordToForm()
 				' Runs after the record is loaded and before Show, so the form appears already
 				' filled.
