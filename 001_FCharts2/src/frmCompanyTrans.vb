@@ -140,7 +140,7 @@ Public Class frmCompanyTrans
         nTran.Qty = clsCo.QtyHeld
 
 
-        Dim frm As New frmDividend
+        Using frm As New frmDividend
         frm.DataToForm(clsCo, nTran)
         If frm.ShowDialog() = DialogResult.OK Then
             frm.FormToData(nTran)
@@ -151,6 +151,7 @@ Public Class frmCompanyTrans
             RaiseEvent ForceRefresh()
             FillTranList()
         End If
+        End Using
 
     End Sub
 
@@ -164,8 +165,8 @@ Public Class frmCompanyTrans
 
         Try
 
-            ' Acts on the focused item, which in a ListView can differ from the selected one.
-            If listTrans.FocusedItem Is Nothing Then Exit Sub
+            ' Acts on the first selected item.
+            If listTrans.SelectedItems.Count = 0 Then Exit Sub
             Dim Ticker As String = Trim(txtTicker.Text)
 
             If Not cCo.TickerExists(Ticker) Then
@@ -175,7 +176,7 @@ Public Class frmCompanyTrans
 
             ' The item Tag holds the transaction ID. An empty or non-numeric Tag throws here and
             ' is logged by the Catch.
-            Dim TranIndex As Integer = CInt(listTrans.FocusedItem.Tag)
+            Dim TranIndex As Integer = CInt(listTrans.SelectedItems(0).Tag)
 
             Dim clsCo As clsCompany = cCo.CompanyByCode(Ticker)
             clsCo.DeleteTranByID(CStr(TranIndex), False)
@@ -339,13 +340,14 @@ Public Class frmCompanyTrans
 
             Dim percGain As Double
             If trMV > clsCo.AutoTotalPaid Then
-                If trMV > 0 Then
-                    ' Gain is measured against market value, not cost. Paid 1000 and value 1250
-                    ' gives round(1 - 0.8, 2) * 100 = +20%, not 25%. Rounding to two places before
+                If clsCo.AutoTotalPaid > 0 Then
+                    ' Gain is measured against cost. Paid 1000 and value 1250
+                    ' gives round(1.25 - 1, 2) * 100 = +25%. Rounding to two places before
                     ' multiplying leaves whole percents.
-                    percGain = Math.Round(1 - (clsCo.AutoTotalPaid / trMV), 2) * 100
+                    percGain = Math.Round((trMV / clsCo.AutoTotalPaid) - 1, 2) * 100
                 Else
-                    percGain = 0
+                    ' A holding that cost nothing shows +100%, as the holdings list shows it.
+                    percGain = 100
                 End If
                 lblGain.Text = FCSubs.MoneyFormat(trMV - clsCo.AutoTotalPaid) & " (+" & CStr(percGain) & "%)"
             Else
@@ -360,7 +362,7 @@ Public Class frmCompanyTrans
                 lblGain.Text = FCSubs.MoneyFormat(trMV - clsCo.AutoTotalPaid) & " (-" & CStr(percGain) & "%)"
             End If
             ' Any difference under half a percent rounds to 0 and hides the money figure as well.
-            ' For example, paid 1000 and value 1004 gives 1 - 0.996 = 0.004, which rounds to 0 and
+            ' For example, paid 1000 and value 1004 gives 1.004 - 1 = 0.004, which rounds to 0 and
             ' shows "--".
             If percGain = 0 Then
                 lblGain.Text = "--"
