@@ -323,6 +323,8 @@ ErrorHandler:
 
 		Catch ex As Exception
             LibLorbetoWin.Globals.modGlobals.cLog.ShowMinorError(ex, Reflection.MethodBase.GetCurrentMethod, False)
+            Me.cmdStopDL.Visible = False
+            LibLorbetoWin.cSubs.NormalMouse()
 			Exit Sub
 		End Try
 
@@ -405,6 +407,7 @@ ErrorHandler:
 
 		Exit Function
 ErrorHandler:
+        LibLorbetoWin.cSubs.NormalMouse()
         Exit Function
     End Function
 
@@ -440,7 +443,7 @@ ErrorHandler:
 				icontrol.Enabled = False
 			ElseIf TypeOf icontrol Is ComboBox Then
 
-				icontrol.Enabled = True
+				icontrol.Enabled = False
 			End If
 		Next icontrol
 		Me.lblDownload.Text = ""
