@@ -32,14 +32,15 @@ Public Class frmEditWatchlists
 
     Private Sub frmWatchTitles_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
-        ' Any exception while restoring settings or loading is swallowed, which can leave the list
-        ' empty.
+        ' Any exception while restoring settings or loading is reported to the user; the list may
+        ' be left empty.
         Try
             cProgramSettingsW.ReadWindowSettings("Watchlists", Me, True)
 
             LoadTitles()
 
         Catch ex As Exception
+            MsgBox("Error loading watchlists: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
