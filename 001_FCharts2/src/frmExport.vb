@@ -60,9 +60,9 @@ fhd:
             ExpOther = New clsExportOther
             ExpOther.NewExportFundamentals(ExpInName)
             ExpOther = Nothing
+            savFolder = cFile.PathOnly(ExpInName)
+            cSettings.sSet("IMPORTFUND", savFolder)
         End If
-        savFolder = cFile.PathOnly(ExpInName)
-        cSettings.sSet("IMPORTFUND", savFolder)
 
         Exit Sub
 
