@@ -212,9 +212,8 @@ PROC_ERR:
 
         For i = 0 To Count - 1
             list(i) = New clsParser("Indicators")
-            ' Vars is passed ByRef, so the translated formula replaces the caller's entry too.
-            Vars(i) = Translate(Vars(i))
-            list(i).SetFormula(Vars(i))
+            ' Only the parser gets the translated formula; the caller's names stay as given.
+            list(i).SetFormula(Translate(Vars(i)))
         Next i
 
         Total = cCo.Count
@@ -271,6 +270,7 @@ PROC_ERR:
             myresult = "-1"
             Resume Next
         End If
+        myresult = "-1"
         cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
