@@ -220,7 +220,10 @@ Friend Class frmFormulaEntry
             ' The high word of KeyData holds the modifier flags: Shift 1, Ctrl 2, Alt 4. So 2 is
             ' Ctrl alone and 3 is Ctrl+Shift.
             Dim Shift As Integer = eventArgs.KeyData \ &H10000
-            If Shift = 2 Or Shift = 3 Then KeyCode = 0
+            If Shift = 2 Or Shift = 3 Then
+                KeyCode = 0
+                eventArgs.SuppressKeyPress = True
+            End If
          
       End Sub
       Private Sub txtName_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtName.KeyPress
