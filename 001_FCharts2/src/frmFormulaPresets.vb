@@ -109,7 +109,7 @@ Public Class frmFormulaPresets
         ReDim FirstDescs(lngRatio)
         ReDim SecondDescs(lngRatio)
 
-        For intLoop = 0 To lngLoadTotalLines - 1
+        For intLoop = 0 To lngLoadTotalLines
             ' Limit of 2 keeps any further colons inside the value, so formulas may contain
             ' colons.
             Pair = Split(vLines(intLoop), ":", 2)
