@@ -214,6 +214,8 @@ Public Class frmHoldings
                   .FillTransactionList(ListParcels, cCo, sPrice, False, True, CStr(-1))
                   cDelay.RegularDoEvents()
                End With
+            ElseIf ListSummary.Items.ContainsKey(cCo.StockCode) Then
+               ListSummary.Items.RemoveByKey(cCo.StockCode)
             End If
 
             ' Holdings were recalculated for the chosen date above. This returns each company to
@@ -246,6 +248,7 @@ Public Class frmHoldings
          tssProgress.Text = ""
          ShowBasicHoldings = True
          ListSummary.ListViewItemSorter = lvwColumnSorter
+         FillPortfolioCombo()
 
          TimerRefresh.Start()
 
