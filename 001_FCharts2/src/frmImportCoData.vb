@@ -1,5 +1,6 @@
 Imports LibLorbetoWin
 Imports LibLorbetoWin.Globals.modGlobals
+Imports System.Collections.Generic
 
 Public Class frmImportCoData
 
@@ -59,7 +60,7 @@ Public Class frmImportCoData
             If UBound(Codes) > 0 Then
                 Dim x As Integer = UBound(Codes)
                 For j As Integer = 0 To x
-                    If Not FCVar.cCo.TickerExists(Codes(j)) Then
+                    If Len(Codes(j)) > 0 AndAlso Not FCVar.cCo.TickerExists(Codes(j)) Then
                         FCVar.cCo.AddNewCompany(Codes(j), Codes(j))
                         i = i + 1
                     End If
@@ -268,6 +269,9 @@ l0:
         Dim aVals() As String
         Dim cCompany As clsCompany
         Dim tTran As clsTran
+        ' Trades are removed and added only after all lines are read, so deletions only match
+        ' entries that existed before this import.
+        Dim lAdd As New List(Of KeyValuePair(Of clsCompany, clsTran))
 
         Dim sote As String
         Dim dotd As Date
@@ -326,15 +330,7 @@ l0:
                                 Continue For
                             End If
                             tTran.Desc = "Contract Number " & sote
-                            ' An earlier transaction with the same date, quantity and type is
-                            ' removed first, so re-importing a file replaces entries rather than
-                            ' adding them again. If no match is found, this is logged and the
-                            ' trade is added anyway.
-                            If Not cCompany.DeleteTranByDateQty(tTran.TranDate, tTran.Qty, tTran.TranType, True) Then
-                                cLog.AddAction("Added new transaction - couldn't find matching old tran to delete")
-                                cLog.AddAction("Added: " & aLines(i))
-                            End If
-                            cCompany.AddTrans(tTran, False)
+                            lAdd.Add(New KeyValuePair(Of clsCompany, clsTran)(cCompany, tTran))
                             ' Marks the company list as changed.
                             FCVar.cCo.Dirty = True
                         Else
@@ -349,6 +345,18 @@ l0:
 
                 'Contract Number,Trade Date,B/S,Code,Qty,Price,Brokerage,Other,Settlement Due,Status
             End If
+        Next
+        ' An earlier transaction with the same date, quantity and type is removed first, so
+        ' re-importing a file replaces entries rather than adding them again. If no match is found,
+        ' this is logged and the trade is added anyway.
+        For Each kv As KeyValuePair(Of clsCompany, clsTran) In lAdd
+            If Not kv.Key.DeleteTranByDateQty(kv.Value.TranDate, kv.Value.Qty, kv.Value.TranType, True) Then
+                cLog.AddAction("Added new transaction - couldn't find matching old tran to delete")
+                cLog.AddAction("Added: " & kv.Key.Ticker & " " & kv.Value.Desc)
+            End If
+        Next
+        For Each kv As KeyValuePair(Of clsCompany, clsTran) In lAdd
+            kv.Key.AddTrans(kv.Value, False)
         Next
     End Sub
 

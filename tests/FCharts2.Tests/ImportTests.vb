@@ -339,6 +339,23 @@ Public Class ImportTests
         Assert.False(FCVar.cCo.TickerExists("XYZ"))
     End Sub
 
+    <Fact>
+    Public Sub ComsecTradesAlikeOnOneDayAreAllKeptAndReplacedOnReimport()
+        FCVar.cCo.AddTicker("BHP")
+        Dim Notes As String = WriteFile(Folder, "comsec.csv", "Confirmation Contract Notes Summary",
+            "C1,2008-03-10,B,BHP,100,35.5,19.95,0,2008-03-13,Confirmed",
+            "C2,2008-03-10,B,BHP,100,35.6,19.95,0,2008-03-13,Confirmed")
+        Using f As New frmImportCoData
+            f.Show()
+            For Run As Integer = 1 To 2
+                Using New DialogReplies(Notes)
+                    f.cmdImportComsec.PerformClick()
+                End Using
+            Next
+        End Using
+        Assert.Equal(2, FCVar.cCo.CompanyByCode("BHP").TranCount)
+    End Sub
+
     ''' <summary>
     ''' An FCharts 1.x price record (60 bytes): date, open, close, low, high as Currency, volume,
     ''' a flag, open interest and the deleted flag.
