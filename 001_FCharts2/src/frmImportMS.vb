@@ -25,19 +25,19 @@ Partial Public Class frmImportMS
   ''' attribute's bounds.
   ''' </summary>
   Private Structure EMaster_HeaderType
-    <VBFixedArray(2)>
+    <VBFixedArray(1)>
     Public Trec_Num() As Byte
 
-    <VBFixedArray(2)>
+    <VBFixedArray(1)>
     Public Hrec_Used() As Byte
 
-    <VBFixedArray(188)>
+    <VBFixedArray(187)>
     Public Copyright() As Byte
 
     Public Sub Initialize()
-      ReDim Trec_Num(2)
-      ReDim Hrec_Used(2)
-      ReDim Copyright(188)
+      ReDim Trec_Num(1)
+      ReDim Hrec_Used(1)
+      ReDim Copyright(187)
     End Sub
   End Structure
 
@@ -47,64 +47,64 @@ Partial Public Class frmImportMS
   ''' One EMASTER entry. Only File_Number, Symbol, Time_Frame and Number_Of_Fields are used.
   ''' </summary>
   Private Structure EMaster_DataType
-    <VBFixedArray(2)>
+    <VBFixedArray(1)>
     Public ASC30() As Byte
     Public File_Number As Byte
 
-    <VBFixedArray(3)>
+    <VBFixedArray(2)>
     Public Reserved() As Byte
     Public Number_Of_Fields As Byte
 
-    <VBFixedArray(2)>
+    <VBFixedArray(1)>
     Public Reserved1() As Byte
     Public AutoRun_Flag As Byte
     Public Reserved2 As Byte
 
-    <VBFixedArray(14)>
+    <VBFixedArray(13)>
     Public Symbol() As Byte
-    <VBFixedArray(7)>
+    <VBFixedArray(6)>
     Public Reserved3() As Byte
 
-    <VBFixedArray(16)>
+    <VBFixedArray(15)>
     Public Issue_Name() As Byte
-    <VBFixedArray(12)>
+    <VBFixedArray(11)>
     Public Reserved4() As Byte
     Public Time_Frame As Byte
-    <VBFixedArray(3)>
+    <VBFixedArray(2)>
     Public Reserved5() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public First_Date() As Byte
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Reserved6() As Byte
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Last_Date() As Byte
-    <VBFixedArray(116)>
+    <VBFixedArray(115)>
     Public Reserved7() As Byte
 
     Public Sub Initialize()
-      ReDim ASC30(2)
-      ReDim Reserved(3)
-      ReDim Reserved1(2)
-      ReDim Symbol(14)
-      ReDim Reserved3(7)
-      ReDim Issue_Name(16)
-      ReDim Reserved4(12)
-      ReDim Reserved5(3)
-      ReDim First_Date(4)
-      ReDim Reserved6(4)
-      ReDim Last_Date(4)
-      ReDim Reserved7(116)
+      ReDim ASC30(1)
+      ReDim Reserved(2)
+      ReDim Reserved1(1)
+      ReDim Symbol(13)
+      ReDim Reserved3(6)
+      ReDim Issue_Name(15)
+      ReDim Reserved4(11)
+      ReDim Reserved5(2)
+      ReDim First_Date(3)
+      ReDim Reserved6(3)
+      ReDim Last_Date(3)
+      ReDim Reserved7(115)
     End Sub
   End Structure
 
   Private Emaster_D As EMaster_DataType
   Private Structure XMaster_HeaderType
-    <VBFixedArray(150)>
+    <VBFixedArray(149)>
     Public ItemData() As Byte
 
     Public Sub Initialize()
-      ReDim ItemData(150)
+      ReDim ItemData(149)
     End Sub
   End Structure
 
@@ -115,33 +115,33 @@ Partial Public Class frmImportMS
   ''' MakeFileList.
   ''' </summary>
   Private Structure XMaster_DataType
-    <VBFixedArray(150)>
+    <VBFixedArray(149)>
     Public ItemData() As Byte
 
     Public Sub Initialize()
-      ReDim ItemData(150)
+      ReDim ItemData(149)
     End Sub
   End Structure
 
   Private Xmaster_D As XMaster_DataType
   Private Structure Master_HeaderType
-    <VBFixedArray(2)>
+    <VBFixedArray(1)>
     Public Trec_Num() As Byte
 
-    <VBFixedArray(2)>
+    <VBFixedArray(1)>
     Public Hrec_Used() As Byte
 
-    <VBFixedArray(45)>
+    <VBFixedArray(44)>
     Public Copyright() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Unknown() As Byte
 
     Public Sub Initialize()
-      ReDim Trec_Num(2)
-      ReDim Hrec_Used(2)
-      ReDim Copyright(45)
-      ReDim Unknown(4)
+      ReDim Trec_Num(1)
+      ReDim Hrec_Used(1)
+      ReDim Copyright(44)
+      ReDim Unknown(3)
     End Sub
   End Structure
 
@@ -150,43 +150,43 @@ Partial Public Class frmImportMS
   Private Structure Master_DataType
     Public File_Number As Byte
 
-    <VBFixedArray(2)>
+    <VBFixedArray(1)>
     Public File_Type() As Byte
     Public RecLen As Byte
     Public Number_Of_Fields As Byte
 
-    <VBFixedArray(2)>
+    <VBFixedArray(1)>
     Public Reserved1() As Byte
 
-    <VBFixedArray(16)>
+    <VBFixedArray(15)>
     Public Security() As Byte
     Public Reserved2 As Byte
     Public Vflag As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public First_Date() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Last_Date() As Byte
     Public Time_Frame As Byte
 
-    <VBFixedArray(2)>
+    <VBFixedArray(1)>
     Public Time_Base() As Byte
 
-    <VBFixedArray(14)>
+    <VBFixedArray(13)>
     Public Symbol() As Byte
     Public Reserved3 As Byte
     Public AutoRun_Flag As Byte
     Public Reserved4 As Byte
 
     Public Sub Initialize()
-      ReDim File_Type(2)
-      ReDim Reserved1(2)
-      ReDim Security(16)
-      ReDim First_Date(4)
-      ReDim Last_Date(4)
-      ReDim Time_Base(2)
-      ReDim Symbol(14)
+      ReDim File_Type(1)
+      ReDim Reserved1(1)
+      ReDim Security(15)
+      ReDim First_Date(3)
+      ReDim Last_Date(3)
+      ReDim Time_Base(1)
+      ReDim Symbol(13)
     End Sub
   End Structure
 
@@ -195,193 +195,193 @@ Partial Public Class frmImportMS
   ''' Daily record with 5 fields. The type used depends on Number_Of_Fields from the master file.
   ''' </summary>
   Private Structure Daily5Type
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public date_Renamed() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public High() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Low() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public CloseP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Volume() As Byte
 
     Public Sub Initialize()
-      ReDim date_Renamed(4)
-      ReDim High(4)
-      ReDim Low(4)
-      ReDim CloseP(4)
-      ReDim Volume(4)
+      ReDim date_Renamed(3)
+      ReDim High(3)
+      ReDim Low(3)
+      ReDim CloseP(3)
+      ReDim Volume(3)
     End Sub
   End Structure
 
   Private Daily5 As Daily5Type
   Private Structure Daily6Type
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public date_Renamed() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public OpenP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public High() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Low() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public CloseP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Volume() As Byte
 
     Public Sub Initialize()
-      ReDim date_Renamed(4)
-      ReDim OpenP(4)
-      ReDim High(4)
-      ReDim Low(4)
-      ReDim CloseP(4)
-      ReDim Volume(4)
+      ReDim date_Renamed(3)
+      ReDim OpenP(3)
+      ReDim High(3)
+      ReDim Low(3)
+      ReDim CloseP(3)
+      ReDim Volume(3)
     End Sub
   End Structure
 
   Private Daily6 As Daily6Type
   Private Structure Daily7Type
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public date_Renamed() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public OpenP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public High() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Low() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public CloseP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public OI() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Volume() As Byte
 
     Public Sub Initialize()
-      ReDim date_Renamed(4)
-      ReDim OpenP(4)
-      ReDim High(4)
-      ReDim Low(4)
-      ReDim CloseP(4)
-      ReDim OI(4)
-      ReDim Volume(4)
+      ReDim date_Renamed(3)
+      ReDim OpenP(3)
+      ReDim High(3)
+      ReDim Low(3)
+      ReDim CloseP(3)
+      ReDim OI(3)
+      ReDim Volume(3)
     End Sub
   End Structure
 
   Private Daily7 As Daily7Type
   Private Structure Intraday6Type
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public date_Renamed() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Time() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public High() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Low() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public CloseP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Volume() As Byte
 
     Public Sub Initialize()
-      ReDim date_Renamed(4)
-      ReDim Time(4)
-      ReDim High(4)
-      ReDim Low(4)
-      ReDim CloseP(4)
-      ReDim Volume(4)
+      ReDim date_Renamed(3)
+      ReDim Time(3)
+      ReDim High(3)
+      ReDim Low(3)
+      ReDim CloseP(3)
+      ReDim Volume(3)
     End Sub
   End Structure
 
   Private Intraday6 As Intraday6Type
   Private Structure Intraday7Type
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public date_Renamed() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Time() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public OpenP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public High() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Low() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public CloseP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Volume() As Byte
 
     Public Sub Initialize()
-      ReDim date_Renamed(4)
-      ReDim Time(4)
-      ReDim OpenP(4)
-      ReDim High(4)
-      ReDim Low(4)
-      ReDim CloseP(4)
-      ReDim Volume(4)
+      ReDim date_Renamed(3)
+      ReDim Time(3)
+      ReDim OpenP(3)
+      ReDim High(3)
+      ReDim Low(3)
+      ReDim CloseP(3)
+      ReDim Volume(3)
     End Sub
   End Structure
 
   Private Intraday7 As Intraday7Type
   Private Structure Intraday8Type
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public date_Renamed() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Time() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public OpenP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public High() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Low() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public CloseP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public OI() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Volume() As Byte
 
     Public Sub Initialize()
-      ReDim date_Renamed(4)
-      ReDim Time(4)
-      ReDim OpenP(4)
-      ReDim High(4)
-      ReDim Low(4)
-      ReDim CloseP(4)
-      ReDim OI(4)
-      ReDim Volume(4)
+      ReDim date_Renamed(3)
+      ReDim Time(3)
+      ReDim OpenP(3)
+      ReDim High(3)
+      ReDim Low(3)
+      ReDim CloseP(3)
+      ReDim OI(3)
+      ReDim Volume(3)
     End Sub
   End Structure
 
@@ -390,35 +390,35 @@ Partial Public Class frmImportMS
   ''' .MWD record layout, chosen when NumFields is -1.
   ''' </summary>
   Private Structure MWDType
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public date_Renamed() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public OpenP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public High() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Low() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public CloseP() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public OI() As Byte
 
-    <VBFixedArray(4)>
+    <VBFixedArray(3)>
     Public Volume() As Byte
 
     Public Sub Initialize()
-      ReDim date_Renamed(4)
-      ReDim OpenP(4)
-      ReDim High(4)
-      ReDim Low(4)
-      ReDim CloseP(4)
-      ReDim OI(4)
-      ReDim Volume(4)
+      ReDim date_Renamed(3)
+      ReDim OpenP(3)
+      ReDim High(3)
+      ReDim Low(3)
+      ReDim CloseP(3)
+      ReDim OI(3)
+      ReDim Volume(3)
     End Sub
   End Structure
 
@@ -719,7 +719,7 @@ ErrHandler:
         ' number 0 are skipped.
         If FileNum >= 1 Then
           tickercode = ""
-          For i = 1 To 14
+          For i = 0 To 13
             tc = Chr(Emaster_D.Symbol(i))
             If tc <> ChrW(0) Then
               tickercode = tickercode & tc
@@ -753,13 +753,13 @@ ErrHandler:
         FileGet(n, XMaster_H, 1)
         Do Until (EOF(n))
           FileGet(n, Xmaster_D)
-          ' The file number is stored little-endian in bytes 66 and 67. Example: 44 and 1 give 44
+          ' The file number is stored little-endian in bytes 65 and 66. Example: 44 and 1 give 44
           ' + 256 = 300, which is "F300.MWD".
-          FileNum = CStr(Xmaster_D.ItemData(66) + 256 * Xmaster_D.ItemData(67))
+          FileNum = CStr(Xmaster_D.ItemData(65) + 256 * Xmaster_D.ItemData(66))
           If FileNum >= 1 Then
             tickercode = ""
-            ' The ticker occupies bytes 2 to 16 and ends at the first NUL byte.
-            For i = 2 To 16
+            ' The ticker occupies bytes 1 to 15 and ends at the first NUL byte.
+            For i = 1 To 15
               tc = Chr(Xmaster_D.ItemData(0 + i))
               If tc <> ChrW(0) Then
                 tickercode = tickercode & tc
@@ -771,7 +771,7 @@ ErrHandler:
             If Len(tickercode) >= MinCodeLen And Len(tickercode) <= MaxCodeLen Then
               FileCount = FileCount + 1
               FileList(FileCount) = Path.Combine(MSBasePath, "F" & CStr(FileNum) & ".MWD")
-              TimeFrame(FileCount) = Chr(Xmaster_D.ItemData(63))
+              TimeFrame(FileCount) = Chr(Xmaster_D.ItemData(62))
               NumFields(FileCount) = -1
               Tickers(FileCount) = tickercode
               SaveLog("Adding [" & tickercode & "] - F" & FileNum & ".MWD to file list", False)
@@ -806,7 +806,7 @@ ErrHandler:
         FileNum = CStr(Master_D.File_Number)
         If FileNum >= 1 Then
           tickercode = ""
-          For i = 1 To 14
+          For i = 0 To 13
             tc = Chr(Master_D.Symbol(i))
             If tc <> ChrW(0) Then
               tickercode = tickercode & tc
@@ -1003,9 +1003,8 @@ ErrHandler:
     n = FreeFile()
     Call FileOpen(n, MSDataFilename, OpenMode.Random, OpenAccess.Read, OpenShare.Shared, reclen)
 
-    ' Under Option Strict Off the division result is rounded into an Integer. A trailing partial
-    ' record can round nrecs up.
-    nrecs = LOF(n) / reclen
+    ' Only whole records are counted, so a trailing partial record is not read.
+    nrecs = LOF(n) \ reclen
     ' The scan runs from the last record down to record 2. Record 1 is never read as a price.
     i = nrecs
 

@@ -130,14 +130,13 @@ Public Class ImportTests
     End Sub
 
     ''' <summary>
-    ''' A field as frmImportMS reads it: a Microsoft Binary Format single in 4 bytes, then the fifth
-    ''' byte its VB6-sized arrays hold.
+    ''' A field as MetaStock stores it: a Microsoft Binary Format single in 4 bytes.
     ''' </summary>
     Private Shared Function Mbf(Value As Single) As Byte()
         Dim b() As Byte = BitConverter.GetBytes(Value)
-        If Value = 0 Then Return New Byte(4) {}
+        If Value = 0 Then Return New Byte(3) {}
         Dim Exponent As Integer = ((b(3) And &H7F) << 1) Or (b(2) >> 7)
-        Return {b(0), b(1), CByte((b(2) And &H7F) Or (b(3) And &H80)), CByte(Exponent + 2), 0}
+        Return {b(0), b(1), CByte((b(2) And &H7F) Or (b(3) And &H80)), CByte(Exponent + 2)}
     End Function
 
     ''' <summary>
@@ -159,7 +158,7 @@ Public Class ImportTests
     ''' </summary>
     Private Shared Sub WriteMSData(FileName As String, Fields As Integer, ParamArray Closes() As Single)
         Using w As New BinaryWriter(File.Create(FileName))
-            w.Write(New Byte(Fields * 5 - 1) {})
+            w.Write(New Byte(Fields * 4 - 1) {})
             For d As Integer = 0 To Closes.Length - 1
                 w.Write(Mbf(1080310 + d))
                 For f As Integer = 2 To Fields - 1
@@ -176,13 +175,13 @@ Public Class ImportTests
         Dim SubFolder As String = Path.Combine(MS, "Sub")
         Dim Out As String = Path.Combine(Folder, "Out")
         Directory.CreateDirectory(SubFolder)
-        ' EMASTER: a 195 byte header, then 204 byte entries; XMASTER: 151 byte header and entries.
-        File.WriteAllBytes(Path.Combine(MS, "EMASTER"), New Byte(194) {}.Concat(Rec(204, 3, 1, 8, 7, 15, "EEE", 67, "D")).ToArray)
+        ' EMASTER: a 192 byte header and entries; XMASTER: 150 byte header and entries.
+        File.WriteAllBytes(Path.Combine(MS, "EMASTER"), New Byte(191) {}.Concat(Rec(192, 2, 1, 6, 7, 11, "EEE", 60, "D")).ToArray)
         WriteMSData(Path.Combine(MS, "F1.DAT"), 7, 10, 11)
-        File.WriteAllBytes(Path.Combine(MS, "XMASTER"), New Byte(150) {}.Concat(Rec(151, 2, "XXX", 63, "D", 66, 44, 67, 1)).ToArray)
+        File.WriteAllBytes(Path.Combine(MS, "XMASTER"), New Byte(149) {}.Concat(Rec(150, 1, "XXX", 62, "D", 65, 44, 66, 1)).ToArray)
         WriteMSData(Path.Combine(MS, "F300.MWD"), 7, 20, 21, 22)
-        ' MASTER in a folder below: a 57 byte header, then 60 byte entries, here of 5 fields.
-        File.WriteAllBytes(Path.Combine(SubFolder, "MASTER"), New Byte(56) {}.Concat(Rec(60, 0, 2, 5, 5, 38, "D", 43, "MMM")).ToArray)
+        ' MASTER in a folder below: a 53 byte header and entries, here of 5 fields.
+        File.WriteAllBytes(Path.Combine(SubFolder, "MASTER"), New Byte(52) {}.Concat(Rec(53, 0, 2, 4, 5, 33, "D", 36, "MMM")).ToArray)
         WriteMSData(Path.Combine(SubFolder, "F2.DAT"), 5, 30)
         ' Left by an earlier run: it must not be imported again.
         WriteFile(FCVar.MSDATAPATH, "OLD.txt", "<TICKER>,<DATE>,<CLOSE>", "OLD,20080310,5")
