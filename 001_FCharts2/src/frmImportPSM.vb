@@ -103,7 +103,7 @@ LoadError:
 					FileOpen(FNum, Path.Combine(InPath, FName), OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
 					Do While EOF(FNum) = False
 						Info = Split(LineInput(FNum), vbTab)
-						If UBound(Info) > 0 Then
+						If UBound(Info) >= 6 Then
 							' Input columns are date, time, low, open, high, close and ticker;
 							' rows on or after LimitDate are written as date, time, ticker, open,
 							' high, low, close.
