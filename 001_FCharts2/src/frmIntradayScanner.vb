@@ -16,6 +16,7 @@ Public Class frmIntradayScanner
 
 
     Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
+        If Started Then StartOrStop()
         CancelScan = True
         SaveLocalSettings()
         Me.Hide()
@@ -33,7 +34,8 @@ Public Class frmIntradayScanner
 
         txtScanFormula.Text = cSettings.sGet("LiveScanFormula", "Close > ema1 and previous close < ema1")
         txtScanInterval.Text = cSettings.sGet("LiveScanInterval", 180)
-        cmbWatch.SelectedIndex = cSettings.sGet("LiveScanWatchlist", 0)
+        Dim iWatch As Integer = cSettings.sGet("LiveScanWatchlist", 0)
+        If iWatch >= -1 And iWatch < cmbWatch.Items.Count Then cmbWatch.SelectedIndex = iWatch
         FillSpanCombo(ComboBox1, True)
 
     End Sub
@@ -43,6 +45,7 @@ Public Class frmIntradayScanner
         ' saving settings.
         If eventArgs.CloseReason = CloseReason.UserClosing Then
             eventArgs.Cancel = True
+            If Started Then StartOrStop()
             CancelScan = True
             SaveLocalSettings()
             Me.Hide()
@@ -100,6 +103,7 @@ Public Class frmIntradayScanner
             Dim tspan As eSpan = GetSpan(True, ComboBox1)
 
             For Each vItem In tg.TickersUnsorted
+                iFrom = iFrom + 1
                 ps.ForceRefresh()
                 ps.LoadPrices(vItem, eFrequency.pONEMIN, tspan)
                 If ps.Numberloaded = 0 Then
