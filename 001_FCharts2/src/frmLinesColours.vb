@@ -28,8 +28,8 @@ Public Class frmLinesColours
     Public Sub New()
         MyBase.New()
         Me.InitializeComponent()
-        ' The order here fixes each button's index: Load tags them 0, 1, 2 and the thickness
-        ' handler adds 1, so optThickness3 gives thickness 3.
+        ' The order here fixes each button's index: the thickness handler adds 1 to it, so
+        ' optThickness3 gives thickness 3.
         Me.optThickness = New RadioButton() {optThickness1, optThickness2, optThickness3}
 
         ' A failure here is only logged and the form still opens.
@@ -155,7 +155,8 @@ Public Class frmLinesColours
 
         If eventSender.Checked Then
 
-            lIndex = CInt(CType(eventSender, RadioButton).Tag)
+            ' The designer checks optThickness1 before New fills optThickness; that gives index 0.
+            If optThickness IsNot Nothing Then lIndex = Array.IndexOf(optThickness, CType(eventSender, RadioButton))
 
             mvarNewThickness = lIndex + 1
             ' Thicker lines can only be drawn solid '

@@ -314,4 +314,14 @@ Public Class ChartTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LineColourDialogKeepsTheStoredThickness()
+        Using f As New frmLinesColours
+            f.SetColourAndStyle(New clsLinesColour With {.Colour = Color.Red, .DefaultColour = Color.Black, .Thickness = 2})
+            f.Show()
+            f.cmdOK.PerformClick()
+            Assert.Equal(2, f.NewThickness)
+        End Using
+    End Sub
+
 End Class
