@@ -86,6 +86,7 @@ ERROR_handler:
         txtFind.Text = UCase(txtFind.Text)
         Dim i As Integer
         Dim Matched As Boolean
+        Dim FirstRow As Integer
 
         ' An empty search box does nothing.
         If txtFind.Text <> "" Then
@@ -101,9 +102,10 @@ ERROR_handler:
 
             ' This clamps a start past the last row, so the no-match message can focus a valid
             ' row.
+            FirstRow = STartLine
             If STartLine >= ListView1.Items.Count Then STartLine = ListView1.Items.Count - 1
 
-            For i = STartLine To ListView1.Items.Count - 1
+            For i = FirstRow To ListView1.Items.Count - 1
                 ' A row matches when its code or its title contains the text, ignoring case.
                 If InStr(1, ListView1.Items.Item(i).Text, txtFind.Text, CompareMethod.Text) <> 0 Then
                     Matched = True
@@ -120,7 +122,7 @@ ERROR_handler:
                 ListView1.FocusedItem = ListView1.Items(STartLine)
                 ' A search that did not start at row 0 reports "No more matches" rather than "No
                 ' matches".
-                If STartLine <> 0 Then
+                If FirstRow <> 0 Then
                     MsgBox("No more matches.")
                 Else
                     MsgBox("No matches.")
@@ -494,8 +496,8 @@ ERROR_handler:
         HideProgress()
         UnsetAll()
 
-        If cCo.Count > 0 Then
-            lblInWhat.Text = "Grid contains all " & CStr(cCo.Count) & " records in your database"
+        If ListView1.Items.Count > 0 Then
+            lblInWhat.Text = "Grid contains all " & CStr(ListView1.Items.Count) & " records in your database"
         Else
             lblInWhat.Text = "No Records"
         End If
@@ -612,7 +614,11 @@ ERROR_handler:
             sSort(j).ColCode = Entry.Text
             sSort(j).ColTitle = Entry.SubItems(1).Text
             ' Val turns blank or non-numeric text into 0, so such rows sort with the zero values.
-            sSort(j).ColValue = Val(Entry.SubItems(2).Text)
+            If TypeOfSort = "DATE" AndAlso IsDate(Entry.SubItems(2).Text) Then
+                sSort(j).ColValue = CDate(Entry.SubItems(2).Text).ToOADate()
+            Else
+                sSort(j).ColValue = Val(Entry.SubItems(2).Text)
+            End If
             j = j + 1
         Next
 
@@ -827,6 +833,7 @@ ERROR_handler:
         On Error GoTo ERROR_handler
 
         If ListView1.Items.Count = 0 Then Exit Sub
+        If Not optSource(1).Checked Then Exit Sub
         If ListView1.FocusedItem IsNot Nothing Then
             r = ListView1.FocusedItem.Index
         Else
@@ -1354,9 +1361,9 @@ ERROR_handler:
                 ' Rows with a blank code are left out of the file.
                 If LItem.Text <> "" Then
 
-                    WriteFile.Write(LItem.Text & ",")
-                    WriteFile.Write(LItem.SubItems(1).Text & ",")
-                    WriteFile.WriteLine(LItem.SubItems(2).Text)
+                    WriteFile.Write(CsvField(LItem.Text) & ",")
+                    WriteFile.Write(CsvField(LItem.SubItems(1).Text) & ",")
+                    WriteFile.WriteLine(CsvField(LItem.SubItems(2).Text))
                 End If
             Next
             WriteFile.Close()
@@ -1371,6 +1378,11 @@ ERROR_handler:
         NormalMouse()
         cShowError.ShowErrObj(Err, MethodBase.GetCurrentMethod, "index.htm")
     End Sub
+
+    Private Function CsvField(ByVal Text As String) As String
+        If Text.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) < 0 Then Return Text
+        Return """" & Text.Replace("""", """""") & """"
+    End Function
 
     Private Sub cmdShowIntraday_Click(sender As Object, e As EventArgs) Handles cmdShowIntraday.Click
         ShowChart(True)
