@@ -318,6 +318,7 @@ ErrE:
 	End Sub
 
 	Private Sub cmdEditHoldings_Click(eventSender As Object, eventArgs As EventArgs) Handles tssEditCompany.Click
+		If CurrentWindow Is Nothing Then Exit Sub
 		ShowEditCompany(CurrentWindow.CurrentCode)
 	End Sub
 
