@@ -287,7 +287,10 @@ Partial Public Class frmMain
         OB.ResumeLayout()
         ' The text only becomes visible once the finished image is assigned as the form
         ' background, centred rather than stretched.
+        Dim OldImage As Image = Me.BackgroundImage
         Me.BackgroundImage = OB.Image
+        OB.Dispose()
+        If OldImage IsNot Nothing Then OldImage.Dispose()
 
         Me.BackgroundImageLayout = ImageLayout.Center
         Exit Sub
