@@ -101,7 +101,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cmdEditCompany_Click(sender As Object, e As EventArgs) Handles cmdEditCompany.Click
-        ShowEditCompany(CurrentWindow.CurrentCode)
+        If CurrentWindow IsNot Nothing Then
+            ShowEditCompany(CurrentWindow.CurrentCode)
+        Else
+            ShowEditCompany(cmbCode.Text)
+        End If
     End Sub
 
     Private Sub cmdPortfolio_Click(sender As Object, e As EventArgs) Handles cmdPortfolio.Click
@@ -113,7 +117,11 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        ShowEditTrans(CurrentWindow.CurrentCode)
+        If CurrentWindow IsNot Nothing Then
+            ShowEditTrans(CurrentWindow.CurrentCode)
+        Else
+            ShowEditTrans(cmbCode.Text)
+        End If
     End Sub
 
 
