@@ -91,7 +91,9 @@ ErrorHandler:
 				' Each space becomes a field separator, then doubled commas are merged, so "12
 				' 34" becomes "12,34".
 				strName = Replace(strName, " ", ",")
-				strName = Replace(strName, ",,", ",")
+				Do While InStr(strName, ",,") > 0
+					strName = Replace(strName, ",,", ",")
+				Loop
 				SaveText.WriteLine(strName)
 			Next Cnt
 			
@@ -110,6 +112,7 @@ ErrorHandler:
 			SaveText.Close()
 		End If
 		
+		cSubs.NormalMouse()
 		cShowError.ShowErrObj(Err, System.Reflection.MethodBase.GetCurrentMethod, "index.htm")
 	End Sub
 
