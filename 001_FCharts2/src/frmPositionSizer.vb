@@ -112,9 +112,9 @@ L0:
             Call ReadLastPriceIntoCompany(CurrentTicker)
         End If
 
-        txtTargetBuyValue.Text = tCo.LastClose
-        txtTargetSell.Text = tCo.TargetSell
         txtTargetBuyValue.Text = tCo.TargetBuy
+        txtTargetSell.Text = tCo.TargetSell
+        txtTargetBuyValue.Text = tCo.LastClose
 
         txtPositionValue.Text = txtDefaultParcel.Text
 

@@ -197,4 +197,16 @@ Public Class FormsTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub PositionSizerUseCloseBuysAtTheLastClose()
+        WritePrices(New clsEODDB, "PSZ", 9, 10)
+        cCo.CompanyByCode("PSZ").TargetBuy = 8
+        Using Sizer As New frmPositionSizer
+            Sizer.SetTicker("PSZ")
+            Sizer.Show()
+            Sizer.cmdUseClose.PerformClick()
+            Assert.Equal(10.0, Val(Sizer.txtTargetBuyValue.Text))
+        End Using
+    End Sub
+
 End Class
