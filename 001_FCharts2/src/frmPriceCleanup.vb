@@ -491,7 +491,6 @@ L0:
     Private Sub cmdDelComp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDelComp.Click
         Dim OK As Integer
         On Error GoTo L0
-        If Trim(txtDeleteThisCode.Text) <> "" Then
 
             OK = MsgBox("This will erase ALL companies in the 'Lack Data' list (along with the prices).  Are you sure?", MsgBoxStyle.OkCancel)
             If OK = MsgBoxResult.Ok Then
@@ -510,7 +509,6 @@ L0:
                 Call EnableControls()
                 Call NormalMouse()
             End If
-        End If
         ' This runs even when the confirmation was declined, but only writes if something set
         ' Dirty.
         If cCo.Dirty Then
