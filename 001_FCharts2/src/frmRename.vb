@@ -52,12 +52,14 @@ Err_Renamed:
         Dim tmp As String
         Dim OldTicker As String
         Dim NewTicker As String
+        Dim Opened As Boolean
 
         Path = cSettings.sGet("MULTIPATH", FCVar.DATAPATH)
         myFilename = cFileSel.AskForFilename("Choose your 'MULTI' file", Path, "*.TXT;*.CSV")
         If myFilename <> "" Then
             Counter = FreeFile()
             FileOpen(Counter, myFilename, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+            Opened = True
             Do While Not EOF(Counter)
                 tmp = LineInput(Counter)
                 ' InStr returns 0 when there is no comma, so such lines are skipped. The split is
@@ -66,7 +68,7 @@ Err_Renamed:
                     OldTicker = UCase(Trim(Microsoft.VisualBasic.Left(tmp, InStr(tmp, ",") - 1)))
                     NewTicker = UCase(Trim(Mid(tmp, InStr(tmp, ",") + 1)))
                     ' Compared after uppercasing, so "abc,ABC" is skipped.
-                    If OldTicker <> NewTicker Then
+                    If OldTicker <> NewTicker AndAlso NewTicker <> "" Then
                         RenameStock(OldTicker, NewTicker)
                     End If
                 End If
@@ -76,13 +78,15 @@ Err_Renamed:
         Exit Sub
 EH:
         cLog.AddAction(Err.Description, MethodBase.GetCurrentMethod)
-        ' The error is logged and the next statement runs, so one bad line doesn't stop the rest
-        ' of the file.
+        If Not Opened Then Exit Sub
+        ' Once the file is open, the error is logged and the next statement runs, so one bad line
+        ' doesn't stop the rest of the file.
         Resume Next
     End Sub
 
     Private Sub RenameStock(ByVal OldTicker As String, ByVal NewTicker As String)
         On Error GoTo Err_Renamed
+        Dim MergeFailed As Boolean
 
         BusyMouse()
         picStatus.Visible = True
@@ -106,12 +110,14 @@ EH:
         AddHandler EODDB.Progress, AddressOf PriceDB_Progress
         ' Merge first, then erase the old file; erasing first would lose the old prices. Same-date
         ' prices under the new code are overwritten, other dates are kept.
+        MergeFailed = False
         EODDB.MergeWithFile(OldTicker, NewTicker)
-        cFile.EraseFile(EODDB.PriceFileWithPath(OldTicker))
+        If Not MergeFailed Then cFile.EraseFile(EODDB.PriceFileWithPath(OldTicker))
 
         Dim INTDB As clsPriceDB = New clsIntradayDB
+        MergeFailed = False
         INTDB.MergeWithFile(OldTicker, NewTicker)
-        cFile.EraseFile(INTDB.PriceFileWithPath(OldTicker))
+        If Not MergeFailed Then cFile.EraseFile(INTDB.PriceFileWithPath(OldTicker))
 
         If cText.StringsEqual(cSettings.sGet("SECONDSTOCKCODE", ""), OldTicker) Then
             cSettings.sSet("SECONDSTOCKCODE", NewTicker)
@@ -128,6 +134,7 @@ EH:
 
 Err_Renamed:
         modVar.cShowError.ShowErrObj(Err(), Reflection.MethodBase.GetCurrentMethod, "index.htm")
+        MergeFailed = True
 
         EnableControls()
         ' Execution continues with the next step, so a failed company change still lets the price
