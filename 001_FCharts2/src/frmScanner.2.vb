@@ -410,9 +410,9 @@ ErrHandler:
     Private Sub ExitForm()
         SaveScanFormulae()
 
-        ' CShort requires numeric text in the code boxes.
-        cSettings.sSet("SHORTESTSCANCODE", CShort(txtShortestCode.Text))
-        cSettings.sSet("LONGESTSCANCODE", CShort(txtLongestCode.Text))
+        ' Val turns blank or non-numeric text in the code boxes into 0.
+        cSettings.sSet("SHORTESTSCANCODE", CShort(Val(txtShortestCode.Text)))
+        cSettings.sSet("LONGESTSCANCODE", CShort(Val(txtLongestCode.Text)))
 
         ShutDown = True
         Me.Hide()
