@@ -140,6 +140,7 @@ ErrHandler:
         If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
             If AllowExit = False Then
                 Cancel = True
+                eventArgs.Cancel = Cancel
                 Exit Sub
             Else
                 ClickedExit = True
@@ -349,7 +350,7 @@ ErrHandler:
                     cControl.Enabled = False
                 End If
                 If TypeOf cControl Is ComboBox Then
-                    cControl.Enabled = True
+                    cControl.Enabled = False
                 End If
             Next
             LibLorbetoWin.Globals.modGlobals.cDelay.DoEvents()
