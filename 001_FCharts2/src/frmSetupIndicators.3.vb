@@ -234,7 +234,7 @@ ProcError:
             Dim NewLineStyle As Integer
 
             Dim MyColour As clsLinesColour = ReadColour(IndName)
-            If MyColour.Indicator = "" Then
+            If MyColour.Indicator = "" OrElse MyColour.Indicator = CStr(-1) Then
                 MyColour.Colour = BlackInk
                 MyColour.DefaultColour = BlackInk
                 MyColour.LineStyle = Solid
@@ -252,6 +252,7 @@ ProcError:
                 ChangeColour(IndName, NewColour, NewLineStyle, NewThickness)
 
             End If
+            frmNewColour.Dispose()
             frmNewColour = Nothing
 
             ' Brings this form back in front after the modal picker closes.
