@@ -5,7 +5,7 @@ Partial Class frmSetupIndicators
 
     Private Function ChangesApplied() As Boolean
         ' Any runtime error is logged and execution resumes at the statement after the failing
-        ' one, so a failed step neither stops the save nor changes the result.
+        ' one, so a failed step does not stop the save, but the result is then False.
         On Error GoTo buggerit
 
         ' The result stays False on every early exit, and nothing is written then, since all
@@ -200,8 +200,8 @@ Partial Class frmSetupIndicators
         End If
 
 
-        ' Set before the writes, so an error while saving is logged and the function still returns
-        ' True.
+        ' Set before the writes; an error while saving is logged and the function then returns
+        ' False.
         ChangesApplied = True
 
         If optCalcedRSI.Checked = True Then
@@ -345,6 +345,7 @@ Partial Class frmSetupIndicators
 Exit Function
 buggerit:
         cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod)
+        ChangesApplied = False
         Resume Next
     End Function
 
