@@ -66,7 +66,7 @@ Partial Public Class frmSetupIndicators
             txtCCISMAPeriod1.Text = CStr(cSettings.sGet("CCISMA1Period", 9))
             txtCCISMAPeriod2.Text = CStr(cSettings.sGet("CCISMA2Period", 9))
             txtMom2.Text = CStr(cSettings.sGet("Mom2Period", 15))
-			txtMom3.Text = CStr(cSettings.sGet("Mom3Period", 15))
+			txtMom3.Text = CStr(cSettings.sGet("Mom3Period", 21))
 			
 			txtPCRPeriod.Text = CStr(cSettings.sGet("PCRPeriod", 10))
 			
