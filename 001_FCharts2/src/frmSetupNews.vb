@@ -50,6 +50,7 @@ Friend Class frmSetupNews
     End Sub
 
     Private Sub cmdChange_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChange.Click
+        If CStr(Me.lblDate.Tag) = "" Then Exit Sub
 22:     cNewsDB.DeleteNewsItem(CStr(Me.lblTicker.Tag), DateValue(CStr(Me.lblDate.Tag)), CStr(Me.txtNews.Tag), True)
 23:     cNewsDB.AddNewsItem(Me.lblTicker.Text, DateValue(Me.lblDate.Text), Me.txtNews.Text, True)
 24:     NewsToForm()
@@ -101,7 +102,7 @@ Friend Class frmSetupNews
 47:     For Each poItem In cNewsDB
 48:         MaxCount = MaxCount + 1
 49:         If poItem.NewsTicker = "@" Then
-50:             Me.lstNews.Items.Add(Format(poItem.NewsDate, NewsDateFormat) & " - " & poItem.NewsDetails)
+50:             Me.lstNews.Items.Add(Format(poItem.NewsDate, NewsDateFormat) & " - " & poItem.NewsTicker & " : " & poItem.NewsDetails)
 51:         Else
 52:             Me.lstNews.Items.Add(Format(poItem.NewsDate, NewsDateFormat) & " - " & poItem.NewsTicker & " : " & poItem.NewsDetails)
 53:         End If
