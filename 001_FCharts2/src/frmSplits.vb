@@ -125,8 +125,13 @@ Partial Public Class frmSplits
 
         ' The intraday and end-of-day stores get the same ratio, so both series stay consistent
         ' with each other.
-        SplitPrices(IntraDB, PreQty, AfterQty, Ticker, SplitDate)
-        SplitPrices(EODDB, PreQty, AfterQty, Ticker, SplitDate)
+        If Not SplitPrices(IntraDB, PreQty, AfterQty, Ticker, SplitDate) OrElse _
+           Not SplitPrices(EODDB, PreQty, AfterQty, Ticker, SplitDate) Then
+            NormalMouse()
+            EnableControls()
+            MsgBox("The prices for " & Ticker & " could not all be updated. The split was not recorded.")
+            Exit Sub
+        End If
 
 
         NormalMouse()
@@ -149,8 +154,11 @@ Partial Public Class frmSplits
 
 PROC_ERR:
         cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())
-        ' Resume Next logs the error and continues with the statement after the one that failed.
-        Resume Next
+        ' The error is logged and shown, and the split is not recorded.
+        NormalMouse()
+        EnableControls()
+        MsgBox("The split could not be completed: " & Err.Description)
+        Exit Sub
 
     End Sub
 
