@@ -24,12 +24,13 @@ Public Class frmStockTran
             cTrans = cCompany.TranByID(TranID)
             ' Dividends are edited in their own dialog, and this form is never shown for them.
             If cTrans.TranType = eTranTypes.eDividend Then
-                Dim frmD As New frmDividend
+                Using frmD As New frmDividend
                 frmD.DataToForm(cCompany, cTrans)
                 If frmD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     'this is a dividend financial transaction
                     frmD.FormToData(cTrans)
                 End If
+                End Using
             Else
                 DataToForm(cCompany, cTrans)
                 Me.ShowDialog()
@@ -58,6 +59,7 @@ Public Class frmStockTran
             Cancelled = True
             Exit Sub
         End If
+        mvarBrokerage = cSettings.sGet("Brokerage", mvarBrokerage)
         txtBrokerage.Text = Format(mvarBrokerage, "0.00")
         lblDate.Text = cDateSubs.ShortFormatDate(thisDate)
         lblCompanyTitle.Text = StockTitle
@@ -76,6 +78,7 @@ inpErr:
             TransactionType = eTranTypes.eSell
             lblType.Text = TranString
             lblType.ForeColor = DarkRedInk
+            mvarBrokerage = cSettings.sGet("Brokerage", mvarBrokerage)
             txtBrokerage.Text = Format(mvarBrokerage, "0.00")
             thisDate = cGetDate.GetDate(TranString & " Date", Now)
             TranDate = thisDate
@@ -111,7 +114,7 @@ inpErr:
         If chkTime.Checked = True AndAlso (Len(txtTime.Text) < 5 Or txtTime.Text.Contains(":") = False) Then MsgBox("Please ensure the time field is in the format HH:MM") : Exit Sub
         Try
             Cancelled = False
-            cSettings.sSet("TradeBrokerage", txtBrokerage.Text)
+            cSettings.sSet("Brokerage", txtBrokerage.Text)
             ' Totals are refreshed before Saved is raised so that listeners read the current label
             ' values.
             Recalc()
@@ -153,9 +156,9 @@ inpErr:
 
 
             lblLeft.Text = txtComment.MaxLength
-            txtTime.Text = Format(Now, "HH:mm")
+            If chkTime.Checked = False Then txtTime.Text = Format(Now, "HH:mm")
             mvarBrokerage = cSettings.sGet("Brokerage", 19.95!)
-            txtTime.Visible = False
+            txtTime.Visible = chkTime.Checked
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
         End Try

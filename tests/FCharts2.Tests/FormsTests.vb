@@ -209,4 +209,20 @@ Public Class FormsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub EditingATransactionKeepsItsTime()
+        WritePrices(New clsEODDB, "TRX", 10)
+        Dim At As Date = Today.AddHours(If(Now.Hour = 9, 15, 9)).AddMinutes(30)
+        Dim Co As clsCompany = cCo.CompanyByCode("TRX")
+        Dim Tran As New clsTran With {.TranType = eTranTypes.eBuy, .TranDate = At, .Qty = 100, .Ea = 10}
+        Co.AddTrans(Tran, False)
+        ' The steps of EditTransaction, with the form shown and saved unchanged.
+        Using Edit As New frmStockTran
+            Edit.DataToForm(Co, Tran)
+            Edit.Show()
+            Edit.FormToData(Co, Tran.ID)
+        End Using
+        Assert.Equal(At, Co.TranByID(Tran.ID).TranDate)
+    End Sub
+
 End Class
