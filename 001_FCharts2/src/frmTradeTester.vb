@@ -358,7 +358,7 @@ ErrHandler:
                 ElseIf Idx >= 2 Then
                     oText.Append(Replace(LI.SubItems(Idx).Text, ",", ""))
                 End If
-                If Idx < LI.SubItems.Count() Then
+                If Idx < LI.SubItems.Count() - 1 Then
                     oText.Append(ControlChars.Tab)
                 End If
             Next
