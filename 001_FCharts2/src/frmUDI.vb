@@ -126,7 +126,7 @@ Public Class frmUDI
         cUDI.OffsetUDI = chkPlotOffset.Checked
         ' txtPlotOffset allows at most three characters, so the offset ranges from -99 to 999
         ' bars.
-        cUDI.UDIOffsetAmt = CInt(txtPlotOffset.Text)
+        cUDI.UDIOffsetAmt = CInt(Val(txtPlotOffset.Text))
         cUDI.SuppressZeroValues = chkSuppressZero.Checked
 
         cUDI.DrawLine = optDrawLine.Checked
@@ -146,6 +146,7 @@ Public Class frmUDI
 
     Private Sub ListFormula_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListFormula.SelectedIndexChanged
         ' The item's Name is the key given to Items.Add in AddToList, which is the UDI ID.
+        If SuppressChange OrElse ListFormula.FocusedItem Is Nothing Then Exit Sub
         DisplayUDI(ListFormula.FocusedItem.Name)
     End Sub
 
@@ -232,7 +233,9 @@ Public Class frmUDI
                             ' displayed fields when UDIDB does not contain it.
                             txtID.Text = NewID
                             UDIDB.Delete(OldID)
+                            SuppressChange = True
                             FillList()
+                            SuppressChange = False
                         End If
                     End If
                 End If
@@ -291,9 +294,13 @@ Public Class frmUDI
         Try
             Dim B As New Bitmap(PicBox.ClientSize.Width, PicBox.ClientSize.Height)
             Dim G As Graphics = Graphics.FromImage(B)
-            G.FillRectangle(New SolidBrush(C), 0, 0, B.Width, B.Height)
+            Using Br As New SolidBrush(C)
+                G.FillRectangle(Br, 0, 0, B.Width, B.Height)
+            End Using
             G.Dispose()
+            Dim OldImage As Image = PicBox.Image
             PicBox.Image = B
+            If OldImage IsNot Nothing Then OldImage.Dispose()
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
         End Try
@@ -355,6 +362,7 @@ Public Class frmUDI
             ' DisplayUDI is called after AddUDI because it reads the record back from UDIDB by ID.
             DisplayUDI(IndN)
         Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
         End Try
     End Sub
 
@@ -369,6 +377,9 @@ Public Class frmUDI
                 ct = ct + 1
             End If
         Next
+        Do While UDIDB.Contains("UDI" & CStr(ct))
+            ct = ct + 1
+        Loop
         NextUDIID = "UDI" & CStr(ct)
     End Function
 
@@ -399,7 +410,7 @@ Public Class frmUDI
     End Sub
 
     Private Sub optDrawZCHist_CheckedChanged(sender As Object, e As EventArgs) Handles optDrawZCHist.CheckedChanged
-        If optDrawHist.Checked = True Then
+        If optDrawZCHist.Checked = True Then
             cmbHist.Visible = True
             lblHistpairs.Visible = True
         End If
