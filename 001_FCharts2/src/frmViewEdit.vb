@@ -58,10 +58,11 @@ Public Class frmViewEdit
         DetailsAltered = True
         Exit Sub
 L0:
-        ' The error is logged and execution resumes at the next statement. After a failure the
-        ' dialog still hides and DetailsAltered is still set.
+        ' The error is logged and the dialog stays open, so the caller is not told of a
+        ' deletion.
         cLog.AddAction((Err.Description), System.Reflection.MethodBase.GetCurrentMethod())
-        Resume Next
+        cSubs.NormalMouse()
+        Exit Sub
     End Sub
 
     Private Sub cmdHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHelp.Click
@@ -97,7 +98,7 @@ L0:
         Exit Sub
 L0:
         cLog.AddAction((Err.Description), System.Reflection.MethodBase.GetCurrentMethod())
-        Resume Next
+        Exit Sub
     End Sub
 
     Public Sub DisplayPrice(ByVal Open As Double, ByVal High As Double, ByVal Low As Double, ByVal Close As Double, ByVal Volume As Long, ByVal OI As Double, ByVal DateofTrade As Date, ByVal Intraday As Boolean, ByVal Ticker As String)
