@@ -34,6 +34,7 @@ Friend Class clsCodeList
         Exit Sub
 ErrorHandler:
         If lngFile <> 0 Then FileClose(lngFile)
+        cList.Clear()
         cShowError.ShowErrObj(Err, System.Reflection.MethodBase.GetCurrentMethod, "index.htm")
     End Sub
 

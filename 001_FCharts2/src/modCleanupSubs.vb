@@ -60,7 +60,7 @@ ClearExcludedError:
 KeepRequiredOnly_Error:
 
         cLog.AddAction(Err.Description, Reflection.MethodInfo.GetCurrentMethod)
-        Resume Next
+        NormalMouse()
 
     End Sub
 
