@@ -165,7 +165,7 @@ errorhandler:
           cmbRating.Items.Add(RatingTitle(nCount - 1) & " (" & nStocks & ")")
         Next
         If isel <> -1 Then
-          If isel > 3 Then
+          If isel >= cmbRating.Items.Count Then
             cmbRating.SelectedIndex = 0
           Else
             cmbRating.SelectedIndex = isel
