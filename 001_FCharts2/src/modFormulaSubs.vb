@@ -25,6 +25,7 @@ Public Module modFormulaSubs
             FormulaEditor = ""
         End If
         f.Close()
+        f.Dispose()
         f = Nothing
 
         Exit Function
@@ -54,6 +55,7 @@ FormulaEditorError:
             FormulaBuilder = ""
         End If
 
+        f.Dispose()
         f = Nothing
 
         Exit Function
@@ -71,6 +73,7 @@ FormulaEditorError:
         f = New frmFormulaPicker
         ' Modal: the picks are saved as FormulaText0-3 when the picker is closed with OK.
         If Registered Then f.Pick1to4() Else f.Pick1and2()
+        f.Dispose()
 
     End Sub
 
@@ -100,10 +103,10 @@ FormulaEditorError:
         If Not sw Is Nothing Then
 
             sw.WriteLine("Type: " & vIndex)                                                 'first line is formula type
-            ' Carriage returns become spaces because LoadFormula reads the formula and the
+            ' Line breaks become spaces because LoadFormula reads the formula and the
             ' description as single lines.
-            sw.WriteLine(Replace(vFormula, Chr(13), " "))                                   'second line is formula
-            sw.WriteLine(Replace(vFormulaDesc, Chr(13), " "))                               'third line is formula description but remove carriage returns
+            sw.WriteLine(Replace(Replace(Replace(vFormula, vbCrLf, " "), Chr(13), " "), Chr(10), " "))           'second line is formula
+            sw.WriteLine(Replace(Replace(Replace(vFormulaDesc, vbCrLf, " "), Chr(13), " "), Chr(10), " "))       'third line is formula description but remove carriage returns
 
             sw.Close()
 

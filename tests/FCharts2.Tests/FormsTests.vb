@@ -29,6 +29,16 @@ Public Class FormsTests
     End Sub
 
     <Fact>
+    Public Sub AFormulaSavedOnTwoLinesLoadsWhole()
+        SaveFormula("Two lines", "Close above" & vbCrLf & "yesterday", "close > close[1]" & vbCrLf & "and volume > 0", 3, False)
+        Dim Desc As String = "", Formula As String = "", Index As Integer
+        LoadFormula("Two lines", Desc, Formula, Index)
+        Assert.Equal("close > close[1] and volume > 0", Formula)
+        Assert.Equal("Close above yesterday", Desc)
+        Assert.Equal(3, Index)
+    End Sub
+
+    <Fact>
     Public Sub FormulaListAddsAndDeletesAFormulaInFormulaeXml()
         Using fList As New frmFormulaList
             Dim Saved As Integer
