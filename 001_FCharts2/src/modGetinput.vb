@@ -28,6 +28,8 @@ Public Module modGetinput
             GetInput = ""
         End If
 
+        If f IsNot Nothing Then f.Dispose()
+
         Exit Function
 
 GetInputError:
