@@ -22,7 +22,9 @@ Public Module modImporterSubs
 
         Try
             frm = New frmImportPSM
-            DiagResponse = frm.ShowDialog()
+            Using frm
+                DiagResponse = frm.ShowDialog()
+            End Using
 
             If DiagResponse = DialogResult.OK Then
                 ShowPSM = True
