@@ -44,10 +44,11 @@ Public Module modSubsRatings
         Try
 
             If FCVar.Registered Then
-                Dim frmR As New frmRatingTitles
-                If frmR.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                    ret = True
-                End If
+                Using frmR As New frmRatingTitles
+                    If frmR.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                        ret = True
+                    End If
+                End Using
             End If
 
         Catch ex As Exception
