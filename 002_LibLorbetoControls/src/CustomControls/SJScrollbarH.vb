@@ -172,8 +172,8 @@ Public Class SJScrollbarH
             Return Me.moMinimum
         End Get
         Set(ByVal Value As Integer)
-            ' Changing Minimum does not re-clamp the current Value.
             Me.moMinimum = Value
+            If moValue < Value Then moValue = Value
             UserMin = Value
             Me.Invalidate()
         End Set
@@ -348,7 +348,7 @@ Public Class SJScrollbarH
 
     ''' <summary>
     ''' Maps moValue onto the pixel range. Example: value 45, real range 91, pixel range 201 gives
-    ''' 45 / 91 * 201 = 99.4, rounded to 99. A zero real range puts the thumb at 0.
+    ''' 45 / 91 * 201 = 99.4, rounded to 99. A real range equal to Minimum puts the thumb at 0.
     ''' </summary>
     Private Sub SetThumbLeft()
         Dim nPixelRange As Integer = GetPixelRange()
@@ -356,9 +356,9 @@ Public Class SJScrollbarH
 
         Dim nPercentage As Single = 0.0
 
-        If nRealRange <> 0 Then
-            ' The ratio is measured from zero, not from Minimum.
-            nPercentage = moValue / nRealRange
+        If nRealRange <> Minimum Then
+            ' The ratio is measured from Minimum.
+            nPercentage = (moValue - Minimum) / (nRealRange - Minimum)
         End If
 
         Dim nNewThumbLeft As Single = nPercentage * nPixelRange
@@ -398,6 +398,8 @@ Public Class SJScrollbarH
         e.Graphics.FillRectangle(WhiteBrush, New Rectangle(Me.LeftArrowImage.Width, 0, Me.Width - Me.RightArrowImage.Width, 1))
         e.Graphics.FillRectangle(WhiteBrush, New Rectangle(Me.LeftArrowImage.Width, Me.Height - 1, Me.Width - Me.RightArrowImage.Width, 1))
         e.Graphics.FillRectangle(DarkBrush, New Rectangle(Me.LeftArrowImage.Width, 1, Me.Width - Me.RightArrowImage.Width, Me.Height - 2))
+        DarkBrush.Dispose()
+        WhiteBrush.Dispose()
 
         ' Drawn before the right arrow so the arrow stays on top of the thumb.
         DrawThumb(e)
@@ -405,9 +407,8 @@ Public Class SJScrollbarH
 
         If RightArrowImage IsNot Nothing Then e.Graphics.DrawImage(RightArrowImage, New Rectangle(New Point(CInt(Me.Width - Me.RightArrowImage.Width), 0), New Size(Me.RightArrowImage.Width, Me.Height)))
 
-        ' Tint laid over everything already drawn, sized from the clip rectangle and anchored at
-        ' the origin.
-        e.Graphics.FillRectangle(ThumbBrush, New RectangleF(0, 0, e.ClipRectangle.Width, e.ClipRectangle.Height))
+        ' Tint laid over everything already drawn, covering the clip rectangle.
+        e.Graphics.FillRectangle(ThumbBrush, e.ClipRectangle)
 
     End Sub
 
@@ -479,7 +480,7 @@ Public Class SJScrollbarH
             Dim r1 As New Rectangle(New Point(0, 1), New Size(LeftArrowImage.Width, LeftArrowImage.Height))
             Dim r2 As New Rectangle(New Point(LeftArrowImage.Width + nTrackWidth, 1), New Size(LeftArrowImage.Width, LeftArrowImage.Height))
             Dim r3 As New Rectangle(New Point(LeftArrowImage.Width, 1), New Size(moThumbLeft, LeftArrowImage.Height))
-            Dim r4 As New Rectangle(New Point(moThumbLeft + CalcThumbWidth, 1), New Size(r2.Left, LeftArrowImage.Height))
+            Dim r4 As New Rectangle(New Point(LeftArrowImage.Width + moThumbLeft + CalcThumbWidth, 1), New Size(r2.Left, LeftArrowImage.Height))
 
             ' Arrows are tested before the track, so they win where rectangles overlap. The repeat
             ' timer starts only if the first step moved the value, so holding at an end starts
@@ -526,9 +527,9 @@ Public Class SJScrollbarH
 
         Select Case Dir
             Case ArrowDirection.Left
-                ' The lower bound here is zero, not Minimum.
-                If (moValue - ScrollAmount) < 0 Then
-                    moValue = 0
+                ' The lower bound here is Minimum.
+                If (moValue - ScrollAmount) < Minimum Then
+                    moValue = Minimum
                 Else
                     moValue -= ScrollAmount
                 End If
@@ -577,8 +578,8 @@ Public Class SJScrollbarH
             If nRealRange > 0 AndAlso nPixelRange > 0 Then
                 Dim nNewThumbLeft As Integer = X - (Me.LeftArrowImage.Width + nClickPoint)
 
-                ' Clamping to 0 through the pixel range keeps the derived value within 0 through
-                ' the real range, which is why moValue is written directly here.
+                ' Clamping to 0 through the pixel range keeps the derived value within Minimum
+                ' through the real range, which is why moValue is written directly here.
                 If nNewThumbLeft < 0 Then
                     nNewThumbLeft = 0
                 ElseIf nNewThumbLeft > nPixelRange Then
@@ -590,7 +591,7 @@ Public Class SJScrollbarH
 
                 If nNewThumbLeft <> moThumbLeft Then
                     moThumbLeft = nNewThumbLeft
-                    Dim nNewValue As Single = moThumbLeft / nPixelRange * nRealRange
+                    Dim nNewValue As Single = Minimum + moThumbLeft / nPixelRange * (nRealRange - Minimum)
                     moValue = CInt(nNewValue)
                     ' Processes queued window messages, so other handlers can run before this
                     ' returns.
@@ -644,12 +645,13 @@ Public Class SJScrollbarH
         ' Channel colour with its alpha replaced by 120 of 255, so the overlay is partly
         ' transparent.
         Dim BrushColor As Color = Color.FromArgb(FirstRepeatInterval, Me.moChannelColor)
+        ThumbBrush.Dispose()
         ThumbBrush = New SolidBrush(BrushColor)
 
     End Sub
 
     Public Event KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-    Private Sub CustomScrollbar_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub CustomScrollbar_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
         RaiseEvent KeyUp(sender, e)
     End Sub
 
@@ -668,6 +670,7 @@ Public Class SJScrollbarH
     End Sub
 
     Private Sub CustomScrollbar_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        If Me.LeftArrowImage IsNot Nothing AndAlso Me.RightArrowImage IsNot Nothing Then Call Me.SetThumbLeft()
         Me.Invalidate()
     End Sub
 

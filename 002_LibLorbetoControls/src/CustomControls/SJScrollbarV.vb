@@ -251,12 +251,14 @@ Public Class SJScrollbarV
         e.Graphics.FillRectangle(WhiteBrush, New Rectangle(0, Me.UpArrowImage.Height, 1, Me.Height - Me.DownArrowImage.Height))
         e.Graphics.FillRectangle(WhiteBrush, New Rectangle(Me.Width - 1, Me.UpArrowImage.Height, 1, Me.Height - Me.DownArrowImage.Height))
         e.Graphics.FillRectangle(DarkBrush, New Rectangle(1, Me.UpArrowImage.Height, Me.Width - 2, Me.Height - Me.DownArrowImage.Height))
+        DarkBrush.Dispose()
+        WhiteBrush.Dispose()
 
         DrawThumb(e)
 
         If DownArrowImage IsNot Nothing Then e.Graphics.DrawImage(DownArrowImage, New Rectangle(New Point(0, Me.Height - Me.DownArrowImage.Height), New Size(Me.Width, Me.DownArrowImage.Height)))
 
-        e.Graphics.FillRectangle(ThumbBrush, New RectangleF(0, 0, e.ClipRectangle.Width, e.ClipRectangle.Height))
+        e.Graphics.FillRectangle(ThumbBrush, e.ClipRectangle)
 
     End Sub
 
@@ -393,7 +395,12 @@ Public Class SJScrollbarV
 
     Private Sub SetupBrushTint()
         ' Channel colour at alpha 120 of 255, so the overlay is partly transparent.
+        ThumbBrush.Dispose()
         ThumbBrush = New SolidBrush(Color.FromArgb(FirstRepeatInterval, Me.moChannelColor))
+    End Sub
+
+    Private Sub CustomScrollbar_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        If Me.UpArrowImage IsNot Nothing AndAlso Me.DownArrowImage IsNot Nothing Then Call Me.SetThumbTop()
     End Sub
 
 End Class
