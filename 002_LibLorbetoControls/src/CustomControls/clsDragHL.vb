@@ -42,10 +42,13 @@ Namespace CustomControls
                     ClearHighlight(C)
                     Highlight = Bounds
                     Dim G As Graphics = C.CreateGraphics()
-                    G.FillRectangle(New SolidBrush(Color.FromArgb(64, mvarHLFG)), Highlight)
+                    Dim B As New SolidBrush(Color.FromArgb(64, mvarHLFG))
+                    G.FillRectangle(B, Highlight)
                     G.DrawRectangle(P, Highlight)
 
                     G.Dispose()
+                    B.Dispose()
+                    P.Dispose()
 
                     Application.DoEvents()
                 End If
