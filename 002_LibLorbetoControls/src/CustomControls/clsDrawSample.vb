@@ -32,6 +32,7 @@ Namespace CustomControls
             ' past the edges is clipped.
             G.DrawString(strText, F, br, 1.0!, 1.0!)
             G.Dispose()
+            br.Dispose()
 
             P.Image = TextSample
 
@@ -52,6 +53,7 @@ Namespace CustomControls
             G.SmoothingMode = SmoothingMode.HighQuality
             G.DrawString(strText, F, br, 1.0!, 1.0!)
             G.Dispose()
+            br.Dispose()
 
             P.Image = TextSample
 
