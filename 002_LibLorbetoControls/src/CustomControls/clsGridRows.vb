@@ -101,9 +101,10 @@ Public Class clsGridRows
     '-----------------------------------------------------------------
     Public Overloads Function Remove(Index As Integer) As Boolean
         Try
-            ' Unlike the key and row overloads, this one does not call RenumberRows itself. Any
+            ' Like the key and row overloads, this one renumbers unless suppressed. Any
             ' exception is returned as False.
             MyBase.Remove(Index)
+            If Not Suppressed() Then RenumberRows()
             Return True
         Catch ex As Exception
             Return False
