@@ -27,7 +27,7 @@ Public Class clsRowComparer
                     Else
                         Return -1
                     End If
-                ElseIf cCell1.Text = cCell2.Text Then
+                ElseIf Val(cCell1.Text) = Val(cCell2.Text) Then
                     Return 0
                 Else
                     If SortOrder = SortOrder.Descending Then
