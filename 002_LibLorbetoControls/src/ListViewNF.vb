@@ -40,8 +40,10 @@ Public Class ListViewNF
                 Case HorizontalAlignment.Right
                     sf.Alignment = StringAlignment.Far
             End Select
-            e.Graphics.FillRectangle(New SolidBrush(DimOrBrighten(BackColor, 5)), e.Bounds)
-            e.Graphics.DrawString(e.Header.Text, e.Font, New SolidBrush(DimOrBrighten(e.ForeColor, 5)), e.Bounds, sf)
+            Using backBrush As New SolidBrush(DimOrBrighten(BackColor, 5)), foreBrush As New SolidBrush(DimOrBrighten(e.ForeColor, 5))
+                e.Graphics.FillRectangle(backBrush, e.Bounds)
+                e.Graphics.DrawString(e.Header.Text, e.Font, foreBrush, e.Bounds, sf)
+            End Using
         End Using
     End Sub
 
