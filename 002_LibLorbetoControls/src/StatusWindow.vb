@@ -107,12 +107,15 @@ Public Class StatusWindow
                 CreateImage = True
             End If
             If CreateImage Then
+                Dim OldImage As Image = Pic.BackgroundImage
                 Pic.BackgroundImage = New Bitmap(Pic.ClientSize.Width, Pic.ClientSize.Height)
+                If OldImage IsNot Nothing Then OldImage.Dispose()
             End If
             ' e.g. 301 pixels / 18 gives 16.7, stored as 17.
             RowsVisible = Pic.BackgroundImage.Height / RowHeight
         Catch ex As Exception
             ' Reached e.g. when the client area has zero width or height.
+            If Pic.BackgroundImage IsNot Nothing Then Pic.BackgroundImage.Dispose()
             Pic.BackgroundImage = New Bitmap(50, 50)
         End Try
     End Sub
