@@ -62,6 +62,18 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub PriceScaleKeepsTheHighestHighInside()
+        ' Highs 6 and 30.1 over lows from 4: whole-number steps, and the top must not be rounded down to 30.
+        WritePrices("AAA", 5, 29.1)
+        Using f As New frmChart("1", "")
+            f.cmbCode.Text = "AAA"
+            f.ClickedShow()
+            Assert.True(f.cCharts(0).cVar.ChartHigh >= 30.1)
+            Assert.True(f.cCharts(0).cVar.ChartLow <= 4)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TickerWithNoPricesWipesBothPanesAndShowsTheMessage()
         LoadColours()
         WritePrices("AAA", Rising(10, 39))
@@ -136,6 +148,27 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub SmoothedRsiMoneyFlowAndAdxFollowTheNewestBars()
+        ' Wilder's RSI over 2 changes: each new change is smoothed into the averages.
+        Dim RSI As New clsCalcRSIAvg
+        RSI.CalcRSI({10, 11, 10.5, 12, 11, 13}, 2, 2, 0, 5)
+        Assert.Equal(81.63, RSI.RSI(5), 2)
+
+        ' Money flow over 2 bars: at bar 3 the rise to 12 against the fall to 11, at bar 4 two falls.
+        Dim MFI As New clsCalcMFI
+        MFI.CalcMFI({10, 11, 12, 11, 10}, {1, 1, 1, 1, 1}, 2, 0, 4)
+        Assert.Equal(52.174, MFI.Value1(3), 3)
+        Assert.Equal(0.0, MFI.Value1(4), 3)
+
+        ' A steady rise has no down movement: +DI 50 and ADX 100.
+        Dim Lows() As Double = Rising(10, 19)
+        Dim DMI As New clsCalcDMI
+        DMI.Calc(Lows.Select(Function(l) l + 2).ToArray, Lows, Lows.Select(Function(l) l + 1).ToArray, 3, 3, 0, 9)
+        Assert.Equal(50.0, DMI.PDISUM(9), 3)
+        Assert.Equal(100.0, DMI.ADX(9), 2)
+    End Sub
+
+    <Fact>
     Public Sub FormulaBoxesMarkTheirBarsAndTheParserReportsASyntaxError()
         WritePrices("AAA", 10, 10, 13, 11, 14, 9)
         Using f As New frmChart("1", "AAA")
@@ -175,6 +208,44 @@ Public Class ChartTests
         Dim P As New clsParser("test")
         P.SetFormula("udi1 + close[udi1]")
         Assert.Equal(14.0, CDbl(P.Evaluate(PD, 3)))
+    End Sub
+
+    <Fact>
+    Public Sub OverlayLineAfterALineColouredBySignKeepsItsOwnColour()
+        WritePrices("AAA", Rising(10, 39))
+        UDIDB = New clsUDIs
+        UDIDB.AddUDI(New clsUDI With {.ID = "UDI1", .Name = "Sign", .Text = "close - 25", .ColourPosNeg = True,
+                                      .UpColour = Color.Green, .DownColour = Color.Red, .LineColour = Color.Blue})
+        Dim OldColour As Color = SMA1Colour
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            Dim C As clsChart = f.cCharts(0)
+            SMA1Colour = Color.Orange
+            ' Orange where the SMA1 line crosses the last bar's X, which nothing else reaches.
+            Dim SMAIsOrange = Function() As Boolean
+                                  Dim B As Bitmap = CType(C.PB.Image, Bitmap)
+                                  Dim Rec As Integer = C.chOpt.LastRecord
+                                  Dim X As Integer = CInt(C.chBorders.LeftSide + C.cVar.PxPerDate * (Rec - C.chOpt.FirstRecord))
+                                  Dim Y As Integer = CInt(C.chBorders.TopOfChart + C.cVar.YFromTop(f.PriceData.SMA1(Rec), False))
+                                  Return Enumerable.Range(X - 2, 3).Any(Function(px) Enumerable.Range(Y - 2, 5).Any(
+                                      Function(py) Math.Abs(B.GetPixel(px, py).GetHue - Color.Orange.GetHue) < 10 And B.GetPixel(px, py).GetSaturation > 0.5))
+                              End Function
+            Try
+                C.ChartSettings.Overlays.ActivateOverlay(eOverlays.REDVSGREEN)
+                C.ChartSettings.Overlays.ActivateOverlay(eOverlays.SMA1OVERLAY)
+                C.Redraw()
+                Assert.True(SMAIsOrange())
+
+                C.ChartSettings.Overlays.DeactivateOverlay(eOverlays.REDVSGREEN)
+                C.ChartSettings.Overlays.DeactivateOverlay(eOverlays.SMA1OVERLAY)
+                C.ChartSettings.Overlays.ActivateUDI("UDI1")
+                C.ChartSettings.Overlays.ActivateOverlay(eOverlays.SMA1OVERLAY)
+                C.Redraw()
+                Assert.True(SMAIsOrange())
+            Finally
+                SMA1Colour = OldColour
+            End Try
+        End Using
     End Sub
 
     <Fact>
@@ -223,6 +294,33 @@ Public Class ChartTests
             Assert.True(Drawn.cX(0) < Drawn.cX(1) And Drawn.cY(0) < Drawn.cY(1))
             Assert.Equal({Drawn.cX(0), Drawn.cX(1)}, {L.cX(0), L.cX(1)})
             Assert.Equal(Drawn.cY(1), L.cY(1), 4)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TrendLineDialogKeepsItsPricesWhereTheDecimalPointIsAComma()
+        Dim OldCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Using f As New frmAddTrendLine With {.Date1 = #1/2/2024#, .Date2 = #1/9/2024#, .Price1 = 12.5D, .Price2 = 13.25D}
+                f.Show()
+                ' The first price stays as the dialog wrote it; the second is typed with a period.
+                f.txtPrice_1.Text = "14.75"
+                f.cmdOK.PerformClick()
+                Assert.Equal({12.5D, 14.75D}, {f.Price1, f.Price2})
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = OldCulture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LineColourDialogKeepsTheStoredThickness()
+        Using f As New frmLinesColours
+            f.SetColourAndStyle(New clsLinesColour With {.Colour = Color.Red, .DefaultColour = Color.Black, .Thickness = 2})
+            f.Show()
+            f.cmdOK.PerformClick()
+            Assert.Equal(2, f.NewThickness)
         End Using
     End Sub
 

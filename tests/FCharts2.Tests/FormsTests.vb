@@ -29,6 +29,16 @@ Public Class FormsTests
     End Sub
 
     <Fact>
+    Public Sub AFormulaSavedOnTwoLinesLoadsWhole()
+        SaveFormula("Two lines", "Close above" & vbCrLf & "yesterday", "close > close[1]" & vbCrLf & "and volume > 0", 3, False)
+        Dim Desc As String = "", Formula As String = "", Index As Integer
+        LoadFormula("Two lines", Desc, Formula, Index)
+        Assert.Equal("close > close[1] and volume > 0", Formula)
+        Assert.Equal("Close above yesterday", Desc)
+        Assert.Equal(3, Index)
+    End Sub
+
+    <Fact>
     Public Sub FormulaListAddsAndDeletesAFormulaInFormulaeXml()
         Using fList As New frmFormulaList
             Dim Saved As Integer
@@ -195,6 +205,34 @@ Public Class FormsTests
                 Assert.Equal("Close greater than Previous Close", fBuilder.EnteredFormula)
             End Using
         Next
+    End Sub
+
+    <Fact>
+    Public Sub PositionSizerUseCloseBuysAtTheLastClose()
+        WritePrices(New clsEODDB, "PSZ", 9, 10)
+        cCo.CompanyByCode("PSZ").TargetBuy = 8
+        Using Sizer As New frmPositionSizer
+            Sizer.SetTicker("PSZ")
+            Sizer.Show()
+            Sizer.cmdUseClose.PerformClick()
+            Assert.Equal(10.0, Val(Sizer.txtTargetBuyValue.Text))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditingATransactionKeepsItsTime()
+        WritePrices(New clsEODDB, "TRX", 10)
+        Dim At As Date = Today.AddHours(If(Now.Hour = 9, 15, 9)).AddMinutes(30)
+        Dim Co As clsCompany = cCo.CompanyByCode("TRX")
+        Dim Tran As New clsTran With {.TranType = eTranTypes.eBuy, .TranDate = At, .Qty = 100, .Ea = 10}
+        Co.AddTrans(Tran, False)
+        ' The steps of EditTransaction, with the form shown and saved unchanged.
+        Using Edit As New frmStockTran
+            Edit.DataToForm(Co, Tran)
+            Edit.Show()
+            Edit.FormToData(Co, Tran.ID)
+        End Using
+        Assert.Equal(At, Co.TranByID(Tran.ID).TranDate)
     End Sub
 
 End Class
