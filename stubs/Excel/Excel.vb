@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft Excel ("Excel.Application"), which the intraday collector's Excel feed
-' reaches through COM late binding (frmIntradayCollect.vb, frmIntraday.6.vb). Excel and COM are not
+' reaches through COM late binding (frmIntradayCollect.vb, frmIntraday.DDEAndExcel.vb). Excel and COM are not
 ' to be had here. Compiled into FCharts2 (FCharts2.vbproj: <Compile Include="..\..\stubs\Excel\*.vb" />).
 ' Only the members the collector calls: Application, Workbooks (Count, item, Name), Worksheets
 ' (Count, item, Name, Calculate, Range(...).Value), Visible and Quit. The "running" Excel is the one
