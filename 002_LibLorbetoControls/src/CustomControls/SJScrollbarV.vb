@@ -231,7 +231,7 @@ Public Class SJScrollbarV
         Return moMaximum - (LargeChange - SmallChange)
     End Function
     Private Function GetTrackHeight() As Integer
-        Return CInt(Me.Height - (Me.UpArrowImage.Height + Me.DownArrowImage.Height) + 1)
+        Return Me.Height - (Me.UpArrowImage.Height + Me.DownArrowImage.Height) + 1
     End Function
     Private Function GetPixelRange() As Integer
         Return GetTrackHeight() - CalcThumbHeight()
