@@ -159,7 +159,7 @@ Namespace SJFile
         Public Function TextFileIntoArray(Filename As String, Unicode As Boolean) As String()
             Dim s As String = ""
             LoadTextFile(Filename, s, Unicode)
-            Return s.Replace(vbCrLf, vbLf).Split(New Char() {CChar(vbLf)})
+            Return s.Replace(vbCrLf, vbLf).Split(New Char() {ControlChars.Lf})
         End Function
 
         ''' <summary>Writes Data as the whole file, creating its folder; False on failure.</summary>

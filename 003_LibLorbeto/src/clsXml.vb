@@ -158,7 +158,7 @@ Namespace XMLClasses
         ''' <summary>A fixed-length text field from an old binary file: the bytes up to the first zero, trimmed.</summary>
         Public Function ByteArrayToString(Bytes() As Byte) As String
             Dim s As String = Text.Encoding.Default.GetString(Bytes)
-            Dim p As Integer = s.IndexOf(ChrW(0))
+            Dim p As Integer = s.IndexOf(ControlChars.NullChar)
             If p >= 0 Then s = s.Substring(0, p)
             Return s.Trim
         End Function

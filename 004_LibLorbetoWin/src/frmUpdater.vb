@@ -78,7 +78,7 @@ Public Class frmUpdater
 
     ' The first non-blank line of the version file.
     Private Function ReadVersion(VersionFile As String) As String
-        For Each Line As String In VersionFile.Split(New Char() {ChrW(10), ChrW(13)}, StringSplitOptions.RemoveEmptyEntries)
+        For Each Line As String In VersionFile.Split(New Char() {ControlChars.Lf, ControlChars.Cr}, StringSplitOptions.RemoveEmptyEntries)
             If Line.Trim <> "" Then Return Line.Trim
         Next
         Return ""
