@@ -22,8 +22,8 @@ Public Class clsImportASXCompanyFile
 
     Dim Entries() As String
     Dim Parts() As String
-    Dim Ticker As String
-    Dim Title As String
+    Dim CompanyName As String
+    Dim Code As String
     Dim Market As String
     Dim Market2 As String
     Dim Co As clsCompany
@@ -39,29 +39,29 @@ Public Class clsImportASXCompanyFile
     For i = 0 To UBound(Entries)
       Parts = Split(Entries(i), ",") 'Sections will be delimited by a comma
       If UBound(Parts) = 2 Then
-        Ticker = cText.RemoveQuotes(Parts(0))
-        Title = cText.RemoveQuotes(Parts(1))
+        CompanyName = cText.RemoveQuotes(Parts(0))
+        Code = cText.RemoveQuotes(Parts(1))
         Market = cText.RemoveQuotes(Parts(2))
-        If LCase$(Ticker) = "company name" Then Title = ""
+        If LCase$(CompanyName) = "company name" Then Code = ""
 
       ElseIf UBound(Parts) = 4 Then ' it is a long format file
-        Ticker = cText.RemoveQuotes(Parts(1)) : Ticker = Replace(Ticker, ",", " ")
-        Title = Replace(Parts(2), ",", "")
+        CompanyName = cText.RemoveQuotes(Parts(1)) : CompanyName = Replace(CompanyName, ",", " ")
+        Code = Replace(Parts(2), ",", "")
         Market = cText.RemoveQuotes(Parts(3)) ' get current market name
       End If
 
-        If Trim$(Title) <> "" Then
+        If Trim$(Code) <> "" Then
           ' With DoNotAddNewCompanies set, unknown keys are not added, so the check below skips
           ' them.
-          If cCo.TickerExists(Title) = False Then
+          If cCo.TickerExists(Code) = False Then
             If DoNotAddNewCompanies = False Then
-              cCo.AddTicker(Title)
+              cCo.AddTicker(Code)
             End If
           End If
 
           ' Update Company Stuff
-          If cCo.TickerExists(Title) = True Then
-            Co = cCo.CompanyOrNothing(Title)
+          If cCo.TickerExists(Code) = True Then
+            Co = cCo.CompanyOrNothing(Code)
 
             ' The market name is looked up as a company title, and its Ticker becomes the sector.
             Market2 = cCo.CompanyByTitleOrBlank(Market).Ticker
@@ -70,14 +70,14 @@ Public Class clsImportASXCompanyFile
             End If
 
             ' now remove extra spaces in company name
-            Ticker = Replace(Ticker, "&amp;", "&")
+            CompanyName = Replace(CompanyName, "&amp;", "&")
             ' Collapses runs of spaces, e.g. "A   B" becomes "A B".
-            Do While InStr(Ticker, "  ") <> 0
-              Ticker = Replace(Ticker, "  ", " ")
+            Do While InStr(CompanyName, "  ") <> 0
+              CompanyName = Replace(CompanyName, "  ", " ")
             Loop
-            If Ticker <> cCo.CompanyTitle(Title) Then
-              Co = cCo.CompanyOrNothing(Title)
-              Co.Title = Ticker
+            If CompanyName <> cCo.CompanyTitle(Code) Then
+              Co = cCo.CompanyOrNothing(Code)
+              Co.Title = CompanyName
             End If
           End If
         End If
