@@ -101,11 +101,7 @@ Friend Class frmSetupNews
 
 47:     For Each poItem In cNewsDB
 48:         MaxCount = MaxCount + 1
-49:         If poItem.NewsTicker = "@" Then
-50:             Me.lstNews.Items.Add(Format(poItem.NewsDate, NewsDateFormat) & " - " & poItem.NewsTicker & " : " & poItem.NewsDetails)
-51:         Else
-52:             Me.lstNews.Items.Add(Format(poItem.NewsDate, NewsDateFormat) & " - " & poItem.NewsTicker & " : " & poItem.NewsDetails)
-53:         End If
+49:         Me.lstNews.Items.Add(Format(poItem.NewsDate, NewsDateFormat) & " - " & poItem.NewsTicker & " : " & poItem.NewsDetails)
 54:         If MaxIndex = 0 And poItem.NewsDate >= Now Then
 55:             MaxIndex = MaxCount
 56:         End If
