@@ -599,7 +599,6 @@ Partial Public Class frmChart
     ''' </summary>
     Private Sub DeleteLayout(ByVal strLayoutName As String, ByVal SuppressWarning As Boolean)
         Dim enAns As MsgBoxResult
-        Dim strDeletedName As String = strLayoutName
 
         If strLayoutName = FCSubs.DefaultLayoutName() Then
             MsgBox("You can't delete the Default layout")
@@ -618,14 +617,12 @@ Partial Public Class frmChart
         ' it.
         cFile.EraseFile(System.IO.Path.Combine(LAYOUT_PATH, strLayoutName & ".xml"))
 
-        strLayoutName = FCSubs.DefaultLayoutName()
-
         FillLayoutCombo()
-        LoadLayout(strLayoutName)
+        LoadLayout(FCSubs.DefaultLayoutName())
 
         RedrawExistingChartsUsingLayout()
 
-        RaiseEvent DeletedLayout(strDeletedName)
+        RaiseEvent DeletedLayout(strLayoutName)
 
     End Sub
 
