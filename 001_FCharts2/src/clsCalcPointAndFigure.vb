@@ -75,6 +75,7 @@ Public Class clsCalcPointAndFigure
             cLog.AddAction("Unable to determine high & low", System.Reflection.MethodBase.GetCurrentMethod())
             Exit Function
         End If
+        ' For example, a highest high of 75 gives a 0.5 box. BoxPrice below needs the size.
         If NewBoxSize <> 0 Then mvarBoxSize = NewBoxSize Else mvarBoxSize = DetermineBoxSize(cHighLow.HighestHigh)
         mvarLowestLow = BoxPrice(cHighLow.LowestLow, True)
         mvarHighestHigh = BoxPrice(cHighLow.HighestHigh, False)
@@ -102,12 +103,6 @@ Public Class clsCalcPointAndFigure
             ' tracks the highest up-column top.
             dBoxSize = mvarHighestHigh
 
-            If NewBoxSize <> 0 Then
-                mvarBoxSize = NewBoxSize
-            Else
-                ' For example, a highest high of 75 gives a 0.5 box.
-                mvarBoxSize = DetermineBoxSize(cHighLow.HighestHigh)
-            End If
             objPFCol = New clsPFCol
             dNewPrice = 0
             dNewPriceBoxes = 0
