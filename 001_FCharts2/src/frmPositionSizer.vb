@@ -112,9 +112,8 @@ L0:
             Call ReadLastPriceIntoCompany(CurrentTicker)
         End If
 
-        txtTargetBuyValue.Text = tCo.TargetBuy
-        txtTargetSell.Text = tCo.TargetSell
         txtTargetBuyValue.Text = tCo.LastClose
+        txtTargetSell.Text = tCo.TargetSell
 
         txtPositionValue.Text = txtDefaultParcel.Text
 
