@@ -106,11 +106,9 @@ Public Class clsCompany
                     ' added.
                     colTrans.Add(cTran, Key, , CStr(cLast.ID))
                 End If
-                ' A transaction added to an empty collection takes the branch above and gets no
-                ' recalc, whatever SuppressRecalc says.
-                If SuppressRecalc = False Then
-                    RecalcHoldings()
-                End If
+            End If
+            If SuppressRecalc = False Then
+                RecalcHoldings()
             End If
         Catch ex As Exception
             ' Any failure, such as a duplicate key, is logged and swallowed. The caller gets no

@@ -163,4 +163,15 @@ Public Class DataTests
         Assert.False(Back.NewsOnDate("AAA", #3/11/2026#))
     End Sub
 
+    <Fact>
+    Public Sub FirstTransactionOfACompanyUpdatesItsHolding()
+        cCo.AddNewCompany("AAA", "Alpha Ltd")
+        With cCo.CompanyByCode("AAA")
+            .AddTrans(New clsTran With {.TranType = eTranTypes.eBuy, .TranDate = Today, .Qty = 100, .Ea = 2}, False)
+            Assert.Equal(100, .QtyHeld)
+            Assert.True(.Held)
+            Assert.Equal(200.0, .TotalPaid)
+        End With
+    End Sub
+
 End Class
