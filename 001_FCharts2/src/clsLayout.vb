@@ -303,7 +303,7 @@ Public Class clsLayout
         sb.AppendLine(strData)
         strData = vbTab & cXML.EncloseBool(mvarSequential34, "<Sequential34>", "</Sequential34>")
         sb.AppendLine(strData)
-        strData = vbTab & cXML.EncloseBool(mvarSequential34, "<Sequential34>", "</Sequential34>")
+        strData = vbTab & cXML.Enclose(mvarID, "<ID>", "</ID>")
         sb.AppendLine(strData)
 
         ' Only written when a second code is set.

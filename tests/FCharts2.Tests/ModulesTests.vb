@@ -188,4 +188,16 @@ Public Class ModulesTests
         Assert.Equal(Y2, Line.DY(1), 3)
     End Sub
 
+    <Fact>
+    Public Sub ALayoutReadBackFromItsXmlKeepsItsID()
+        Dim Layout As New clsLayout
+        Layout.ID = "Mine"
+        Layout.Sequential34 = True
+
+        Dim Back As New clsLayout
+        Back.CreateFromXML(Layout.DataAsXML())
+        Assert.Equal("Mine", Back.ID)
+        Assert.True(Back.Sequential34)
+    End Sub
+
 End Class
