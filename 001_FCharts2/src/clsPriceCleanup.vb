@@ -153,6 +153,7 @@ Error_Handler:
         Resume Next
     End Sub
     Public Function DeletePricesOn(sDate As Date, ByVal Intraday As Boolean) As Boolean
+        On Error GoTo Error_Handler
         Dim c As clsCompany
         Dim sKey As String
         Dim coll As New Collection

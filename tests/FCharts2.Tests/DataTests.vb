@@ -163,4 +163,22 @@ Public Class DataTests
         Assert.False(Back.NewsOnDate("AAA", #3/11/2026#))
     End Sub
 
+    <Fact>
+    Public Sub DeletingPricesOnADateCarriesOnPastACompanyThatFails()
+        Dim EOD As New clsEODDB
+        WritePrices(EOD, "AAA", 10, 11)
+        WritePrices(EOD, "BBB", 10, 11)
+        ' A volume too large for an Integer stops AAA's file from loading.
+        File.WriteAllText(EOD.PriceFileWithPath("AAA"), File.ReadAllText(EOD.PriceFileWithPath("AAA")).Replace("<V>1000</V>", "<V>3000000000</V>"))
+
+        Dim Cleaner As New clsPriceCleanup
+        Dim Finished As Boolean
+        AddHandler Cleaner.Finished, Sub() Finished = True
+        Cleaner.DeletePricesOn(Today, False)
+
+        Assert.True(Finished)
+        Assert.False(Application.UseWaitCursor)
+        Assert.DoesNotContain("<D>" & Today.ToString("yyyy-MM-dd") & "</D>", File.ReadAllText(EOD.PriceFileWithPath("BBB")))
+    End Sub
+
 End Class
