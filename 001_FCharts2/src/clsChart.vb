@@ -84,9 +84,9 @@ Public Class clsChart
         ChartIndex = Index
         picStatus = StatusPicture
         PriceData = PriceDataClass
-        ' Only the ticker is stored here. The company is looked up when Redraw is given a
-        ' different ticker.
+        ' The company is looked up with the ticker, so a Redraw of that same ticker has it.
         CurrentTicker = PriceDataClass.Ticker
+        mvarCurrentCompany = cCo.CompanyByCode(CurrentTicker)
         PB.Cursor = Cursors.Cross
 
         PB.Parent = Pnl
@@ -193,7 +193,7 @@ Public Class clsChart
 
         ElseIf Ticker <> "" Then
             ' mvarCurrentCompany is looked up here, when a different ticker is passed in, and by
-            ' Draw. The constructor sets CurrentTicker without looking up the company.
+            ' Draw and the constructor, which set CurrentTicker.
             If CurrentTicker <> Ticker Then
                 ' ' look for it now
                 CurrentTicker = Ticker

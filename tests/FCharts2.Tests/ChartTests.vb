@@ -324,4 +324,19 @@ Public Class ChartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ChartBuiltOnLoadedPricesRedrawsItsTickerAtTheCompanysFixedScale()
+        WritePrices("AAA", Rising(10, 39))
+        cCo.CompanyByCode("AAA").FixedScale = True
+        cCo.CompanyByCode("AAA").FixedUpperScale = 100
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            ' A chart made on the loaded prices, as the print chart is, redrawn for the same ticker.
+            Dim C As New clsChart(-1, New PictureBox, f.PriceData)
+            C.ApplySettings(f.cCharts(0).ChartSettings)
+            Assert.True(C.Redraw("AAA"))
+            Assert.True(C.cVar.ChartHigh >= 100)
+        End Using
+    End Sub
+
 End Class
