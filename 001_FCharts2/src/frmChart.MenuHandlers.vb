@@ -439,7 +439,7 @@ L0:
     Private Sub picStatus_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles picStatus.MouseMove
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Left Then
             If MovingStatus Then
-                PlaceStatus()
+                PlaceStatus(eventArgs.X)
             End If
         End If
 
@@ -450,7 +450,7 @@ L0:
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Left Then
             If MovingStatus Then
                 MovingStatus = False
-                PlaceStatus()
+                PlaceStatus(eventArgs.X)
             End If
         End If
 
@@ -461,9 +461,11 @@ L0:
 
     End Sub
 
-    Private Sub PlaceStatus()
+    Private Sub PlaceStatus(ByVal X As Single)
         Dim newStatusLeft As Single
         On Error GoTo L0
+        ' The grabbed point stays under the pointer, kept between the two edges below.
+        newStatusLeft = picStatus.Left + X - xOffset
         If newStatusLeft > 0 Then newStatusLeft = 0
         If newStatusLeft < picTickDetails.Width - picStatus.Width Then newStatusLeft = picTickDetails.Width - picStatus.Width
         picStatus.Left = newStatusLeft

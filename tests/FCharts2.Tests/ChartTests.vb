@@ -339,4 +339,23 @@ Public Class ChartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub StatusStripFollowsALeftDragAndStopsAtItsEdges()
+        WritePrices("AAA", Rising(10, 39))
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            f.Show()
+            Dim S As PictureBox = Ctl(Of PictureBox)(f, "picStatus")
+            Dim Mouse = Sub(Name As String, X As Integer)
+                            GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, {New MouseEventArgs(MouseButtons.Left, 1, X, 5, 0)})
+                        End Sub
+            ' Grabbed at 100 and dragged 60 to the left, then dragged right past the left edge.
+            Mouse("OnMouseDown", 100)
+            Mouse("OnMouseMove", 40)
+            Assert.Equal(-60, S.Left)
+            Mouse("OnMouseUp", 200)
+            Assert.Equal(0, S.Left)
+        End Using
+    End Sub
+
 End Class
