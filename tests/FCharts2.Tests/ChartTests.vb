@@ -324,4 +324,38 @@ Public Class ChartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ChartBuiltOnLoadedPricesRedrawsItsTickerAtTheCompanysFixedScale()
+        WritePrices("AAA", Rising(10, 39))
+        cCo.CompanyByCode("AAA").FixedScale = True
+        cCo.CompanyByCode("AAA").FixedUpperScale = 100
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            ' A chart made on the loaded prices, as the print chart is, redrawn for the same ticker.
+            Dim C As New clsChart(-1, New PictureBox, f.PriceData)
+            C.ApplySettings(f.cCharts(0).ChartSettings)
+            Assert.True(C.Redraw("AAA"))
+            Assert.True(C.cVar.ChartHigh >= 100)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StatusStripFollowsALeftDragAndStopsAtItsEdges()
+        WritePrices("AAA", Rising(10, 39))
+        Using f As New frmChart("1", "AAA")
+            f.DrawAllCharts("AAA")
+            f.Show()
+            Dim S As PictureBox = Ctl(Of PictureBox)(f, "picStatus")
+            Dim Mouse = Sub(Name As String, X As Integer)
+                            GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, {New MouseEventArgs(MouseButtons.Left, 1, X, 5, 0)})
+                        End Sub
+            ' Grabbed at 100 and dragged 60 to the left, then dragged right past the left edge.
+            Mouse("OnMouseDown", 100)
+            Mouse("OnMouseMove", 40)
+            Assert.Equal(-60, S.Left)
+            Mouse("OnMouseUp", 200)
+            Assert.Equal(0, S.Left)
+        End Using
+    End Sub
+
 End Class
