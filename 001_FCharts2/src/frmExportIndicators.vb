@@ -60,7 +60,14 @@ Friend Class frmExportIndicators
             End If
             datSingleDate = CDate(lblExportOnDate.Text)
         End If
-        lngWatchID = cmbWatchlist.SelectedItem.id
+        ' The box holds titles only: index 0 is "All" (ID 0) and index N is the Nth list in cWLs,
+        ' as the form's Load fills it.
+        Dim N As Integer = 0
+        Dim item As clsWatchListItem
+        For Each item In cWLs
+            N = N + 1
+            If N = cmbWatchlist.SelectedIndex Then lngWatchID = item.ID
+        Next
 
         'Get file name.
         strFilename = cFileSel.GetOutputFilename("Export File", OUTPUT_PATH, "csv", "*.csv", False)

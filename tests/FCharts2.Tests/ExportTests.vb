@@ -267,4 +267,20 @@ Public Class ExportTests
         Assert.True(Colours.Count > 2)
     End Sub
 
+    <Fact>
+    Public Sub IndicatorExportTakesOnlyTheChosenWatchlist()
+        Dim WL As Integer = cWLs.AddWL("Indicators " & Folder.GetHashCode)
+        cCo.CompanyByCode("BBB").AddToWatchByID(WL)
+        Dim Csv As String = Path.Combine(Folder, "ind.csv")
+        Using f As New frmExportIndicators
+            f.Show()
+            f.txtVariables.Text = "CLOSE"
+            f.cmbWatchlist.SelectedIndex = f.cmbWatchlist.Items.Count - 1
+            Click(f.cmdExport, Csv)
+        End Using
+        Dim Lines() As String = File.ReadAllLines(Csv)
+        Assert.Equal(2, Lines.Length)
+        Assert.StartsWith("BBB,", Lines(1))
+    End Sub
+
 End Class
