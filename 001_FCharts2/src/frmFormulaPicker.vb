@@ -334,6 +334,7 @@ ErrorHandler:
 
 		On Error GoTo ErrorHandler
 
+		BackupCurrent()
 		DisplayFormulaBox(FormulaNum)
 
 		Height = 226

@@ -235,4 +235,19 @@ Public Class FormsTests
         Assert.Equal(At, Co.TranByID(Tran.ID).TranDate)
     End Sub
 
+    <Fact>
+    Public Sub ScanFormulaPickerCancelKeepsTheSavedFormula()
+        SaveFormula("Rising", "Close above yesterday", "close > close[1]", 0, False)
+        cSettings.sSet("FormulaName0", "Rising")
+        cSettings.sSet("FormulaDesc0", "Close above yesterday")
+        cSettings.sSet("FormulaText0", "close > close[1]")
+        Using Picker As New frmFormulaPicker
+            AddHandler Picker.Shown, Sub() Picker.cmdExit.PerformClick()
+            Picker.PickScanFormulae(1)
+            Assert.True(Picker.Cancelled)
+        End Using
+        Assert.Equal("Rising", cSettings.sGet("FormulaName0", ""))
+        Assert.Equal("close > close[1]", cSettings.sGet("FormulaText0", ""))
+    End Sub
+
 End Class
