@@ -158,7 +158,7 @@ Public Class frmHoldings
                   End If
                   sPrice = cCo.LastClose
                Else
-                  sPrice = cEODDB.FirstPriceOnOrBefore(CurrentDate).Close
+                  sPrice = cEODDB.FirstPriceOnOrBefore(cCo.Ticker, CurrentDate).Close
                End If
 
                tssProgress.Text = "Filling " & cCo.Ticker
