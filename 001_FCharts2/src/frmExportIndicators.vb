@@ -98,7 +98,7 @@ Friend Class frmExportIndicators
                     ' yyyy-MM-dd, a dot, then the extension, giving one file per day.
                     strDayFile = cFile.FileWithoutExt(strFilename) & " " & Format(datThisDate, "yyyy-MM-dd") & "." & cFile.ExtOnly(strFilename)
                 End If
-                ExportIndicators(strVars, lngCount, strDayFile, datThisDate, lngWatchID)
+                ExportIndicators(strVars, lngCount, strDayFile, datThisDate, lngWatchID, chkSingleFile.Checked And lngDay > lngFrom)
             Next
         End If
         Busy = False
@@ -194,7 +194,7 @@ PROC_ERR:
         End If
     End Sub
 
-    Private Sub ExportIndicators(ByRef Vars() As String, ByVal Count As Integer, ByVal Filename As String, ByVal Pricedate As Date, ByVal SpecificWatchID As Integer)
+    Private Sub ExportIndicators(ByRef Vars() As String, ByVal Count As Integer, ByVal Filename As String, ByVal Pricedate As Date, ByVal SpecificWatchID As Integer, Optional ByVal Append As Boolean = False)
         Dim N As Integer = 0
         On Error GoTo PROC_ERR
         Dim pdColl As New clsPriceData
@@ -216,6 +216,9 @@ PROC_ERR:
             line.Append(UCase(Vars(i)) & ",")
         Next
         line.AppendLine(UCase(Vars(Count - 1)))
+        ' A later day of a one-file export starts from what the earlier days wrote, header included.
+        Dim Earlier As String = ""
+        If Append And cFile.LoadTextFile(Filename, Earlier) Then line = New System.Text.StringBuilder(Earlier)
 
         For i = 0 To Count - 1
             list(i) = New clsParser("Indicators")

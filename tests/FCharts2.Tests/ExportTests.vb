@@ -283,4 +283,21 @@ Public Class ExportTests
         Assert.StartsWith("BBB,", Lines(1))
     End Sub
 
+    <Fact>
+    Public Sub IndicatorExportOfADateRangeToOneFileKeepsEveryDay()
+        Dim Csv As String = Path.Combine(Folder, "range.csv")
+        Using f As New frmExportIndicators
+            f.Show()
+            f.txtVariables.Text = "CLOSE"
+            f.optBetween.Checked = True
+            f.lblFirstDate.Text = CStr(Today.AddDays(-2))
+            f.lblLastDate.Text = CStr(Today)
+            f.chkSingleFile.Checked = True
+            Click(f.cmdExport, Csv)
+        End Using
+        Dim Lines() As String = File.ReadAllLines(Csv)
+        Assert.Equal("Ticker,Date,CLOSE", Lines(0))
+        Assert.Equal(7, Lines.Length)
+    End Sub
+
 End Class
