@@ -36,6 +36,8 @@ Public Class frmDiagnose
 		FilesArray = Split(ValidFiles)
 		Buflen = UBound(FilesArray)
 		Report.List1.Items.Clear()
+		' A Stop pressed during an earlier scan must not end this one.
+		StopFilling = False
 		cmdStop.Visible = True
 
 		If Option1.Checked = True Then

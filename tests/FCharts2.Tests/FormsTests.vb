@@ -235,4 +235,23 @@ Public Class FormsTests
         Assert.Equal(At, Co.TranByID(Tran.ID).TranDate)
     End Sub
 
+    <Fact>
+    Public Sub DiagnosticScansAgainAfterAStop()
+        Using Diag As New frmDiagnose
+            Diag.Show()
+            Dim Report As Form = CType(GetType(frmDiagnose).GetField("Report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Diag), Form)
+            Dim Reported As Boolean
+            AddHandler Report.Shown, Sub()
+                                         Reported = True
+                                         Report.Hide()
+                                     End Sub
+            ' Stop pressed during an earlier scan, then Scan clicked again.
+            Diag.cmdStop.Visible = True
+            Diag.cmdStop.PerformClick()
+            Diag.optDataFolder.Checked = True
+            Diag.cmdNext.PerformClick()
+            Assert.True(Reported)
+        End Using
+    End Sub
+
 End Class
