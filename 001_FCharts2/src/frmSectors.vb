@@ -69,6 +69,11 @@ Partial Public Class frmSectors
                     SNodeX.Tag = Trim(cC.ticker)
                     SNodeX.Name = "K" & Trim(cC.ticker)
                 End If
+            ElseIf strSector = "" Then
+                'A sector that is not a ticker gets its own heading
+                SNodeX = TreeView1.Nodes.Add(mCollSectors(lngCounter))
+                SNodeX.Tag = mCollSectors(lngCounter)
+                SNodeX.Name = "K" & mCollSectors(lngCounter)
             End If
 
         Next

@@ -254,4 +254,21 @@ Public Class FormsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SectorListFilesEachCompanyUnderItsSector()
+        For Each T As String In {"AAA", "BBB", "CCC"}
+            cCo.AddNewCompany(T, T & " Ltd")
+        Next
+        cCo.CompanyByCode("AAA").Sector = "Banks"
+        cCo.CompanyByCode("BBB").Sector = "Banks"
+        cCo.CompanyByCode("CCC").Sector = "Mining"
+        Using Sectors As New frmSectors
+            Sectors.Show()
+            Sectors.cmdFill.PerformClick()
+            Assert.Equal("KBANKS", Sectors.TreeView1.Nodes.Find("KAAA", True)(0).Parent.Name)
+            Assert.Equal("KBANKS", Sectors.TreeView1.Nodes.Find("KBBB", True)(0).Parent.Name)
+            Assert.Equal("KMINING", Sectors.TreeView1.Nodes.Find("KCCC", True)(0).Parent.Name)
+        End Using
+    End Sub
+
 End Class
