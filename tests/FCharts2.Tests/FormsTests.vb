@@ -250,4 +250,40 @@ Public Class FormsTests
         Assert.Equal("close > close[1]", cSettings.sGet("FormulaText0", ""))
     End Sub
 
+    <Fact>
+    Public Sub DiagnosticScansAgainAfterAStop()
+        Using Diag As New frmDiagnose
+            Diag.Show()
+            Dim Report As Form = CType(GetType(frmDiagnose).GetField("Report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Diag), Form)
+            Dim Reported As Boolean
+            AddHandler Report.Shown, Sub()
+                                         Reported = True
+                                         Report.Hide()
+                                     End Sub
+            ' Stop pressed during an earlier scan, then Scan clicked again.
+            Diag.cmdStop.Visible = True
+            Diag.cmdStop.PerformClick()
+            Diag.optDataFolder.Checked = True
+            Diag.cmdNext.PerformClick()
+            Assert.True(Reported)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SectorListFilesEachCompanyUnderItsSector()
+        For Each T As String In {"AAA", "BBB", "CCC"}
+            cCo.AddNewCompany(T, T & " Ltd")
+        Next
+        cCo.CompanyByCode("AAA").Sector = "Banks"
+        cCo.CompanyByCode("BBB").Sector = "Banks"
+        cCo.CompanyByCode("CCC").Sector = "Mining"
+        Using Sectors As New frmSectors
+            Sectors.Show()
+            Sectors.cmdFill.PerformClick()
+            Assert.Equal("KBANKS", Sectors.TreeView1.Nodes.Find("KAAA", True)(0).Parent.Name)
+            Assert.Equal("KBANKS", Sectors.TreeView1.Nodes.Find("KBBB", True)(0).Parent.Name)
+            Assert.Equal("KMINING", Sectors.TreeView1.Nodes.Find("KCCC", True)(0).Parent.Name)
+        End Using
+    End Sub
+
 End Class
