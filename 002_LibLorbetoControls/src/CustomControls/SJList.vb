@@ -678,9 +678,9 @@ Public Class SJList
     Public Function AddRowAfter(ByVal Row As clsRow, ByVal AfterRow As clsRow) As Boolean
         Try
             If Row.Key.Length > 0 Then
-                GridRows.Add(Row, Row.Key, Nothing, AfterRow)
+                GridRows.Add(Row, Row.Key, Nothing, AfterRow.Index)
             Else
-                GridRows.Add(Row, "", Nothing, AfterRow)
+                GridRows.Add(Row, "", Nothing, AfterRow.Index)
             End If
 
             UpdateScrollbarMax()
