@@ -110,4 +110,15 @@ Public Class SJListTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AddingATakenKeyReportsFailure()
+        Using f As New Form
+            Dim l As SJList = ShowList(f, 300, 200)
+            AddRows(l, "ANZ", "CBA")
+            Assert.Null(l.Add("ANZ", "again"))
+            Assert.False(l.AddRowAfter(New clsRow(New clsCell("again"), "CBA"), l.Items("ANZ")))
+            Assert.Equal({"ANZ", "CBA"}, Keys(l))
+        End Using
+    End Sub
+
 End Class

@@ -678,9 +678,9 @@ Public Class SJList
     Public Function AddRowAfter(ByVal Row As clsRow, ByVal AfterRow As clsRow) As Boolean
         Try
             If Row.Key.Length > 0 Then
-                GridRows.Add(Row, Row.Key, Nothing, AfterRow.Index)
+                If Not GridRows.Add(Row, Row.Key, Nothing, AfterRow.Index) Then Return False
             Else
-                GridRows.Add(Row, "", Nothing, AfterRow.Index)
+                If Not GridRows.Add(Row, "", Nothing, AfterRow.Index) Then Return False
             End If
 
             UpdateScrollbarMax()
@@ -771,7 +771,7 @@ Public Class SJList
             'IF the row has a Key, add it that way
             'So that A Items(Key) will return the correct one.
             If Row.Key.Length > 0 Then
-                GridRows.Add(Row, Row.Key, Nothing, Nothing)
+                If Not GridRows.Add(Row, Row.Key, Nothing, Nothing) Then Return False
             Else
                 GridRows.Add(Row, "", Nothing, Nothing)
             End If
