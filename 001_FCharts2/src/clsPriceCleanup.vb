@@ -172,6 +172,7 @@ Error_Handler:
 
         cSubs.BusyMouse()
         RaiseEvent Started()
+        DeletePricesOn = True
 
         Number = cCo.Count
         ' Do loop
@@ -188,7 +189,6 @@ Error_Handler:
                 End If
             End If
         Next c
-        DeletePricesOn = True
         cSubs.NormalMouse()
 
         BDB = Nothing

@@ -185,7 +185,7 @@ Public Class DataTests
         Dim Cleaner As New clsPriceCleanup
         Dim Finished As Boolean
         AddHandler Cleaner.Finished, Sub() Finished = True
-        Cleaner.DeletePricesOn(Today, False)
+        Assert.False(Cleaner.DeletePricesOn(Today, False))
 
         Assert.True(Finished)
         Assert.False(Application.UseWaitCursor)
