@@ -218,7 +218,7 @@ PROC_ERR:
         line.AppendLine(UCase(Vars(Count - 1)))
         ' A later day of a one-file export starts from what the earlier days wrote, header included.
         Dim Earlier As String = ""
-        If Append And cFile.LoadTextFile(Filename, Earlier) Then line = New System.Text.StringBuilder(Earlier)
+        If Append AndAlso cFile.LoadTextFile(Filename, Earlier) Then line = New System.Text.StringBuilder(Earlier)
 
         For i = 0 To Count - 1
             list(i) = New clsParser("Indicators")
