@@ -2592,6 +2592,7 @@ ErrorTrap:
         Dim i As Integer
         Dim FinalToken As Integer
         Dim m As Boolean
+        Dim StartRecord As Integer = PriceData.CurrentRecord
 
         DonePrecalc = True
         ConvertToWords(mvarFormulaParsed)
@@ -2688,6 +2689,9 @@ ErrorTrap:
                 End If
             End If
         Next
+        ' Each Precalc routine above moved the current record through the span; the record being
+        ' evaluated is set back.
+        PriceData.SetCurrentPrice(StartRecord)
 
         'Remove all redundant entries
         FinalToken = WordCount - 1

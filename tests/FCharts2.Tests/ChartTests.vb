@@ -324,4 +324,18 @@ Public Class ChartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PrecalcOfACalcFunctionKeepsTheRecordBeingEvaluated()
+        ' Precalc runs first in Evaluate only in the registered edition, so it is called here directly.
+        WritePrices("AAA", 10, 12, 11, 13, 15, 14)
+        Dim PD As New clsPriceData
+        PD.LoadPrices("AAA", eFrequency.pDAY, eSpan.AllData)
+        Dim P As New clsParser("test")
+        P.SetFormula("close")
+        Assert.Equal(11.0, CDbl(P.Evaluate(PD, 2)))
+        P.SetFormula("calcsma close, 2")
+        GetType(clsParser).GetMethod("Precalc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(P, Nothing)
+        Assert.Equal(2, PD.CurrentRecord)
+    End Sub
+
 End Class
