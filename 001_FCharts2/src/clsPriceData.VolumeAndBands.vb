@@ -223,9 +223,9 @@ Partial Public Class clsPriceData
         Dim TradingBand As New clsCalcTradingBand, TBPeriod As Integer, PBandUp As Integer, PBandDown As Integer
         Try
 
-            TBPeriod = cSettings.sGet("TradingBand1Period", 8)
-            PBandUp = cSettings.sGet("PCBandUp", 5)
-            PBandDown = cSettings.sGet("PCBandDown", 5)
+            TBPeriod = cSettings.sGet("TradingBands1Period", 14)
+            PBandUp = cSettings.sGet("PCBand1Up", 5)
+            PBandDown = cSettings.sGet("PCBand1Down", 5)
             If TradingBand.Calc(cPrices.Close, TBPeriod, PBandUp, PBandDown, FirstRecordInSpan, LastRecordInSpan) Then
                 mvarCBand1 = TradingBand.CenterBand
                 mvarPBand1 = TradingBand.UpperBand
@@ -245,11 +245,11 @@ Partial Public Class clsPriceData
         Dim TradingBand As New clsCalcTradingBand, TBPeriod As Integer, PBandUp As Integer, PBandDown As Integer
         Try
 
-            TBPeriod = cSettings.sGet("TradingBand2Period", 8)
-            ' This reads the same PCBandUp and PCBandDown keys as the other trading bands. Only
-            ' the fallback differs, so a stored value applies to all three bands.
-            PBandUp = cSettings.sGet("PCBandUp", 3)
-            PBandDown = cSettings.sGet("PCBandDown", 3)
+            TBPeriod = cSettings.sGet("TradingBands2Period", 24)
+            ' Each band reads its own period and percentage keys, as the indicator settings
+            ' screen stores them.
+            PBandUp = cSettings.sGet("PCBand2Up", 3)
+            PBandDown = cSettings.sGet("PCBand2Down", 3)
             If TradingBand.Calc(cPrices.Close, TBPeriod, PBandUp, PBandDown, FirstRecordInSpan, LastRecordInSpan) Then
                 mvarCBand2 = TradingBand.CenterBand
                 mvarPBand2 = TradingBand.UpperBand
@@ -267,10 +267,10 @@ Partial Public Class clsPriceData
         Dim TradingBand As New clsCalcTradingBand, TBPeriod As Integer, PBandUp As Integer, PBandDown As Integer
         Try
 
-            TBPeriod = cSettings.sGet("TradingBand3Period", 8)
-            ' This uses the same shared keys as band 1 and band 2, with a fallback of 1 percent.
-            PBandUp = cSettings.sGet("PCBandUp", 1)
-            PBandDown = cSettings.sGet("PCBandDown", 1)
+            TBPeriod = cSettings.sGet("TradingBands3Period", 34)
+            ' Band 3's own keys, with a fallback of 1 percent.
+            PBandUp = cSettings.sGet("PCBand3Up", 1)
+            PBandDown = cSettings.sGet("PCBand3Down", 1)
             If TradingBand.Calc(cPrices.Close, TBPeriod, PBandUp, PBandDown, FirstRecordInSpan, LastRecordInSpan) Then
                 mvarCBand3 = TradingBand.CenterBand
                 mvarPBand3 = TradingBand.UpperBand
