@@ -2334,12 +2334,15 @@ ErrorTrap:
             LastDateOrFirstLower = PriceData(OtherVariableTicker).SeekDateOrFirstLower(OtherDate)
 
             ' Token is cut to the name before "[" and translated, and that name picks the
-            ' field read from the other ticker.
+            ' field read from the other ticker. CLOSEOF and the other ...OF words name their
+            ' field in WHAT instead.
             Token = Left(Token, StartPos - 1)
 
             Token = Translate(Token)
             If WHAT.Contains("[") Then
                 WHAT = Replace(WHAT, "[" + OtherVariableTicker + "]", "", 1, -1, CompareMethod.Text)
+            Else
+                Token = Translate(WHAT)
             End If
 
             OtherTickerValue = PriceData(OtherVariableTicker).GetValueByName(LastDateOrFirstLower, Token)

@@ -338,4 +338,18 @@ Public Class ChartTests
         Assert.Equal(2, PD.CurrentRecord)
     End Sub
 
+    <Fact>
+    Public Sub CloseOfAnotherTickerReadsThatTickersPriceOnTheSameDate()
+        WritePrices("AAA", 10, 12, 11, 13)
+        WritePrices("BBB", 50, 52, 51, 53)
+        Dim PD As New clsPriceData
+        PD.LoadPrices("AAA", eFrequency.pDAY, eSpan.AllData)
+        Dim P As New clsParser("test")
+        P.SetFormula("closeof[BBB] - close")
+        Assert.Equal(40.0, CDbl(P.Evaluate(PD, 2)))
+        ' [1] is one bar back: BBB's volume on AAA's bar 1.
+        P.SetFormula("volumeof[BBB][1]")
+        Assert.Equal(2000.0, CDbl(P.Evaluate(PD, 2)))
+    End Sub
+
 End Class
