@@ -2334,12 +2334,15 @@ ErrorTrap:
             LastDateOrFirstLower = PriceData(OtherVariableTicker).SeekDateOrFirstLower(OtherDate)
 
             ' Token is cut to the name before "[" and translated, and that name picks the
-            ' field read from the other ticker.
+            ' field read from the other ticker. CLOSEOF and the other ...OF words name their
+            ' field in WHAT instead.
             Token = Left(Token, StartPos - 1)
 
             Token = Translate(Token)
             If WHAT.Contains("[") Then
                 WHAT = Replace(WHAT, "[" + OtherVariableTicker + "]", "", 1, -1, CompareMethod.Text)
+            Else
+                Token = Translate(WHAT)
             End If
 
             OtherTickerValue = PriceData(OtherVariableTicker).GetValueByName(LastDateOrFirstLower, Token)
@@ -2592,6 +2595,7 @@ ErrorTrap:
         Dim i As Integer
         Dim FinalToken As Integer
         Dim m As Boolean
+        Dim StartRecord As Integer = PriceData.CurrentRecord
 
         DonePrecalc = True
         ConvertToWords(mvarFormulaParsed)
@@ -2688,6 +2692,9 @@ ErrorTrap:
                 End If
             End If
         Next
+        ' Each Precalc routine above moved the current record through the span; the record being
+        ' evaluated is set back.
+        PriceData.SetCurrentPrice(StartRecord)
 
         'Remove all redundant entries
         FinalToken = WordCount - 1
