@@ -27,9 +27,10 @@ Public Class frmIntradaySettings
 
     ''' <summary>
     ''' Closing from the title bar is turned into a hide, so this instance and the values loaded
-    ''' once in New stay usable. It always reports Cancel.
+    ''' once in New stay usable. It reports Cancel; after OK the close goes ahead and keeps OK.
     ''' </summary>
     Private Sub frmIntradaySettings_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If Me.DialogResult = DialogResult.OK Then Exit Sub
         eventArgs.Cancel = True
         Me.DialogResult = DialogResult.Cancel
         Me.Hide()

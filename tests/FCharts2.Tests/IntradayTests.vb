@@ -281,6 +281,21 @@ Public Class IntradayTests
         Assert.True(File.Exists(Ran))
     End Sub
 
+    <Fact>
+    Public Sub IntradaySettingsShownModallyReportOKAndCloseAfterwards()
+        Dim Tick As New System.Windows.Forms.Timer With {.Interval = 100}
+        Using fSettings As New frmIntradaySettings
+            AddHandler Tick.Tick, Sub()
+                                      If fSettings.Visible Then Tick.Stop() : fSettings.cmdOk.PerformClick()
+                                  End Sub
+            Tick.Start()
+            Assert.Equal(DialogResult.OK, fSettings.ShowDialog())
+            fSettings.Close()
+            Assert.True(fSettings.IsDisposed)
+        End Using
+        Tick.Dispose()
+    End Sub
+
     Private Function Bar(Minute As Integer, Close As Double) As clsPrice
         Dim P As New clsPrice With {.Ticker = "BHP", .DateOfTrade = Base.AddMinutes(Minute), .Intraday = True}
         P.Open = Close : P.High = Close : P.Low = Close : P.Close = Close : P.Volume = 100
