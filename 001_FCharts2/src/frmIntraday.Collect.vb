@@ -66,7 +66,9 @@ Partial Public Class frmIntraday
             LocalTrade = New clsTrade
 
             strItem = Split(strItemLines(Increment), ",")
-            If strItem.Length > 0 Then
+            ' An empty line, such as the one after the reply's last line break, splits into one
+            ' empty field and is skipped.
+            If strItem.Length > 1 Then
                 ' Rebuilds the first field, read as MM?DD?YYYY, into day, short month name and
                 ' year, so DateValue reads it the same way whatever day/month order the locale
                 ' uses.

@@ -296,6 +296,32 @@ Public Class IntradayTests
         Tick.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub QuoteTrackerBackfillReadsAReplyThatEndsInALineBreak()
+        ' A reply whose last row ends in a line break, from a server of the test's own.
+        Dim Free As New TcpListener(IPAddress.Loopback, 0)
+        Free.Start()
+        Dim OwnPort As Integer = CType(Free.LocalEndpoint, IPEndPoint).Port
+        Free.Stop()
+        Using Web As New HttpListener
+            Web.Prefixes.Add("http://127.0.0.1:" & OwnPort & "/")
+            Web.Start()
+            Web.BeginGetContext(Sub(r)
+                                    Dim c As HttpListenerContext = Web.EndGetContext(r)
+                                    Dim Body() As Byte = Text.Encoding.ASCII.GetBytes("OK" & vbCrLf & "03/05/2024,10:00:05,45.2,,,100" & vbCrLf)
+                                    c.Response.OutputStream.Write(Body, 0, Body.Length)
+                                    c.Response.Close()
+                                End Sub, Nothing)
+            Using f As frmIntraday = Collector(0)
+                f.txtQTPort.Text = CStr(OwnPort)
+                f.txtQTTicker.Text = "BHP"
+                f.cmdQTBackfillSingle.PerformClick()
+                Assert.Equal("Backfill complete, 1 prices added", f.tssStatus.Text)
+            End Using
+        End Using
+        Assert.Equal(45.2, Bars("BHP")(Base).Close)
+    End Sub
+
     Private Function Bar(Minute As Integer, Close As Double) As clsPrice
         Dim P As New clsPrice With {.Ticker = "BHP", .DateOfTrade = Base.AddMinutes(Minute), .Intraday = True}
         P.Open = Close : P.High = Close : P.Low = Close : P.Close = Close : P.Volume = 100
