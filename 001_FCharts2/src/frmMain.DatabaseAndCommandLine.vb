@@ -268,6 +268,9 @@ vbError:
 
 
         Try
+            ' The download form's BackFill, the status text and the charts belong to the window's
+            ' thread, so the worker hands this handler over to it.
+            If Me.InvokeRequired Then Me.Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BGW_BackFill2), sender, e) : Exit Sub
             Dim Ticker As String
 
 

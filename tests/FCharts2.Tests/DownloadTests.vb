@@ -192,6 +192,31 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
+    Public Sub ChartBackfillInTheBackgroundShowsItsResultOnTheWindowsThread()
+        cCo.AddTicker("BHP")
+        cSettings.sSet("Downloader_BackfillURL", Site & "history?code=@@@")
+        Pages("/history?code=BHP") = "BHP," & Today.ToString("yyyyMMdd") & ",45.1,45.5,45.0,45.2,1000" & vbLf &
+            "BHP," & Today.AddDays(-1).ToString("yyyyMMdd") & ",44.1,44.5,44.0,44.2,900" & vbLf
+        ' A window touched from another thread then throws, as it does under a debugger.
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            Using Main As New frmMain, Chart As New frmChart("1", "")
+                Assert.NotEqual(IntPtr.Zero, Main.Handle)
+                GetType(frmChart).GetMethod("InitChartWindows", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart, Nothing)
+                Chart.DrawAllCharts("BHP")
+                Chart.Show()
+                CType(GetType(frmMain).GetField("colWindows", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main), Collection).Add(Chart)
+                GetType(frmMain).GetMethod("BackFill2", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {"BHP"})
+                WaitFor(Function() Main.tssStatus.Text = "Backfill of BHP complete")
+                Assert.Equal("Backfill of BHP complete", Main.tssStatus.Text)
+                Assert.Equal(45.2, Bar("BHP", Today).Close)
+            End Using
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CompanyDataDownloadsEachTickedUrlAndImportsIt()
         cCo.AddTicker("BHP")
         cSettings.sSet("ManualFundURL1", Site & "fund1.csv")
