@@ -290,7 +290,7 @@ vbError:
                 For Each ec As frmChart In colWindows
                     ' Only charts whose CurrentCode exactly equals the trimmed ticker are redrawn.
                     If ec.CurrentCode = Ticker.Trim Then
-                        ec.RedrawCharts(True)
+                        ec.RefreshAndDraw()
                     End If
                 Next
 

@@ -210,6 +210,8 @@ Public Class DownloadTests
                 WaitFor(Function() Main.tssStatus.Text = "Backfill of BHP complete")
                 Assert.Equal("Backfill of BHP complete", Main.tssStatus.Text)
                 Assert.Equal(45.2, Bar("BHP", Today).Close)
+                ' The open chart of the ticker shows the new prices.
+                Assert.Equal(45.2, Chart.PriceData.MostRecentPrice)
             End Using
         Finally
             Control.CheckForIllegalCrossThreadCalls = False
