@@ -100,24 +100,15 @@ Public Class SJListTests
     End Sub
 
     <Fact>
-    Public Sub AddRowAfterPutsTheRowAfterTheGivenRow()
-        Using f As New Form
-            Dim l As SJList = ShowList(f, 300, 200)
-            AddRows(l, "ANZ", "CBA")
-            Assert.True(l.AddRowAfter(New clsRow(New clsCell("BHP"), "BHP"), l.Items("ANZ")))
-            Assert.Equal({"ANZ", "BHP", "CBA"}, Keys(l))
-            Assert.Equal(1, l.Items("BHP").Index)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub AddingATakenKeyReportsFailure()
+    Public Sub AddRowAfterPutsTheRowAfterTheGivenRowAndATakenKeyReportsFailure()
         Using f As New Form
             Dim l As SJList = ShowList(f, 300, 200)
             AddRows(l, "ANZ", "CBA")
             Assert.Null(l.Add("ANZ", "again"))
             Assert.False(l.AddRowAfter(New clsRow(New clsCell("again"), "CBA"), l.Items("ANZ")))
-            Assert.Equal({"ANZ", "CBA"}, Keys(l))
+            Assert.True(l.AddRowAfter(New clsRow(New clsCell("BHP"), "BHP"), l.Items("ANZ")))
+            Assert.Equal({"ANZ", "BHP", "CBA"}, Keys(l))
+            Assert.Equal(1, l.Items("BHP").Index)
         End Using
     End Sub
 
