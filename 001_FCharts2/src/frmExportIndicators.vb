@@ -216,9 +216,8 @@ PROC_ERR:
             line.Append(UCase(Vars(i)) & ",")
         Next
         line.AppendLine(UCase(Vars(Count - 1)))
-        ' A later day of a one-file export starts from what the earlier days wrote, header included.
-        Dim Earlier As String = ""
-        If Append AndAlso cFile.LoadTextFile(Filename, Earlier) Then line = New System.Text.StringBuilder(Earlier)
+        ' A later day of a one-file export adds its rows after the earlier days', under their header.
+        If Append Then line.Clear()
 
         For i = 0 To Count - 1
             list(i) = New clsParser("Indicators")
@@ -262,7 +261,7 @@ PROC_ERR:
             End If
         Next
 
-        If cFile.WriteTextFile(Filename, line.ToString, False) = True Then
+        If cFile.WriteTextFile(Filename, line.ToString, False, Append) = True Then
             Progress("Output file written", 0, 0)
         Else
             Progress("Unable to create output file", 0, 0)

@@ -162,11 +162,11 @@ Namespace SJFile
             Return s.Replace(vbCrLf, vbLf).Split(New Char() {ControlChars.Lf})
         End Function
 
-        ''' <summary>Writes Data as the whole file, creating its folder; False on failure.</summary>
-        Public Function WriteTextFile(Filename As String, Data As String, Optional Unicode As Boolean = False) As Boolean
+        ''' <summary>Writes Data as the whole file, or after its end with Append, creating its folder; False on failure.</summary>
+        Public Function WriteTextFile(Filename As String, Data As String, Optional Unicode As Boolean = False, Optional Append As Boolean = False) As Boolean
             Try
                 MkMissingDir(PathOnly(Filename))
-                File.WriteAllText(Filename, Data, FileEncoding(Unicode))
+                If Append Then File.AppendAllText(Filename, Data, FileEncoding(Unicode)) Else File.WriteAllText(Filename, Data, FileEncoding(Unicode))
                 Return True
             Catch ex As Exception
                 If Log IsNot Nothing Then Log.AddAction(ex, Reflection.MethodBase.GetCurrentMethod)
