@@ -56,6 +56,10 @@ Public Class DataTests
             .PE = 12.5
             .Dividend = 0.4
             .IssuedShares = 2000000
+            .Earnings = 0.31
+            .CGVI = 1.7
+            .LastClose = 3.85
+            .LastDate = #3/6/2026#
             .InIndex(3) = True
             .AddToWatchByID(2)
         End With
@@ -70,6 +74,10 @@ Public Class DataTests
             Assert.Equal(12.5, .PE)
             Assert.Equal(0.4, .Dividend)
             Assert.Equal(2000000.0, .IssuedShares)
+            Assert.Equal(0.31, .Earnings)
+            Assert.Equal(1.7, .CGVI)
+            Assert.Equal(3.85, .LastClose)
+            Assert.Equal(#3/6/2026#, .LastDate)
             Assert.True(.InIndex(3))
             Assert.False(.InIndex(1))
             Assert.True(.InWatchByID(2))
@@ -190,6 +198,18 @@ Public Class DataTests
         Assert.True(Finished)
         Assert.False(Application.UseWaitCursor)
         Assert.DoesNotContain("<D>" & Today.ToString("yyyy-MM-dd") & "</D>", File.ReadAllText(EOD.PriceFileWithPath("BBB")))
+    End Sub
+
+    <Fact>
+    Public Sub IntradayBarsAtTheSameHourBeforeAndAfterNoonAreKeptApart()
+        Dim DB As New clsIntradayDB
+        For Each Bar As Date In {#3/5/2026 9:30:00 AM#, #3/5/2026 9:30:00 PM#}
+            DB.AddPriceToDisk(New clsPrice With {.Ticker = "AAA", .DateOfTrade = Bar, .Open = 1, .High = 1, .Low = 1, .Close = 1, .Volume = 100, .Intraday = True})
+        Next
+
+        Dim Back As New clsIntradayDB
+        Back.LoadPriceFile("AAA")
+        Assert.Equal(2, Back.Count)
     End Sub
 
 End Class
