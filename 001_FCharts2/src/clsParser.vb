@@ -1820,7 +1820,7 @@ ErrorTrap:
                     Loop
                     eval_exp5 = me_result
                     MBarOffset = 0
-                    CurrentWord = me_finaltoken
+                    CurrentWord = me_finaltoken - 1
                     Token = GetToken()
                 End If
 
