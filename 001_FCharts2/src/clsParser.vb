@@ -1227,7 +1227,7 @@ ErrorTrap:
                         SMACount(ArrayIndex) = SMACount(ArrayIndex) + 1
                         SMAIndex(ArrayIndex) = SMAIndex(ArrayIndex) + 1
                         If SMAIndex(ArrayIndex) > UBound(SMAArrays(ArrayIndex)) Then
-                            SMAIndex(ArrayIndex) = 1
+                            SMAIndex(ArrayIndex) = 0
                         End If
                         Dim i As Integer
                         i = SMAIndex(ArrayIndex)
