@@ -1440,6 +1440,8 @@ L0:
                         Else
                             chOpt.HollowCandles = True
                             .Draw(G, chBorders, chOpt, PriceData.Open, PriceData.High, PriceData.Low, PriceData.Close)
+                            ' chOpt is kept between redraws, so normal candles are not drawn hollow later.
+                            chOpt.HollowCandles = False
                         End If
 
                     End With
