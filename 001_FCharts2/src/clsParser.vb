@@ -1335,7 +1335,7 @@ ErrorTrap:
                         SDCount(ArrayIndex) = SDCount(ArrayIndex) + 1
                         SDIndex(ArrayIndex) = SDIndex(ArrayIndex) + 1
                         If SDIndex(ArrayIndex) > UBound(SDArrays(ArrayIndex)) Then
-                            SDIndex(ArrayIndex) = 1
+                            SDIndex(ArrayIndex) = 0
                         End If
                         SDArrays(ArrayIndex)(SDIndex(ArrayIndex)) = CDbl(Result)
                         ' Returns Nothing until more than Period values have been taken.
@@ -1396,7 +1396,7 @@ ErrorTrap:
                         End If
                         LSQRCount(ArrayIndex) = LSQRCount(ArrayIndex) + 1
                         LSQRIndex(ArrayIndex) = LSQRIndex(ArrayIndex) + 1
-                        If LSQRIndex(ArrayIndex) >= UBound(LSQRArrays(ArrayIndex)) Then
+                        If LSQRIndex(ArrayIndex) > UBound(LSQRArrays(ArrayIndex)) Then
                             LSQRIndex(ArrayIndex) = 0
                         End If
                         LSQRArrays(ArrayIndex)(LSQRIndex(ArrayIndex)) = CDbl(Result)
