@@ -1344,8 +1344,9 @@ ErrorTrap:
                         Else
                             Dim StdDevRange() As Double
                             StdDevRange = SDArrays(ArrayIndex)
-                            If cStdDev.CalcStdDev(StdDevRange, 0, Period - 1) <> 0 Then
-                                eval_exp5 = cStdDev.Average
+                            Dim StdDev As Double = cStdDev.CalcStdDev(StdDevRange, 0, Period - 1)
+                            If StdDev <> 0 Then
+                                eval_exp5 = StdDev
                             Else
                                 eval_exp5 = Nothing
                             End If
