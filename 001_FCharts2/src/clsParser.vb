@@ -2902,7 +2902,7 @@ ErrorTrap:
         For k = PriceData.FirstRecordInSpan To PriceData.LastRecordInSpan
             'get std dev array
             If k >= Period Then
-                SDResultArray(k) = cStdDev.CalcStdDev(RetDouble, k - Period, k)
+                SDResultArray(k) = cStdDev.CalcStdDev(RetDouble, k - Period + 1, k)
             Else
                 SDResultArray(k) = 0
             End If
