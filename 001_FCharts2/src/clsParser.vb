@@ -1282,8 +1282,8 @@ ErrorTrap:
                         WMACount(WMAArrayIndex) = WMACount(WMAArrayIndex) + 1
 
                         WMAIndex(WMAArrayIndex) = WMAIndex(WMAArrayIndex) + 1
-                        If WMAIndex(WMAArrayIndex) >= UBound(WMAArrays(WMAArrayIndex)) Then
-                            WMAIndex(WMAArrayIndex) = 1
+                        If WMAIndex(WMAArrayIndex) > UBound(WMAArrays(WMAArrayIndex)) Then
+                            WMAIndex(WMAArrayIndex) = 0
                         End If
 
                         WMAArrays(WMAArrayIndex)(WMAIndex(WMAArrayIndex)) = CDbl(Result)
@@ -1292,8 +1292,13 @@ ErrorTrap:
                             eval_exp5 = Nothing
                         Else
                             Dim WMARange() As Double
-                            WMARange = WMAArrays(WMAArrayIndex)
-                            eval_exp5 = cWMA.CalcWMA(WMARange, Period, WMAIndex(WMAArrayIndex) + 1)
+                            ' CalcWMA reads back from one index, so the ring is copied out oldest
+                            ' first and the newest value ends at Period - 1.
+                            ReDim WMARange(0 To Period - 1)
+                            For j As Integer = 0 To Period - 1
+                                WMARange(j) = WMAArrays(WMAArrayIndex)((WMAIndex(WMAArrayIndex) + 1 + j) Mod Period)
+                            Next
+                            eval_exp5 = cWMA.CalcWMA(WMARange, Period, Period - 1)
                         End If
                     End If
 
