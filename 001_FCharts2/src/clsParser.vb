@@ -1227,7 +1227,7 @@ ErrorTrap:
                         SMACount(ArrayIndex) = SMACount(ArrayIndex) + 1
                         SMAIndex(ArrayIndex) = SMAIndex(ArrayIndex) + 1
                         If SMAIndex(ArrayIndex) > UBound(SMAArrays(ArrayIndex)) Then
-                            SMAIndex(ArrayIndex) = 1
+                            SMAIndex(ArrayIndex) = 0
                         End If
                         Dim i As Integer
                         i = SMAIndex(ArrayIndex)
@@ -1282,8 +1282,8 @@ ErrorTrap:
                         WMACount(WMAArrayIndex) = WMACount(WMAArrayIndex) + 1
 
                         WMAIndex(WMAArrayIndex) = WMAIndex(WMAArrayIndex) + 1
-                        If WMAIndex(WMAArrayIndex) >= UBound(WMAArrays(WMAArrayIndex)) Then
-                            WMAIndex(WMAArrayIndex) = 1
+                        If WMAIndex(WMAArrayIndex) > UBound(WMAArrays(WMAArrayIndex)) Then
+                            WMAIndex(WMAArrayIndex) = 0
                         End If
 
                         WMAArrays(WMAArrayIndex)(WMAIndex(WMAArrayIndex)) = CDbl(Result)
@@ -1292,8 +1292,13 @@ ErrorTrap:
                             eval_exp5 = Nothing
                         Else
                             Dim WMARange() As Double
-                            WMARange = WMAArrays(WMAArrayIndex)
-                            eval_exp5 = cWMA.CalcWMA(WMARange, Period, WMAIndex(WMAArrayIndex) + 1)
+                            ' CalcWMA reads back from one index, so the ring is copied out oldest
+                            ' first and the newest value ends at Period - 1.
+                            ReDim WMARange(0 To Period - 1)
+                            For j As Integer = 0 To Period - 1
+                                WMARange(j) = WMAArrays(WMAArrayIndex)((WMAIndex(WMAArrayIndex) + 1 + j) Mod Period)
+                            Next
+                            eval_exp5 = cWMA.CalcWMA(WMARange, Period, Period - 1)
                         End If
                     End If
 
@@ -1335,7 +1340,7 @@ ErrorTrap:
                         SDCount(ArrayIndex) = SDCount(ArrayIndex) + 1
                         SDIndex(ArrayIndex) = SDIndex(ArrayIndex) + 1
                         If SDIndex(ArrayIndex) > UBound(SDArrays(ArrayIndex)) Then
-                            SDIndex(ArrayIndex) = 1
+                            SDIndex(ArrayIndex) = 0
                         End If
                         SDArrays(ArrayIndex)(SDIndex(ArrayIndex)) = CDbl(Result)
                         ' Returns Nothing until more than Period values have been taken.
@@ -1344,8 +1349,9 @@ ErrorTrap:
                         Else
                             Dim StdDevRange() As Double
                             StdDevRange = SDArrays(ArrayIndex)
-                            If cStdDev.CalcStdDev(StdDevRange, 0, Period - 1) <> 0 Then
-                                eval_exp5 = cStdDev.Average
+                            Dim StdDev As Double = cStdDev.CalcStdDev(StdDevRange, 0, Period - 1)
+                            If StdDev <> 0 Then
+                                eval_exp5 = StdDev
                             Else
                                 eval_exp5 = Nothing
                             End If
@@ -1396,7 +1402,7 @@ ErrorTrap:
                         End If
                         LSQRCount(ArrayIndex) = LSQRCount(ArrayIndex) + 1
                         LSQRIndex(ArrayIndex) = LSQRIndex(ArrayIndex) + 1
-                        If LSQRIndex(ArrayIndex) >= UBound(LSQRArrays(ArrayIndex)) Then
+                        If LSQRIndex(ArrayIndex) > UBound(LSQRArrays(ArrayIndex)) Then
                             LSQRIndex(ArrayIndex) = 0
                         End If
                         LSQRArrays(ArrayIndex)(LSQRIndex(ArrayIndex)) = CDbl(Result)
@@ -1820,7 +1826,7 @@ ErrorTrap:
                     Loop
                     eval_exp5 = me_result
                     MBarOffset = 0
-                    CurrentWord = me_finaltoken
+                    CurrentWord = me_finaltoken - 1
                     Token = GetToken()
                 End If
 
@@ -2901,7 +2907,7 @@ ErrorTrap:
         For k = PriceData.FirstRecordInSpan To PriceData.LastRecordInSpan
             'get std dev array
             If k >= Period Then
-                SDResultArray(k) = cStdDev.CalcStdDev(RetDouble, k - Period, k)
+                SDResultArray(k) = cStdDev.CalcStdDev(RetDouble, k - Period + 1, k)
             Else
                 SDResultArray(k) = 0
             End If
