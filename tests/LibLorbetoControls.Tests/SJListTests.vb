@@ -112,4 +112,29 @@ Public Class SJListTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DraggedHeaderSplitterKeepsTheNewWidthWithAutoWidthsOn()
+        Using f As New Form
+            Dim l As SJList = ShowList(f, 400, 200)
+            l.SetHeader({"Code", "Price"})
+            AddRows(l, "BHP|45.10", "CBA|a much longer price text")
+            l.DrawGrid()
+            Dim W0 As Integer = l.ColWidth(0)
+            Dim W1 As Integer = l.ColWidth(1)
+            Dim P As Control = l.Controls.Find("PicDisplay", True)(0)
+            Dim Mouse = Sub(Name As String, X As Integer)
+                            GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(P, {New MouseEventArgs(MouseButtons.Left, 1, X, 3, 0)})
+                        End Sub
+
+            ' The splitter right of the first column sits its width plus the 12 px padding in.
+            Mouse("OnMouseDown", W0 + 12)
+            Mouse("OnMouseMove", W0 + 52)
+            Assert.Equal(W0 + 40, l.ColWidth(0))
+            Mouse("OnMouseUp", W0 + 52)
+            l.DrawGrid()
+            Assert.Equal(W0 + 40, l.ColWidth(0))
+            Assert.Equal(W1, l.ColWidth(1))
+        End Using
+    End Sub
+
 End Class

@@ -2034,6 +2034,14 @@ Public Class SJList
             If CurrentSplitter >= 0 Then
 
                 DoingWhat = MouseTask.Splittermove
+                ' Auto widths would remeasure over the dragged width on every redraw, so they are
+                ' turned off as the drag starts, with the widths shown now kept as the fixed ones.
+                If AutoColumnWidths Then
+                    For C As Integer = 0 To Header.Cells.Count - 1
+                        Header.Cells(C).FixedWidth = CInt(ColWidths(C).Width)
+                    Next
+                    AutoColumnWidths = False
+                End If
 
             Else
 
