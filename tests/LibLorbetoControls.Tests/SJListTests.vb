@@ -137,4 +137,26 @@ Public Class SJListTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MakeOpaqueAfterMakeTransparentDrawsLikeAListThatWasNeverTransparent()
+        Using f As New Form
+            Dim l As SJList = ShowList(f, 300, 200)
+            Dim Plain As SJList = ShowList(f, 300, 200)
+            For Each L2 As SJList In {l, Plain}
+                L2.SetHeader({"Code", "Price"})
+                AddRows(L2, "BHP|45.10")
+            Next
+            l.MakeTransparent()
+            l.MakeOpaque(Color.White)
+            Plain.BackColor = Color.White
+            l.DrawGrid()
+            Plain.DrawGrid()
+
+            ' A point in the header right of the last column.
+            Dim Px = Function(L2 As SJList) CType(L2.Controls.Find("PicDisplay", True)(0).BackgroundImage, Bitmap).GetPixel(250, 3)
+            Assert.NotEqual(Color.Magenta.ToArgb, Px(l).ToArgb)
+            Assert.Equal(Px(Plain), Px(l))
+        End Using
+    End Sub
+
 End Class

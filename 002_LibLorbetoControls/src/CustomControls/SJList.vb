@@ -484,8 +484,9 @@ Public Class SJList
         Transparent = True
     End Sub
     Public Sub MakeOpaque(ByVal BGColor As Color)
-        BackColor = BGColor
+        ' The flag goes first so that the brushes are rebuilt from BGColor, not from magenta.
         Transparent = False
+        BackColor = BGColor
 
     End Sub
 
