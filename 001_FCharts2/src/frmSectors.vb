@@ -52,7 +52,7 @@ Partial Public Class frmSectors
 
             cC = cCo.CompanyByCode(mCollSectors(lngCounter))
             strSector = ""
-            strSector = CType(TreeView1.Nodes.Item("K" & mCollSectors(lngCounter)), Object).Tag
+            strSector = TreeView1.Nodes.Find("K" & mCollSectors(lngCounter), True)(0).Tag
 
 
             If Trim(cC.ticker) <> "" And strSector = "" Then
@@ -83,17 +83,16 @@ Partial Public Class frmSectors
             If Trim(cC.Sector) <> "" And Trim(cC.Sector) <> "-" Then
 
                 If Trim(cC.Sector) = "-" Then cC.Sector = ""
-                ' Reset to 0 so a failed lookup, skipped by Resume Next, reads as no node for this
-                ' ticker.
-                lngSTreeIndex = 0
+                ' Set to Undefined so a failed sector lookup, skipped by Resume Next, files the
+                ' company there.
+                SNodeX = TreeView1.Nodes(0)
                 ' From here to the end of the procedure, errors are skipped without logging, and
                 ' ErrHandler no longer applies.
                 On Error Resume Next
-                lngSTreeIndex = TreeView1.Nodes("K" & Trim(cC.ticker)).Index
-                If lngSTreeIndex = 0 Then
+                If TreeView1.Nodes.Find("K" & Trim(cC.ticker), True).Length = 0 Then
                     'There is no node
-                    lngSTreeIndex = CInt(TreeView1.Nodes("K" & Trim(cC.Sector)).Index)
-                    SNodeX = TreeView1.Nodes(lngSTreeIndex).Nodes.Add(cCo.CompanyTitle(Trim(cC.ticker)) & " (" & Trim(cC.ticker) & ")")
+                    SNodeX = TreeView1.Nodes.Find("K" & Trim(cC.Sector), True)(0)
+                    SNodeX = SNodeX.Nodes.Add(cCo.CompanyTitle(Trim(cC.ticker)) & " (" & Trim(cC.ticker) & ")")
                     SNodeX.Tag = Trim(cC.ticker)
                     SNodeX.Name = "K" & Trim(cC.ticker)
                 End If

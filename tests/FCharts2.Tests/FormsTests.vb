@@ -277,12 +277,19 @@ Public Class FormsTests
         cCo.CompanyByCode("AAA").Sector = "Banks"
         cCo.CompanyByCode("BBB").Sector = "Banks"
         cCo.CompanyByCode("CCC").Sector = "Mining"
+        ' The sector Banks is also a company, itself in the sector Finance, so its node sits
+        ' under Finance and is the first child there.
+        cCo.AddNewCompany("BANKS", "Banks Index")
+        cCo.CompanyByCode("BANKS").Sector = "Finance"
+        cCo.AddNewCompany("AA", "AA Ltd")
+        cCo.CompanyByCode("AA").Sector = "Finance"
         Using Sectors As New frmSectors
             Sectors.Show()
             Sectors.cmdFill.PerformClick()
             Assert.Equal("KBANKS", Sectors.TreeView1.Nodes.Find("KAAA", True)(0).Parent.Name)
             Assert.Equal("KBANKS", Sectors.TreeView1.Nodes.Find("KBBB", True)(0).Parent.Name)
             Assert.Equal("KMINING", Sectors.TreeView1.Nodes.Find("KCCC", True)(0).Parent.Name)
+            Assert.Equal("KFINANCE", Sectors.TreeView1.Nodes.Find("KBANKS", True).Single.Parent.Name)
         End Using
     End Sub
 
