@@ -12,8 +12,8 @@ Partial Public Class frmScanner
 
 
     ''' <summary>
-    ''' Saves the checked watch lists, the three market-cap limits and the two check boxes. Each
-    ''' limit box must hold a number, because CLng throws on other text.
+    ''' Saves the checked watch lists, the three market-cap limits and the two check boxes. A
+    ''' limit box that does not hold a number leaves its saved limit unchanged.
     ''' </summary>
     Private Sub SaveSettings()
         Dim lngCounter As Integer
@@ -30,9 +30,9 @@ Partial Public Class frmScanner
             End If
         Next
 
-        cSettings.sSet("BIGCAPLIMIT", CLng(txtBigLimit.Text))
-        cSettings.sSet("MIDCAPLIMIT", CLng(txtMedLimit.Text))
-        cSettings.sSet("SMLCAPLIMIT", CLng(txtSmallLimit.Text))
+        If IsNumeric(txtBigLimit.Text) Then cSettings.sSet("BIGCAPLIMIT", CLng(txtBigLimit.Text))
+        If IsNumeric(txtMedLimit.Text) Then cSettings.sSet("MIDCAPLIMIT", CLng(txtMedLimit.Text))
+        If IsNumeric(txtSmallLimit.Text) Then cSettings.sSet("SMLCAPLIMIT", CLng(txtSmallLimit.Text))
 
         ' This stores the CheckState value rather than a Boolean: Unchecked is 0, Checked is 1 and
         ' Indeterminate is 2.

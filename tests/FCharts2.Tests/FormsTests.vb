@@ -293,4 +293,20 @@ Public Class FormsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ScannerSavesItsSettingsWhenALimitBoxIsEmpty()
+        cSettings.sSet("BIGCAPLIMIT", 1500000)
+        cSettings.sSet("SimplifiedRatings", False)
+        Using fScan As New frmScanner
+            fScan.Show()
+            fScan.txtBigLimit.Text = ""
+            fScan.txtMedLimit.Text = "700000"
+            fScan.chkSimplifiedRatings.Checked = True
+            GetType(frmScanner).GetMethod("SaveSettings", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(fScan, Nothing)
+        End Using
+        Assert.Equal(1500000L, cSettings.sGet("BIGCAPLIMIT", 0L))
+        Assert.Equal(700000L, cSettings.sGet("MidCapLimit", 0L))
+        Assert.True(cSettings.sGet("SimplifiedRatings", False))
+    End Sub
+
 End Class
