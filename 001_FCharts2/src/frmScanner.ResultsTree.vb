@@ -288,20 +288,22 @@ Partial Public Class frmScanner
 									thisRating = cPriceData.DetermineRating(LastDayOnly)
 
 									If Registered Then
+										' The rows give the price the header names: typical or close.
+										Dim SignalPrice() As Double = If(bShowGainUsingTypical, cPriceData.Typical, cPriceData.Close)
 										If LastDayOnly Then
 											If cPriceData.LongEntry(cPriceData.AbsoluteLastRecord) Then
-												SB.AppendLine("(1)," & cCompany.Ticker & "," & cDateSubs.ShortFormatDate(cPriceData.DateOfTrade(cPriceData.AbsoluteLastRecord)) & "," & cPriceData.Close(cPriceData.AbsoluteLastRecord))
+												SB.AppendLine("(1)," & cCompany.Ticker & "," & cDateSubs.ShortFormatDate(cPriceData.DateOfTrade(cPriceData.AbsoluteLastRecord)) & "," & SignalPrice(cPriceData.AbsoluteLastRecord))
 											End If
 										Else
 											' Entry and exit signals are only checked from record
 											' 2 onward.
 											For idx = 2 To cPriceData.AbsoluteLastRecord
 												If cPriceData.LongEntry(idx) Then
-													SB.AppendLine("(1)," & cCompany.Ticker & "," & cDateSubs.ShortFormatDate(cPriceData.DateOfTrade(idx)) & "," & cPriceData.Close(idx))
+													SB.AppendLine("(1)," & cCompany.Ticker & "," & cDateSubs.ShortFormatDate(cPriceData.DateOfTrade(idx)) & "," & SignalPrice(idx))
 													bWroteSignal = True
 												End If
 												If cPriceData.LongExit(idx) Then
-													SB.AppendLine("(2)," & cCompany.Ticker & "," & cDateSubs.ShortFormatDate(cPriceData.DateOfTrade(idx)) & "," & cPriceData.Close(idx))
+													SB.AppendLine("(2)," & cCompany.Ticker & "," & cDateSubs.ShortFormatDate(cPriceData.DateOfTrade(idx)) & "," & SignalPrice(idx))
 													bWroteSignal = True
 												End If
 											Next
@@ -309,7 +311,7 @@ Partial Public Class frmScanner
 											' that ticker wrote at least one entry or exit row.
 											If bWroteSignal Then
 												'buy and hold
-												SB.AppendLine("(LC)," & cCompany.Ticker & "," & cDateSubs.ShortFormatDate(cPriceData.DateOfTrade(cPriceData.AbsoluteLastRecord)) & "," & cPriceData.Close(cPriceData.AbsoluteLastRecord))
+												SB.AppendLine("(LC)," & cCompany.Ticker & "," & cDateSubs.ShortFormatDate(cPriceData.DateOfTrade(cPriceData.AbsoluteLastRecord)) & "," & SignalPrice(cPriceData.AbsoluteLastRecord))
 											End If
 										End If
 									End If
