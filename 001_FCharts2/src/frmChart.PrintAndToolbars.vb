@@ -83,9 +83,10 @@ Partial Public Class frmChart
         Set(Value As Date)
             'Sets the end date for a fixed date span chart
             Dim Ch As clsChart
-            ' Unlike FixedDateSpan, this loop does no Nothing check.
             For Each Ch In cCharts
-                Ch.FixedDateEnd = Value
+                If Ch IsNot Nothing Then
+                    Ch.FixedDateEnd = Value
+                End If
             Next
         End Set
         Get
@@ -98,7 +99,9 @@ Partial Public Class frmChart
             'Sets the start date for a fixed date span chart
             Dim Ch As clsChart
             For Each Ch In cCharts
-                Ch.FixedDateStart = Value
+                If Ch IsNot Nothing Then
+                    Ch.FixedDateStart = Value
+                End If
             Next
         End Set
         Get

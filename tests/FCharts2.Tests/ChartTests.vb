@@ -386,4 +386,14 @@ Public Class ChartTests
         Assert.Equal(2000.0, CDbl(P.Evaluate(PD, 2)))
     End Sub
 
+    <Fact>
+    Public Sub FixedDatesAreSetOnAWindowWhoseChartSlotsAreStillEmpty()
+        ' Before the first draw every chart slot is empty, as FixedDateSpan's setter allows for.
+        Using f As New frmChart("1", "")
+            f.FixedDateSpan = True
+            f.FixedDateEnd = #3/1/2024#
+            f.FixedDateStart = #1/1/2024#
+        End Using
+    End Sub
+
 End Class
