@@ -549,14 +549,22 @@ Partial Public Class frmMain
     Private Function NewWindowID() As String
         Dim TempID As Integer
         Dim fChart As frmChart
+        Dim Bumped As Boolean
 
-        ' A single pass in collection order that bumps the candidate on each match. For example,
-        ' IDs "1","2" give "3". An ID that is not numeric makes CType throw, and "1" is returned.
+        ' Passes in collection order that bump the candidate on each match, repeated until a pass
+        ' bumps nothing. For example, IDs "1","2" or "2","1" give "3". An ID that is not numeric
+        ' makes CType throw, and "1" is returned.
         Try
             TempID = 1
-            For Each fChart In colWindows
-                If CType(fChart.ID, Double) = TempID Then TempID = TempID + 1
-            Next fChart
+            Do
+                Bumped = False
+                For Each fChart In colWindows
+                    If CType(fChart.ID, Double) = TempID Then
+                        TempID = TempID + 1
+                        Bumped = True
+                    End If
+                Next fChart
+            Loop While Bumped
 
             NewWindowID = CStr(TempID)
         Catch ex As Exception

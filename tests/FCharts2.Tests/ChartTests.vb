@@ -396,4 +396,15 @@ Public Class ChartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NewWindowIDSkipsIDsInUseInDescendingOrder()
+        ' The first window closed and opened again leaves the windows in the order "2", "1".
+        Using M As New frmMain, W2 As New frmChart("2", ""), W1 As New frmChart("1", "")
+            Dim Windows As Collection = CType(GetType(frmMain).GetField("colWindows", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(M), Collection)
+            Windows.Add(W2)
+            Windows.Add(W1)
+            Assert.Equal("3", GetType(frmMain).GetMethod("NewWindowID", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(M, Nothing))
+        End Using
+    End Sub
+
 End Class
