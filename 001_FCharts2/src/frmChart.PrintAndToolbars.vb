@@ -424,12 +424,12 @@ Partial Public Class frmChart
             RequiredChartWidth = e.MarginBounds.Width
             ChartTopY = e.MarginBounds.Top
 
-            ' Landscape passes the printable height and width through unchanged, while portrait
-            ' swaps them; e.g. a portrait area 780 wide by 1080 high gives PageHeight 780 and
-            ' PageWidth 1080.
+            ' PageHeight is passed below as the chart's width and PageWidth as its height. The
+            ' margin bounds already follow the orientation, so both take the same values; e.g. a
+            ' portrait area 780 wide by 1080 high gives PageHeight 780 and PageWidth 1080.
             If e.PageSettings.Landscape Then
-                PageHeight = RequiredChartHeight
-                PageWidth = RequiredChartWidth
+                PageHeight = RequiredChartWidth
+                PageWidth = RequiredChartHeight
             Else
                 PageHeight = RequiredChartWidth
                 PageWidth = RequiredChartHeight
