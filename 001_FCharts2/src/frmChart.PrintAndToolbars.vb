@@ -83,9 +83,10 @@ Partial Public Class frmChart
         Set(Value As Date)
             'Sets the end date for a fixed date span chart
             Dim Ch As clsChart
-            ' Unlike FixedDateSpan, this loop does no Nothing check.
             For Each Ch In cCharts
-                Ch.FixedDateEnd = Value
+                If Ch IsNot Nothing Then
+                    Ch.FixedDateEnd = Value
+                End If
             Next
         End Set
         Get
@@ -98,7 +99,9 @@ Partial Public Class frmChart
             'Sets the start date for a fixed date span chart
             Dim Ch As clsChart
             For Each Ch In cCharts
-                Ch.FixedDateStart = Value
+                If Ch IsNot Nothing Then
+                    Ch.FixedDateStart = Value
+                End If
             Next
         End Set
         Get
@@ -421,12 +424,12 @@ Partial Public Class frmChart
             RequiredChartWidth = e.MarginBounds.Width
             ChartTopY = e.MarginBounds.Top
 
-            ' Landscape passes the printable height and width through unchanged, while portrait
-            ' swaps them; e.g. a portrait area 780 wide by 1080 high gives PageHeight 780 and
-            ' PageWidth 1080.
+            ' PageHeight is passed below as the chart's width and PageWidth as its height. The
+            ' margin bounds already follow the orientation, so both take the same values; e.g. a
+            ' portrait area 780 wide by 1080 high gives PageHeight 780 and PageWidth 1080.
             If e.PageSettings.Landscape Then
-                PageHeight = RequiredChartHeight
-                PageWidth = RequiredChartWidth
+                PageHeight = RequiredChartWidth
+                PageWidth = RequiredChartHeight
             Else
                 PageHeight = RequiredChartWidth
                 PageWidth = RequiredChartHeight
