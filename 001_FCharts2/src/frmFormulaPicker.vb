@@ -206,6 +206,8 @@ ErrorHandler:
 				cmdDelete = {_cmdDelete_0, _cmdDelete_1, _cmdDelete_2, _cmdDelete_3}
 				cmbPicker = {_cmbPicker_0, _cmbPicker_1, _cmbPicker_2, _cmbPicker_3}
 				lblNumber = {_lblFormulaNumber_0, _lblFormulaNumber_1, _lblFormulaNumber_2, _lblFormulaNumber_3}
+				' The saved by-type choice is needed before the Pick methods fill the lists.
+				chkByType.Checked = cSettings.sGet("FormulaPickerByType", True)
 				Initialised = True
 			Catch ex As Exception
 				cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
@@ -272,7 +274,7 @@ ErrorHandler:
 		End Try
 
 		' Stops the CheckStateChanged handler refilling the lists while the saved setting is
-		' loaded. The Pick methods refill them afterwards.
+		' loaded. Init already set it before the Pick methods filled them.
 		SuppressChange = True
 
 		Try

@@ -286,4 +286,18 @@ Public Class FormsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FormulaPickerOpensWithItsListsFilledByTypeWhenThatIsSaved()
+        SaveFormula("Rising", "Close above yesterday", "close > close[1]", 0, False)
+        SaveFormula("Busy", "Some volume", "volume > 0", 1, False)
+        cSettings.sSet("FormulaPickerByType", True)
+        Using Picker As New frmFormulaPicker
+            AddHandler Picker.Shown, Sub() Picker.cmdExit.PerformClick()
+            Picker.Pick1and2()
+            Assert.True(Picker.chkByType.Checked)
+            Assert.Equal({"Rising"}, Picker._cmbPicker_0.Items.Cast(Of String)())
+            Assert.Equal({"Busy"}, Picker._cmbPicker_1.Items.Cast(Of String)())
+        End Using
+    End Sub
+
 End Class
