@@ -380,6 +380,8 @@ cRebuildError:
     End Sub
 
     Private Sub cInternet_Status(ByVal Message As String, ByVal State As LibLorbeto.InternetState) Handles cInternet.Progress
+        ' The download runs on the worker, so the label is set on the window's thread.
+        If Me.InvokeRequired Then Me.Invoke(New Action(Of String, LibLorbeto.InternetState)(AddressOf cInternet_Status), Message, State) : Exit Sub
         lblProgress.Text = Message
         cDelay.DoEvents()
         ProgressHandler(Message, 0, 1)

@@ -307,4 +307,25 @@ Public Class DownloadTests
         cSettings.DeleteSettingByName("WebSiteBaseURL")
     End Sub
 
+    <Fact>
+    Public Sub DownloaderShowsItsProgressOnTheWindowsThread()
+        cCo.AddTicker("BHP")
+        cSettings.sSet("QUOTESURL", Site & "quotes.csv?s=@@@&f=sd1ohgl1v")
+        Pages("/quotes.csv?s=BHP&f=sd1ohgl1v") = """BHP"",""3/5/2024"",45.1,45.5,45.0,45.2,1000" & vbLf
+        ' A window touched from another thread then throws, as it does under a debugger.
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            Using f As New frmDownload
+                f.Show()
+                f.txtSuffix.Text = ""
+                f.chkYahooFund.Checked = False
+                f.cmdDownload.PerformClick()
+                WaitFor(Function() f.cmdDownload.Text = "Start")
+            End Using
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+        Assert.Equal(45.2, Bar("BHP", #3/5/2024#).Close)
+    End Sub
+
 End Class
