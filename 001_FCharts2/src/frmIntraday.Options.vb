@@ -177,6 +177,7 @@ L0:
             tssStatus.Text = "Failed to connect to Quotetracker"
             cSubs.NormalMouse()
             cDelay.DoEvents()
+            If bWasCollecting Then ResumeCollect(False)
             Exit Sub
         End If
         cmdQTBackfillAll.Enabled = False

@@ -335,4 +335,22 @@ Public Class IntradayTests
         Return FileName
     End Function
 
+    <Fact>
+    Public Sub QuoteTrackerBackfillAllThatCannotReadTheTickerListResumesTheCollection()
+        Using f As frmIntraday = Collector(0)
+            f.cmdStart.PerformClick()
+            Assert.True(f.TimerCollect.Enabled)
+            ' A port where no QuoteTracker answers.
+            Dim Free As New TcpListener(IPAddress.Loopback, 0)
+            Free.Start()
+            f.txtQTPort.Text = CStr(CType(Free.LocalEndpoint, IPEndPoint).Port)
+            Free.Stop()
+            ' The button is disabled while the feed runs, so its handler is called.
+            GetType(frmIntraday).GetMethod("cmdQTBackfillAll_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
+            Assert.Equal("Failed to connect to Quotetracker", f.tssStatus.Text)
+            Assert.True(f.TimerCollect.Enabled)
+            f.cmdStop.PerformClick()
+        End Using
+    End Sub
+
 End Class
