@@ -206,11 +206,14 @@ L0:
         End If
         Exit Sub
 L0:
-        ' Error 23575 is treated as a user cancel. It shows the cancel status and ends the handler
-        ' instead of resuming at the next statement.
+        ' Error 23575 is treated as a user cancel. It shows the cancel status, enables the buttons,
+        ' resumes a paused collection and ends the handler instead of resuming at the next statement.
         If Err.Number = 23575 Then
             tssStatus.Text = "Cancelled by user"
+            cmdQTBackfillAll.Enabled = True
+            cmdQTBackfillSingle.Enabled = True
             cSubs.NormalMouse()
+            If bWasCollecting Then ResumeCollect(False)
         Else
             cLog.AddAction(Err.Description, System.Reflection.MethodBase.GetCurrentMethod())
             Resume Next
