@@ -90,7 +90,8 @@ Public Class frmDownload
             If cSubs.InIDE = True Then cFile.EraseFile(TempFile)
             Dim co As clsCompanies = New clsCompanies()
             co.CopyFrom(cCo, True)
-            Dim TotalCount As Integer = co.Count
+            ' Deleted companies are skipped below and not counted, so DoCount reaches this total.
+            Dim TotalCount As Integer = co.Cast(Of clsCompany).Count(Function(c) c.Deleted <> True)
 
             Dim x As Boolean
             Dim DoCount As Integer

@@ -328,4 +328,23 @@ Public Class DownloadTests
         Assert.Equal(45.2, Bar("BHP", #3/5/2024#).Close)
     End Sub
 
+    <Fact>
+    Public Sub DownloaderFetchesTheLastBatchWhenACompanyIsMarkedDeleted()
+        For Each Ticker As String In {"ANZ", "BHP"}
+            cCo.AddTicker(Ticker)
+        Next
+        cCo.MarkDeleted("ANZ")
+        cSettings.sSet("QUOTESURL", Site & "quotes.csv?s=@@@&f=sd1ohgl1v")
+        Pages("/quotes.csv?s=BHP&f=sd1ohgl1v") = """BHP"",""3/5/2024"",45.1,45.5,45.0,45.2,1000" & vbLf
+        Using f As New frmDownload
+            f.Show()
+            f.txtSuffix.Text = ""
+            f.chkYahooFund.Checked = False
+            f.cmdDownload.PerformClick()
+            WaitFor(Function() f.cmdDownload.Text = "Start")
+        End Using
+        Assert.Equal({"/quotes.csv?s=BHP&f=sd1ohgl1v"}, Asked)
+        Assert.Equal(45.2, Bar("BHP", #3/5/2024#).Close)
+    End Sub
+
 End Class
