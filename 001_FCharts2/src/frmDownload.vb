@@ -90,7 +90,8 @@ Public Class frmDownload
             If cSubs.InIDE = True Then cFile.EraseFile(TempFile)
             Dim co As clsCompanies = New clsCompanies()
             co.CopyFrom(cCo, True)
-            Dim TotalCount As Integer = co.Count
+            ' Deleted companies are skipped below and not counted, so DoCount reaches this total.
+            Dim TotalCount As Integer = co.Cast(Of clsCompany).Count(Function(c) c.Deleted <> True)
 
             Dim x As Boolean
             Dim DoCount As Integer
@@ -380,6 +381,8 @@ cRebuildError:
     End Sub
 
     Private Sub cInternet_Status(ByVal Message As String, ByVal State As LibLorbeto.InternetState) Handles cInternet.Progress
+        ' The download runs on the worker, so the label is set on the window's thread.
+        If Me.InvokeRequired Then Me.Invoke(New Action(Of String, LibLorbeto.InternetState)(AddressOf cInternet_Status), Message, State) : Exit Sub
         lblProgress.Text = Message
         cDelay.DoEvents()
         ProgressHandler(Message, 0, 1)
