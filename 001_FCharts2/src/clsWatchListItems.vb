@@ -24,14 +24,8 @@ Public Class clsWatchListItems
 
     Public Function SaveWatchlists() As Boolean
         SaveWatchlists = False
-        Try
-            ' The old file is removed before the new text is built. An erase failure is only
-            ' logged and the write still goes ahead.
-            cFile.EraseFile(WATCHLIST_FILE)
-        Catch ex As Exception
-            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
-            ' Swallow erasure errors. It probably means the file hasn't yet been created.
-        End Try
+        ' The old file is not erased first: WriteTextFile puts the new one in its place only once
+        ' it is written, so a failed write keeps the saved lists.
 
         Dim sb As New System.Text.StringBuilder
 
@@ -48,9 +42,9 @@ Public Class clsWatchListItems
                 End If
             Next cWL
             sb.AppendLine("</WATCHLISTS>")
-            cFile.WriteTextFile(WATCHLIST_FILE, sb.ToString, False)
+            Dim Written As Boolean = cFile.WriteTextFile(WATCHLIST_FILE, sb.ToString, False)
             ReindexTitles()
-            SaveWatchlists = True
+            SaveWatchlists = Written
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
