@@ -56,6 +56,12 @@ Public Class frmBackfill
             Exit Sub
         End If
 
+        ' A stopped run still finishes its current ticker; a new one can start only after that.
+        If BackgroundWorker1.IsBusy Then
+            ProgressHandler("Still stopping, try again when it has finished", 1, 0)
+            Exit Sub
+        End If
+
         ' Once set, SuppressWarnings stays set until the worker finishes (RunWorkerCompleted
         ' resets it). A checked "delete before" box makes the clearing automatic.
         If SuppressWarnings = False Then

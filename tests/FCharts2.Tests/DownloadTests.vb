@@ -307,4 +307,27 @@ Public Class DownloadTests
         cSettings.DeleteSettingByName("WebSiteBaseURL")
     End Sub
 
+    <Fact>
+    Public Sub BackfillStartedAgainWhileAStoppedRunEndsItsTickerLeavesThatRunStopped()
+        For Each Ticker As String In {"ANZ", "BHP"}
+            cCo.AddTicker(Ticker)
+        Next
+        cWLs.LoadWatchlists()
+        cSettings.sSet("NewBackfillURL", Site & "table.csv?s=@@@")
+        ' Each ticker waits a second before its download, so Stop and Start both land in the first.
+        cSettings.sSet("BackfillDelay", 1000)
+
+        Using f As New frmBackfill
+            f.Show()
+            Dim Done As Boolean
+            AddHandler f.Finished, Sub(Cancelled As Boolean) If Not Cancelled Then Done = True
+            f.cmdBackfill.PerformClick()
+            f.cmdBackfill.PerformClick()
+            f.cmdBackfill.PerformClick()
+            WaitFor(Function() Done)
+        End Using
+
+        Assert.Single(Asked)
+    End Sub
+
 End Class
