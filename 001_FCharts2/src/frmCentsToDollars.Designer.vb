@@ -133,7 +133,7 @@ Partial Class frmCentsToDollars
         Me.txtConvTicker.Size = New System.Drawing.Size(70, 25)
         Me.txtConvTicker.TabIndex = 5
         Me.txtConvTicker.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.txtConvTicker.Visible = False
+        Me.txtConvTicker.Visible = True
         '
         '_Label13_16
         '

@@ -192,4 +192,27 @@ Public Class DataTests
         Assert.DoesNotContain("<D>" & Today.ToString("yyyy-MM-dd") & "</D>", File.ReadAllText(EOD.PriceFileWithPath("BBB")))
     End Sub
 
+    <Fact>
+    Public Sub CentsToDollarsShowsTheTickerBoxAndConvertsOnlyThatCompany()
+        Dim EOD As New clsEODDB
+        WritePrices(EOD, "AAA", 250)
+        WritePrices(EOD, "BBB", 300)
+
+        Using f As New frmCentsToDollars
+            f.Show()
+            f.lblMulDivDate.Text = cDateSubs.ShortFormatDate(Today)
+            f.optOneTicker.Checked = True
+            Assert.True(f.txtConvTicker.Visible)
+            f.txtConvTicker.Text = "aaa"
+            Using New DialogReplies(DialogResult.OK)
+                f.cmdDivideBy100.PerformClick()
+            End Using
+        End Using
+
+        EOD.LoadPriceFile("AAA")
+        Assert.Equal(2.5, EOD(Today).Close)
+        EOD.LoadPriceFile("BBB")
+        Assert.Equal(300, EOD(Today).Close)
+    End Sub
+
 End Class
