@@ -406,7 +406,8 @@ L0:
     ''' <summary>
     ''' Applies one action to every company whose last daily record matches Formula. The action is
     ''' "delete", "addto", "moveto" or "removefrom", aimed at "watch" or "index". ItemNumber is the
-    ''' combo's SelectedIndex as text, and "0" means every list or every index.
+    ''' watchlist's ID or the index combo's SelectedIndex as text, and "0" means every list or every
+    ''' index.
     ''' </summary>
     Private Sub ScanCompanies(ByVal Formula As String _
         , ByVal Delete_MoveTo_AddTo_or_RemoveFrom As String _
