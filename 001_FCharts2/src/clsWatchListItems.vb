@@ -24,8 +24,14 @@ Public Class clsWatchListItems
 
     Public Function SaveWatchlists() As Boolean
         SaveWatchlists = False
-        ' The old file is not erased first: WriteTextFile puts the new one in its place only once
-        ' it is written, so a failed write keeps the saved lists.
+        Try
+            ' The old file is removed before the new text is built. An erase failure is only
+            ' logged and the write still goes ahead.
+            cFile.EraseFile(WATCHLIST_FILE)
+        Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
+            ' Swallow erasure errors. It probably means the file hasn't yet been created.
+        End Try
 
         Dim sb As New System.Text.StringBuilder
 

@@ -162,17 +162,11 @@ Namespace SJFile
             Return s.Replace(vbCrLf, vbLf).Split(New Char() {ControlChars.Lf})
         End Function
 
-        ''' <summary>Writes Data as the whole file, or after its end with Append, creating its folder; False on failure.
-        ''' A whole file is written beside it first and then put in its place, so a failed write (a full disk) leaves the old file as it was.</summary>
+        ''' <summary>Writes Data as the whole file, or after its end with Append, creating its folder; False on failure.</summary>
         Public Function WriteTextFile(Filename As String, Data As String, Optional Unicode As Boolean = False, Optional Append As Boolean = False) As Boolean
             Try
                 MkMissingDir(PathOnly(Filename))
-                If Append Then
-                    File.AppendAllText(Filename, Data, FileEncoding(Unicode))
-                Else
-                    File.WriteAllText(Filename & ".tmp", Data, FileEncoding(Unicode))
-                    If File.Exists(Filename) Then File.Replace(Filename & ".tmp", Filename, Nothing) Else File.Move(Filename & ".tmp", Filename)
-                End If
+                If Append Then File.AppendAllText(Filename, Data, FileEncoding(Unicode)) Else File.WriteAllText(Filename, Data, FileEncoding(Unicode))
                 Return True
             Catch ex As Exception
                 If Log IsNot Nothing Then Log.AddAction(ex, Reflection.MethodBase.GetCurrentMethod)
