@@ -48,9 +48,9 @@ Public Class clsWatchListItems
                 End If
             Next cWL
             sb.AppendLine("</WATCHLISTS>")
-            cFile.WriteTextFile(WATCHLIST_FILE, sb.ToString, False)
+            Dim Written As Boolean = cFile.WriteTextFile(WATCHLIST_FILE, sb.ToString, False)
             ReindexTitles()
-            SaveWatchlists = True
+            SaveWatchlists = Written
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
