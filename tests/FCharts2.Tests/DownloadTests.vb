@@ -308,8 +308,11 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
-    Public Sub DownloaderShowsItsProgressOnTheWindowsThread()
-        cCo.AddTicker("BHP")
+    Public Sub DownloaderShowsItsProgressOnTheWindowsThreadAndFetchesTheLastBatchPastADeletedCompany()
+        For Each Ticker As String In {"ANZ", "BHP"}
+            cCo.AddTicker(Ticker)
+        Next
+        cCo.MarkDeleted("ANZ")
         cSettings.sSet("QUOTESURL", Site & "quotes.csv?s=@@@&f=sd1ohgl1v")
         Pages("/quotes.csv?s=BHP&f=sd1ohgl1v") = """BHP"",""3/5/2024"",45.1,45.5,45.0,45.2,1000" & vbLf
         ' A window touched from another thread then throws, as it does under a debugger.
@@ -325,24 +328,6 @@ Public Class DownloadTests
         Finally
             Control.CheckForIllegalCrossThreadCalls = False
         End Try
-        Assert.Equal(45.2, Bar("BHP", #3/5/2024#).Close)
-    End Sub
-
-    <Fact>
-    Public Sub DownloaderFetchesTheLastBatchWhenACompanyIsMarkedDeleted()
-        For Each Ticker As String In {"ANZ", "BHP"}
-            cCo.AddTicker(Ticker)
-        Next
-        cCo.MarkDeleted("ANZ")
-        cSettings.sSet("QUOTESURL", Site & "quotes.csv?s=@@@&f=sd1ohgl1v")
-        Pages("/quotes.csv?s=BHP&f=sd1ohgl1v") = """BHP"",""3/5/2024"",45.1,45.5,45.0,45.2,1000" & vbLf
-        Using f As New frmDownload
-            f.Show()
-            f.txtSuffix.Text = ""
-            f.chkYahooFund.Checked = False
-            f.cmdDownload.PerformClick()
-            WaitFor(Function() f.cmdDownload.Text = "Start")
-        End Using
         Assert.Equal({"/quotes.csv?s=BHP&f=sd1ohgl1v"}, Asked)
         Assert.Equal(45.2, Bar("BHP", #3/5/2024#).Close)
     End Sub
