@@ -35,6 +35,11 @@ Public Class ChartTests
         Return CType(o.GetType().GetProperty(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(o), T)
     End Function
 
+    ''' <summary>Raises the left-button mouse event Name ("OnMouseDown", ...) on Target at X, Y.</summary>
+    Private Shared Sub Mouse(Target As Control, Name As String, X As Integer, Y As Integer)
+        GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0)})
+    End Sub
+
     ''' <summary>True where bar Rec leaves a mark at Price, placed on the linear or log scale.</summary>
     Private Shared Function Drawn(C As clsChart, Rec As Integer, Price As Double, LogScale As Boolean) As Boolean
         Dim B As Bitmap = CType(C.PB.Image, Bitmap)
@@ -277,12 +282,9 @@ Public Class ChartTests
             f.DrawAllCharts("AAA")
             f.ToggleDrawingToolbar()
             Dim C As clsChart = f.cCharts(0)
-            Dim Mouse = Sub(Name As String, X As Integer, Y As Integer)
-                            GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C.PB, {New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0)})
-                        End Sub
-            Mouse("OnMouseDown", 100, 300)
-            Mouse("OnMouseMove", 300, 200)
-            Mouse("OnMouseUp", 300, 200)
+            Mouse(C.PB, "OnMouseDown", 100, 300)
+            Mouse(C.PB, "OnMouseMove", 300, 200)
+            Mouse(C.PB, "OnMouseUp", 300, 200)
             Dim Drawn As clsLine = cCo.CompanyByCode("AAA").Line(1)
 
             CoDB.WriteDatabase(cCo, XML_COMPANY_FILENAME)
@@ -346,14 +348,11 @@ Public Class ChartTests
             f.DrawAllCharts("AAA")
             f.Show()
             Dim S As PictureBox = Ctl(Of PictureBox)(f, "picStatus")
-            Dim Mouse = Sub(Name As String, X As Integer)
-                            GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, {New MouseEventArgs(MouseButtons.Left, 1, X, 5, 0)})
-                        End Sub
             ' Grabbed at 100 and dragged 60 to the left, then dragged right past the left edge.
-            Mouse("OnMouseDown", 100)
-            Mouse("OnMouseMove", 40)
+            Mouse(S, "OnMouseDown", 100, 5)
+            Mouse(S, "OnMouseMove", 40, 5)
             Assert.Equal(-60, S.Left)
-            Mouse("OnMouseUp", 200)
+            Mouse(S, "OnMouseUp", 200, 5)
             Assert.Equal(0, S.Left)
         End Using
     End Sub
