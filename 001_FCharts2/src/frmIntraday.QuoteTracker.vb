@@ -455,8 +455,9 @@ ImportQTPricesKill:
         ' Adjust for timezone difference
         Try
             ' The result is a fraction of a day. For example, 2 hours 30 minutes gives 2.5 / 24 ≈
-            ' 0.104167. Any failure is swallowed and returns 0, meaning no offset.
-            GetOffset = TimeSerial(CInt(HourOffset), CInt(MinuteOffset), 0).ToOADate
+            ' 0.104167, and -2 hours gives -2 / 24. Any failure is swallowed and returns 0, meaning
+            ' no offset.
+            GetOffset = (CInt(HourOffset) + CInt(MinuteOffset) / 60) / 24
         Catch
         End Try
     End Function
