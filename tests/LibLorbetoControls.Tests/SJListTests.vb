@@ -71,6 +71,16 @@ Public Class SJListTests
 
             l.ClearRows()
             Assert.Equal(0, V.Maximum)
+
+            ' A row added without a key is brought into view as well.
+            Dim l2 As SJList = ShowList(f, 120, 200)
+            Dim Last As clsRow = Nothing
+            For i As Integer = 0 To 49
+                Last = l2.Add("row " & i)
+            Next
+            l2.EnsureVisible(Last)
+            Assert.True(VScroll(l2).Value > 0)
+            Assert.Equal(VScroll(l2).Value, l2.TopItem.Index)
         End Using
     End Sub
 

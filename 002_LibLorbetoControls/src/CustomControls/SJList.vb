@@ -1899,7 +1899,7 @@ Public Class SJList
     End Sub
 
     Public Sub EnsureVisible(ByVal R As clsRow)
-        If Not GridRows.ContainsKey(R.Key) Then Exit Sub
+        If R.Key <> "" AndAlso Not GridRows.ContainsKey(R.Key) Then Exit Sub
         Dim I As Integer = R.Index
         EnsureVisible(I)
 
