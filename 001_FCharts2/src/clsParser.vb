@@ -20,6 +20,7 @@ Public Class clsParser
 
     Private mvarFormulaParsed As String = ""
     Private mvarFormulaUnparsed As String = ""
+    Private ParseError As String = "" 'why SetFormula could not parse the formula; Evaluate raises it
     Private Words() As String
     Private mvarWordCount As Integer
 
@@ -219,7 +220,8 @@ Public Class clsParser
 
     ''' <summary>
     ''' A formula that differs from the stored one only in letter case is not parsed again.
-    ''' Nothing counts as an empty formula, which clears the words.
+    ''' Nothing counts as an empty formula, which clears the words. The error of a formula that
+    ''' fails to parse, such as one with unmatched brackets, is kept and raised by Evaluate.
     ''' </summary>
     Public Function SetFormula(ByVal NewFormula As String) As Boolean
 
@@ -234,6 +236,7 @@ Public Class clsParser
 
             mvarFormulaParsed = ""
             mvarWordCount = 0
+            ParseError = ""
 
             'so we can see if we ever need to re-evaluate the property
             mvarFormulaUnparsed = NewFormula
@@ -284,10 +287,10 @@ Public Class clsParser
             mvarFormulaParsed = Replace(mvarFormulaParsed, "< >", "<>")
             mvarFormulaParsed = Replace(mvarFormulaParsed, "<>", " <> ")
 
-            mvarFormulaParsed = Replace(mvarFormulaParsed, "and(", "and (")
-            mvarFormulaParsed = Replace(mvarFormulaParsed, ")and", ") and")
-            mvarFormulaParsed = Replace(mvarFormulaParsed, "or(", "or (")
-            mvarFormulaParsed = Replace(mvarFormulaParsed, ")or", ") or")
+            mvarFormulaParsed = Replace(mvarFormulaParsed, "AND(", "AND (")
+            mvarFormulaParsed = Replace(mvarFormulaParsed, ")AND", ") AND")
+            mvarFormulaParsed = Replace(mvarFormulaParsed, "OR(", "OR (")
+            mvarFormulaParsed = Replace(mvarFormulaParsed, ")OR", ") OR")
             ' "CLOSE [2]" becomes "CLOSE[2]", one token that EvaluateToken reads as an offset.
             mvarFormulaParsed = Replace(mvarFormulaParsed, " [", "[")
             mvarFormulaParsed = Replace(mvarFormulaParsed, ",", " , ")
@@ -296,6 +299,7 @@ Public Class clsParser
 
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
+            ParseError = Err.Description
         End Try
 
     End Function
@@ -418,7 +422,6 @@ Public Class clsParser
                             Call AddWord(Trim(StuffBefore(j)))
                             If j < StuffBefore.Length - 1 Then
                                 Call AddWord(")")
-                                NumClosed = NumClosed - 1
                                 SavePoint = SavePoint + 1
                             End If
                         End If
@@ -510,6 +513,7 @@ Public Class clsParser
         If mvarFormulaUnparsed = "" Then Exit Function
 
         Try
+            If ParseError <> "" Then Err.Raise(23500, "Evaluate", ParseError)
 
             PriceData = vPriceData
             PriceData.SetCurrentPrice(PriceIndex)
