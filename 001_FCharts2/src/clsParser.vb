@@ -1043,13 +1043,13 @@ ErrorTrap:
                     RLevel -= 1
 
                     If IsAsPercentage Then
-                        If Math.Abs(DestValue - (SourceValue + (SourceValue * Half))) <= (SourceValue * Half) Then
+                        If Math.Abs(DestValue - SourceValue) <= (SourceValue * Half) Then
                             eval_exp5 = True
                         Else
                             eval_exp5 = False
                         End If
                     Else
-                        If Math.Abs(DestValue - (SourceValue + Half)) <= Half Then
+                        If Math.Abs(DestValue - SourceValue) <= Half Then
                             eval_exp5 = True
                         Else
                             eval_exp5 = False
