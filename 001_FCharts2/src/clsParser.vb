@@ -981,12 +981,15 @@ ErrorTrap:
 
             ' Precalc replaced "KEYWORD args" with "PRECALC n", where n is the keyword's
             ' original word position and the key into PrecalcArrays. The value is read from
-            ' that series at the current record.
+            ' that series at the current record, less any SUM or MULTIBAR offset; a series whose
+            ' calculation failed, or a record before the first, gives Nothing.
             Case "PRECALC"
                 If FCVar.Registered Then
                     Token = GetToken()
                     PrecalcIndex = CInt(Val(Token))
-                    eval_exp5 = PrecalcArrays(PrecalcIndex)(PriceData.CurrentRecord)
+                    If PrecalcArrays(PrecalcIndex) IsNot Nothing AndAlso PriceData.CurrentRecord - SumOffset - MBarOffset >= 0 Then
+                        eval_exp5 = PrecalcArrays(PrecalcIndex)(PriceData.CurrentRecord - SumOffset - MBarOffset)
+                    End If
                     Token = GetToken()
                 Else
                     'do nothing - what we wanted to do has already been done
