@@ -1902,19 +1902,19 @@ ErrorTrap:
     End Function
 
     ''' <summary>
-    ''' Resolves one token at PriceIndex, where 0 means the current record. Lookups run in this
+    ''' Resolves one token at PriceIndex, the current record when none is given. Lookups run in this
     ''' order: a named price field, a fixed company value, quoted text, INWATCH or ININDEX,
     ''' another ticker's field, a bracketed offset, a date or C1_ to C4_ reference, and finally
     ''' a number.
     ''' </summary>
-    Private Function EvaluateToken(Optional ByVal PriceIndex As Integer = 0) As Object
+    Private Function EvaluateToken(Optional ByVal PriceIndex As Integer = Integer.MinValue) As Object
         On Error GoTo ErrorTrap
 
         Dim Value As Integer
         Dim WhichSeek As Integer
         Dim StartPos As Boolean
 
-        If PriceIndex = 0 Then
+        If PriceIndex = Integer.MinValue Then
             PriceIndex = PriceData.CurrentRecord
         End If
 
