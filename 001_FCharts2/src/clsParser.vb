@@ -3186,8 +3186,8 @@ ErrorTrap:
                 ReplaceWhichString = "@" & WithIt & "@"
                 cFile.CleanString(WithIt)
                 If WithIt <> "" Then
-                    If cFile.FileExists(IO.Path.Combine("UDI_PATH", WithIt & ".txt")) Then
-                        cFile.LoadTextFile(IO.Path.Combine("UDI_PATH", WithIt & ".txt"), WhichUDIFile, False)
+                    If cFile.FileExists(IO.Path.Combine(FCVar.UDI_PATH, WithIt & ".txt")) Then
+                        cFile.LoadTextFile(IO.Path.Combine(FCVar.UDI_PATH, WithIt & ".txt"), WhichUDIFile, False)
                         WhichUDIFile = Replace(WhichUDIFile, vbCr, " ")
                         WhichUDIFile = Replace(WhichUDIFile, vbLf, " ")
                         Do Until InStr(WhichUDIFile, "  ") = 0

@@ -192,13 +192,16 @@ Public Class ChartTests
             Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Sub() P.Evaluate(f.PriceData, 2))
             Assert.Contains("got '>>'", ex.Message)
             ' A ")" inside a word keeps the later ones; AND/OR touching a bracket is split off;
-            ' [2] on bar 2 reads bar 0.
+            ' [2] on bar 2 reads bar 0; @RANGE@ is the text of RANGE.txt in the UDI folder.
             P.SetFormula("(close - low)/ (high - low) * 2")
             Assert.Equal(1.0, CDbl(P.Evaluate(f.PriceData, 2)))
             P.SetFormula("(close >= open)and(high > low)")
             Assert.Equal(True, P.Evaluate(f.PriceData, 2))
             P.SetFormula("close - close[2]")
             Assert.Equal(3.0, CDbl(P.Evaluate(f.PriceData, 2)))
+            File.WriteAllText(Path.Combine(UDI_PATH, "RANGE.txt"), "high - low")
+            P.SetFormula("@range@")
+            Assert.Equal(2.0, CDbl(P.Evaluate(f.PriceData, 2)))
             ' Unmatched brackets are reported when the formula is evaluated.
             P.SetFormula("(close")
             ex = Assert.ThrowsAny(Of Exception)(Sub() P.Evaluate(f.PriceData, 2))
