@@ -20,6 +20,7 @@ Public Class clsParser
 
     Private mvarFormulaParsed As String = ""
     Private mvarFormulaUnparsed As String = ""
+    Private ParseError As String = "" 'why SetFormula could not parse the formula; Evaluate raises it
     Private Words() As String
     Private mvarWordCount As Integer
 
@@ -219,7 +220,8 @@ Public Class clsParser
 
     ''' <summary>
     ''' A formula that differs from the stored one only in letter case is not parsed again.
-    ''' Nothing counts as an empty formula, which clears the words.
+    ''' Nothing counts as an empty formula, which clears the words. The error of a formula that
+    ''' fails to parse, such as one with unmatched brackets, is kept and raised by Evaluate.
     ''' </summary>
     Public Function SetFormula(ByVal NewFormula As String) As Boolean
 
@@ -234,6 +236,7 @@ Public Class clsParser
 
             mvarFormulaParsed = ""
             mvarWordCount = 0
+            ParseError = ""
 
             'so we can see if we ever need to re-evaluate the property
             mvarFormulaUnparsed = NewFormula
@@ -284,10 +287,10 @@ Public Class clsParser
             mvarFormulaParsed = Replace(mvarFormulaParsed, "< >", "<>")
             mvarFormulaParsed = Replace(mvarFormulaParsed, "<>", " <> ")
 
-            mvarFormulaParsed = Replace(mvarFormulaParsed, "and(", "and (")
-            mvarFormulaParsed = Replace(mvarFormulaParsed, ")and", ") and")
-            mvarFormulaParsed = Replace(mvarFormulaParsed, "or(", "or (")
-            mvarFormulaParsed = Replace(mvarFormulaParsed, ")or", ") or")
+            mvarFormulaParsed = Replace(mvarFormulaParsed, "AND(", "AND (")
+            mvarFormulaParsed = Replace(mvarFormulaParsed, ")AND", ") AND")
+            mvarFormulaParsed = Replace(mvarFormulaParsed, "OR(", "OR (")
+            mvarFormulaParsed = Replace(mvarFormulaParsed, ")OR", ") OR")
             ' "CLOSE [2]" becomes "CLOSE[2]", one token that EvaluateToken reads as an offset.
             mvarFormulaParsed = Replace(mvarFormulaParsed, " [", "[")
             mvarFormulaParsed = Replace(mvarFormulaParsed, ",", " , ")
@@ -296,6 +299,7 @@ Public Class clsParser
 
         Catch ex As Exception
             cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod())
+            ParseError = Err.Description
         End Try
 
     End Function
@@ -418,7 +422,6 @@ Public Class clsParser
                             Call AddWord(Trim(StuffBefore(j)))
                             If j < StuffBefore.Length - 1 Then
                                 Call AddWord(")")
-                                NumClosed = NumClosed - 1
                                 SavePoint = SavePoint + 1
                             End If
                         End If
@@ -510,6 +513,7 @@ Public Class clsParser
         If mvarFormulaUnparsed = "" Then Exit Function
 
         Try
+            If ParseError <> "" Then Err.Raise(23500, "Evaluate", ParseError)
 
             PriceData = vPriceData
             PriceData.SetCurrentPrice(PriceIndex)
@@ -977,12 +981,15 @@ ErrorTrap:
 
             ' Precalc replaced "KEYWORD args" with "PRECALC n", where n is the keyword's
             ' original word position and the key into PrecalcArrays. The value is read from
-            ' that series at the current record.
+            ' that series at the current record, less any SUM or MULTIBAR offset; a series whose
+            ' calculation failed, or a record before the first, gives Nothing.
             Case "PRECALC"
                 If FCVar.Registered Then
                     Token = GetToken()
                     PrecalcIndex = CInt(Val(Token))
-                    eval_exp5 = PrecalcArrays(PrecalcIndex)(PriceData.CurrentRecord)
+                    If PrecalcArrays(PrecalcIndex) IsNot Nothing AndAlso PriceData.CurrentRecord - SumOffset - MBarOffset >= 0 Then
+                        eval_exp5 = PrecalcArrays(PrecalcIndex)(PriceData.CurrentRecord - SumOffset - MBarOffset)
+                    End If
                     Token = GetToken()
                 Else
                     'do nothing - what we wanted to do has already been done
@@ -1039,13 +1046,13 @@ ErrorTrap:
                     RLevel -= 1
 
                     If IsAsPercentage Then
-                        If Math.Abs(DestValue - (SourceValue + (SourceValue * Half))) <= (SourceValue * Half) Then
+                        If Math.Abs(DestValue - SourceValue) <= (SourceValue * Half) Then
                             eval_exp5 = True
                         Else
                             eval_exp5 = False
                         End If
                     Else
-                        If Math.Abs(DestValue - (SourceValue + Half)) <= Half Then
+                        If Math.Abs(DestValue - SourceValue) <= Half Then
                             eval_exp5 = True
                         Else
                             eval_exp5 = False
@@ -1895,19 +1902,19 @@ ErrorTrap:
     End Function
 
     ''' <summary>
-    ''' Resolves one token at PriceIndex, where 0 means the current record. Lookups run in this
+    ''' Resolves one token at PriceIndex, the current record when none is given. Lookups run in this
     ''' order: a named price field, a fixed company value, quoted text, INWATCH or ININDEX,
     ''' another ticker's field, a bracketed offset, a date or C1_ to C4_ reference, and finally
     ''' a number.
     ''' </summary>
-    Private Function EvaluateToken(Optional ByVal PriceIndex As Integer = 0) As Object
+    Private Function EvaluateToken(Optional ByVal PriceIndex As Integer = Integer.MinValue) As Object
         On Error GoTo ErrorTrap
 
         Dim Value As Integer
         Dim WhichSeek As Integer
         Dim StartPos As Boolean
 
-        If PriceIndex = 0 Then
+        If PriceIndex = Integer.MinValue Then
             PriceIndex = PriceData.CurrentRecord
         End If
 
@@ -3179,8 +3186,8 @@ ErrorTrap:
                 ReplaceWhichString = "@" & WithIt & "@"
                 cFile.CleanString(WithIt)
                 If WithIt <> "" Then
-                    If cFile.FileExists(IO.Path.Combine("UDI_PATH", WithIt & ".txt")) Then
-                        cFile.LoadTextFile(IO.Path.Combine("UDI_PATH", WithIt & ".txt"), WhichUDIFile, False)
+                    If cFile.FileExists(IO.Path.Combine(FCVar.UDI_PATH, WithIt & ".txt")) Then
+                        cFile.LoadTextFile(IO.Path.Combine(FCVar.UDI_PATH, WithIt & ".txt"), WhichUDIFile, False)
                         WhichUDIFile = Replace(WhichUDIFile, vbCr, " ")
                         WhichUDIFile = Replace(WhichUDIFile, vbLf, " ")
                         Do Until InStr(WhichUDIFile, "  ") = 0
